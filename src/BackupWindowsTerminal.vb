@@ -1,0 +1,103 @@
+Imports LabTech.Interfaces
+Imports System.Threading
+Imports System.Management.Automation.Runspaces
+Imports System.Management.Automation
+
+
+Public Class BackupWindowsTerminal
+    Dim ID, mComputerID, mClientID As Integer
+    Dim myICC As IControlCenter
+    Dim trd As System.Threading.Thread
+    Dim myVolume As String = ""
+    Dim HitError As Integer = 0
+    Dim mFunction As String = ""
+
+    Public Sub New(ByVal objClient As LabTech.Interfaces.IControlCenter, ByVal ID As Integer, ByVal Client As Integer, ByVal MyFunction As String)
+        Me.InitializeComponent()
+        myICC = objClient
+        mComputerID = ID
+        mClientID = Client
+        mFunction = MyFunction
+    End Sub
+
+    Private Sub View_Meun_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Only "GetStatus" starts any work; any other function leaves the terminal empty.
+        If mFunction = "GetStatus" Then
+            trd = New Thread(AddressOf getBackupStatus)
+            ' A background thread does not keep the process alive after the window closes.
+            trd.IsBackground = True
+            trd.Start()
+        End If
+    End Sub
+
+    Private Sub getBackupStatus()
+
+        tbox_Terminal.Text = String.Format("Checking to see if the backup is currently running {0}", vbNewLine)
+        tbox_Terminal.Refresh()
+
+        Dim otaskID As Integer
+
+        Try
+            Dim Ocommand As String
+            Dim result As String = ""
+
+            Ocommand = String.Format("wbadmin get status")
+            otaskID = myICC.SendCommand(mComputerID, 2, "cmd!!! /C " & Ocommand)
+
+            tbox_Terminal.Text &= String.Format("Waiting for system to respond {0} ", vbNewLine)
+            ' Polls until the command status reaches 3 or higher; a status that is not numeric
+            ' makes CInt throw and ends the whole run in the Catch.
+            While CInt(myICC.GetSQL("Select Status from commands where cmdid=" & otaskID)) < 3
+                Thread.Sleep(2000)
+                tbox_Terminal.Text &= "."
+            End While
+
+            result = myICC.GetCommandOutput(otaskID)
+            If result.Contains("ERROR - ") Then
+                ' Replace removes every "ERROR - ", not just a leading one.
+                result = result.Replace("ERROR - ", "")
+            End If
+            tbox_Terminal.Text &= String.Format("{1}{0}{1} ", result, vbNewLine)
+            ' Moving the caret to the end before ScrollToCaret keeps the newest output in view.
+            tbox_Terminal.SelectionStart = tbox_Terminal.Text.Length
+            tbox_Terminal.Refresh()
+            tbox_Terminal.ScrollToCaret()
+
+
+            Dim PSscriptPath As String = String.Format("%windir%\temp\DisplaySVersions.ps1")
+            Dim PSscript As String = PSscriptPath & "!!!!!" & Convert.ToString(My.Resources.DisplayVersions)
+            Dim PSCommand As String = "@powershell -NoProfile -ExecutionPolicy unrestricted -file " & PSscriptPath
+
+            ' The script file must exist before PowerShell runs it, so this wait has to finish
+            ' before the run command below is sent.
+            otaskID = myICC.SendCommand(mComputerID, 49, PSscript)
+            'make sure the script runs
+            While CInt(myICC.GetSQL("Select Status from commands where cmdid=" & otaskID)) < 3
+                Thread.Sleep(1000)
+            End While
+
+            tbox_Terminal.Text &= String.Format("Grabbing all available volume information {0}", vbNewLine)
+            tbox_Terminal.Refresh()
+
+            'send the command to the server
+            otaskID = myICC.SendCommand(mComputerID, 2, "cmd!!! /C " & PSCommand)
+            'wait for the commands to start
+            While CInt(myICC.GetSQL("Select Status from commands where cmdid=" & otaskID)) < 3
+                Thread.Sleep(1000)
+                tbox_Terminal.Text &= "."
+            End While
+
+            tbox_Terminal.Text &= String.Format("{0}", vbNewLine)
+
+            result = myICC.GetCommandOutput(otaskID)
+            tbox_Terminal.Text &= String.Format("{1} {0}", vbNewLine, result)
+            tbox_Terminal.Refresh()
+        Catch ex As Exception
+            ' Any failure skips the remaining steps and shows only the exception message.
+            tbox_Terminal.Text &= String.Format("{1} {0}", vbNewLine, ex.Message)
+            tbox_Terminal.Refresh()
+        End Try
+
+    End Sub
+
+End Class

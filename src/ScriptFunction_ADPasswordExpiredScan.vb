@@ -1,0 +1,106 @@
+Imports LabTech.Interfaces
+Imports System.IO
+
+Public Class ScriptFunction_ADPasswordExpiredScan
+    Implements IFunction
+    Protected myICC As IControlCenter
+
+    Public Sub Decommision() Implements IPlugin.Decommision
+
+    End Sub
+
+    Function Execute(parameter1 As String, parameter2 As String, parameter3 As String, parameter4 As String, ByRef userVariables As Hashtable, ByRef internalVariables As Hashtable) As String Implements IFunction.Execute
+
+        Dim result = runPSExec(parameter1, parameter2)
+        Return result
+
+    End Function
+
+    ReadOnly Property FunctionGUID As String Implements IFunction.FunctionGUID
+        Get
+            Return "b9948a94-6f88-11ea-929b-0efa58d4571c"
+        End Get
+    End Property
+
+    ReadOnly Property FunctionName As String Implements IFunction.FunctionName
+        Get
+            Return "Habitat AD Password Expired Scan"
+        End Get
+    End Property
+
+    Function GetParameterDescriptions() As String() Implements IFunction.GetParameterDescriptions
+        Return {"Agent ID", "LDAPRoot", "Not Used", "Not Used"}
+    End Function
+
+    Function GetParameterNames() As String() Implements IFunction.GetParameterNames
+        Return {"Agent ID", "LDAPRoot", "Not Used", "Not Used"}
+    End Function
+
+    Public Sub Initialize(host As IControlCenter) Implements IPlugin.Initialize
+        myICC = host
+    End Sub
+
+    ReadOnly Property Name As String Implements IPlugin.Name
+        Get
+            Return "Habitat AD Password Expired Scan"
+        End Get
+    End Property
+
+    Private Function runPSExec(ComputerID As String, LDAPRoot As String)
+
+        Try
+
+            Dim PSCommand As String = Nothing
+            Dim cmdID As Integer
+            Dim PSOutput As String = ""
+            Dim tmpDirectory = "c:\windows\ltsvc\"
+
+            Dim myAgentID As String = CStr(myICC.GetComputer(CInt(ComputerID)).ClientID)
+
+            If myICC.GetComputer(CType(ComputerID, Integer)).OS.Contains("Windows") Then
+
+                Dim scriptLocation As String = $"{tmpDirectory}HabitatADScan.ps1"
+                'lets write out our powershell script file
+                Dim StringToSend As String = scriptLocation & "!!!!!" & Convert.ToString(My.Resources.HabitatADPasswordScan)
+                StringToSend = StringToSend.Replace("@LDAPRoot@", LDAPRoot)
+
+                cmdID = myICC.SendCommand(CType(ComputerID, Integer), 49, StringToSend)
+                While CInt(myICC.GetSQL($"Select Status from commands where cmdid={cmdID}")) < 3
+                    Threading.Thread.Sleep(1000)
+                End While
+                PSOutput = myICC.GetCommandOutput(cmdID)
+                If PSOutput.Contains("OK") Then
+                    PSCommand = $"@powershell -NoProfile -ExecutionPolicy unrestricted -File {scriptLocation}"
+                    cmdID = myICC.SendCommand(CType(ComputerID, Integer), 2, "cmd!!! /C " & PSCommand)
+
+                    While CInt(myICC.GetSQL($"Select Status from commands where cmdid={cmdID}")) < 3
+                        Threading.Thread.Sleep(1000)
+                    End While
+
+                    'So the LDAP scan returns an array (password expire date , UPN of AD account) we need to process this data for the module to consume.
+                    PSOutput = myICC.GetCommandOutput(cmdID)
+
+                    If PSOutput.Contains("%clientid%") Then
+                        Dim OutputWithClient = PSOutput.Replace("%clientid%", myAgentID)
+                        Dim sSQL As String = $"Delete from plugin_lantero_habitat_expiry_email WHERE ClientID = '{myAgentID}'; INSERT INTO  plugin_lantero_habitat_expiry_email (ClientID, UPN, Name, DaysLeft) Values {OutputWithClient};"
+                        myICC.SetSQL(sSQL)
+                        Dim SQL2 As String = "UPDATE plugin_lantero_habitat_expiry_configure SET LastRun = NOW() Where ComputerID = " & CInt(ComputerID)
+                        myICC.SetSQL(SQL2)
+                        Return "Success"
+                    Else
+                        Return "AD Script did not return expected value"
+                    End If
+                Else
+                    Return "LDAP Scan File Creation Failed"
+                End If
+            Else
+                Return "This agent does not appear to be a Windows AD server OS."
+            End If
+
+        Catch ex As Exception
+            Return "LDAP Scan Execute failed with -> " & ex.Message
+        End Try
+
+    End Function
+
+End Class

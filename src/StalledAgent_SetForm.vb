@@ -1,0 +1,42 @@
+Public Class StalledAgent_SetForm
+    Private Debug As Integer = 1
+    Dim myICC As LabTech.Interfaces.IControlCenter
+
+    Public Sub New(ByVal objClient As LabTech.Interfaces.IControlCenter)
+        InitializeComponent()
+        myICC = objClient
+    End Sub
+
+    Private Shared Function EscapeSql(ByVal value As String) As String
+        Return (value & "").Replace("\", "\\").Replace("'", "''")
+    End Function
+
+    Private Sub MainMenuForm_Load(sender As Object, e As EventArgs) Handles Me.Load
+        Dim execUser As String = myICC.GetSQL(String.Format("SELECT `Value` from plugin_lantero_habitat_properties where `Name` = 'ScreenConnectRMM+AccessCode'")) & ""
+        ' Empty, Nothing and "-9999" leave the box blank; unlike StalledAgent_RPCUser, no default
+        ' is written.
+        If execUser <> "" AndAlso execUser <> "-9999" Then
+            tbox_AccessCode.Text = execUser
+        End If
+
+        Dim origUser As String = myICC.GetSQL(String.Format("SELECT `Value` from plugin_lantero_habitat_properties where `Name` = 'ScreenConnectRMM+AllowedOrigin'")) & ""
+        If origUser <> "" AndAlso origUser <> "-9999" Then
+            tbox_AllowedOrigin.Text = origUser
+        End If
+    End Sub
+    Private Sub btn_Save_Click(sender As Object, e As EventArgs) Handles btn_Save.Click
+        Try
+            ' One call sends both REPLACE statements, split by a semicolon; each value is escaped
+            ' on its own so a quote in one cannot close the other's literal.
+            myICC.SetSQL(String.Format("REPLACE INTO plugin_lantero_habitat_properties (`Name`,`Value`) Values ('ScreenConnectRMM+AccessCode','{0}'); REPLACE INTO plugin_lantero_habitat_properties (`Name`,`Value`) Values ('ScreenConnectRMM+AllowedOrigin','{1}')", EscapeSql(tbox_AccessCode.Text), EscapeSql(tbox_AllowedOrigin.Text)))
+            ' Reached only if SetSQL did not throw; otherwise the form stays open.
+            Me.Close()
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub Label2_Click(sender As Object, e As EventArgs) Handles Label2.Click
+
+    End Sub
+End Class
