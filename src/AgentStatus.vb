@@ -33,6 +33,9 @@ Public Class AgentStatus
     ''' Any exception is swallowed here, so a failed query leaves both controls at their designer
     ''' defaults.
     ''' </summary>
+    Private Sub AgentStatus_uc_VisibleChanged(sender As Object, e As EventArgs)
+        If Me.Visible Then LoadRetention()
+    End Sub
     Private Sub LoadRetention()
         Try
             Dim strRetention As String = If(myICC.GetSQL("SELECT Value FROM plugin_lantero_habitat_properties where Name = 'AgentStatusRetention';"), "")

@@ -35,6 +35,9 @@ Public Class GhostFilesClientView
     End Sub
 
 #Region "Load Data"
+    Private Sub Status_uc_VisibleChanged(sender As Object, e As EventArgs)
+        If Me.Visible Then LoadWorkstations()
+    End Sub
     Private Sub LoadWorkstations()
         Try
             ' Only computers whose OS text contains "Windows" are listed, sorted by name.

@@ -67,6 +67,15 @@ Partial Public Class HabitatOperator_StalledAgents
 
     ' Stalled Agents Cleanup
 
+    Private Sub runCycle()
+        Try
+            If Not (WeAreExpired) Then
+                StalledAgentsMaintenance()
+            End If
+        Catch ex As Exception
+            myICC.LogMessage("Habitat Stalled Agents failed. " & ex.Message)
+        End Try
+    End Sub
     Private Sub StalledAgentsMaintenance()
         Try
             ' If the lookup does not return a number, Integer.Parse throws, and the catch logs it

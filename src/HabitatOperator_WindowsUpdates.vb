@@ -64,6 +64,15 @@ Partial Public Class HabitatOperator_WindowsUpdates
         End Try
     End Sub
 
+    Private Sub runCycle()
+        Try
+            If Not (WeAreExpired) Then
+                CheckWindowsUpdateSchedule()
+            End If
+        Catch ex As Exception
+            myICC.LogMessage("Habitat Windows Updates failed. " & ex.Message)
+        End Try
+    End Sub
     Private Sub CheckWindowsUpdateSchedule()
         Try
             ' A failed script lookup ends the method before the schedule is read, so no agent is

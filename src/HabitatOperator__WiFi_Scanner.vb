@@ -58,6 +58,15 @@ Partial Public Class HabitatOperator__WiFi_Scanner
         End Try
     End Sub
 
+    Private Sub runCycle()
+        Try
+            If Not (WeAreExpired) Then
+                ScheduleWifiScanner()
+            End If
+        Catch ex As Exception
+            myICC.LogMessage("Habitat WiFi Scanner failed. " & ex.Message)
+        End Try
+    End Sub
     Private Sub ScheduleWifiScanner()
 
         Try

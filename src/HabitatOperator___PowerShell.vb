@@ -73,6 +73,15 @@ Partial Public Class HabitatOperator___PowerShell
     ''' Loads the four enable flags into fields that runUpdateDotNet and runUpdatePoSh read. Also
     ''' chooses by hour between updates and the scan.
     ''' </summary>
+    Private Sub runCycle()
+        Try
+            If Not (WeAreExpired) Then
+                PoShThread()
+            End If
+        Catch ex As Exception
+            myICC.LogMessage("Habitat Powershell failed. " & ex.Message)
+        End Try
+    End Sub
     Public Sub PoShThread()
         Try
 

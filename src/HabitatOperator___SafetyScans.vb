@@ -35,6 +35,21 @@ Partial Public Class HabitatOperator___SafetyScans
             myICC.LogMessage(String.Format("Habitat Safety Scan crashed - {0}", ex.Message))
         End Try
     End Sub
+    Private Sub runCycle()
+        Try
+            If Not (WeAreExpired) Then
+                Dim ScriptNum As Integer = Integer.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat MS Safety Scanner Service' LIMIT 1"))
+                myICC.SetSQL("DELETE FROM scheduledscripts WHERE ScriptID = " & ScriptNum)
+                Dim dsAgents As DataSet = myICC.GetDataSet("SELECT ComputerID FROM computers WHERE LastContact > DATE_ADD(NOW(),INTERVAL -5 MINUTE) and OS like '%Windows%'")
+                For Each row As DataRow In dsAgents.Tables(0).Rows
+                    myICC.SetSQL(String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,8,'|',1,CURDATE())", row("ComputerID"), ScriptNum))
+                Next
+                myICC.LogMessage(String.Format("Habitat Operations (MS Safety Scanner) scripted for [{0}] agents.", dsAgents.Tables(0).Rows.Count))
+            End If
+        Catch ex As Exception
+            myICC.LogMessage("Habitat Safety Scan failed. " & ex.Message)
+        End Try
+    End Sub
     Private myICC As IControlCenter
     Private g_Name As String = "Habitat Operator Safety Scan"
     Private mComputerID As Integer

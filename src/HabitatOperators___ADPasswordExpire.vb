@@ -25,15 +25,15 @@ Implements ISync
     Private W_DotNet As Boolean = False
     Private S_PoSh As Boolean = False
     Private S_DotNet As Boolean = False
-    Public Sub Initialize(Host As IControlCenter) Implements IPlugin.Initialize
+    Public Sub Initialize(Host As IControlCenter) Implements ISync.Initialize
         myICC = Host
         SquidLicense = New SquidLicense(Host)
         trd_ADPE = New System.Threading.Thread(AddressOf runCycle)
     End Sub
-    Public Sub Decommision() Implements IPlugin.Decommision
+    Public Sub Decommision() Implements ISync.Decommision
         myICC = Nothing
     End Sub
-    Public ReadOnly Property Name As String Implements IPlugin.Name
+    Public ReadOnly Property Name As String Implements ISync.Name
         Get
             Return Me.g_Name + "_ISync"
         End Get
@@ -54,6 +54,15 @@ Implements ISync
             End If
         Catch ex As Exception
             myICC.LogMessage($"Habitat AD Password Expire thread crashed - {ex.Message}")
+        End Try
+    End Sub
+    Private Sub runCycle()
+        Try
+            If Not (WeAreExpired) Then
+                RunADPasswordExpireScans()
+            End If
+        Catch ex As Exception
+            myICC.LogMessage("Habitat AD Password Expire failed. " & ex.Message)
         End Try
     End Sub
     Private Sub RunADPasswordExpireScans()

@@ -5,7 +5,7 @@ Public Class ScriptFunction_ADPasswordExpiredScan
     Implements IFunction
     Protected myICC As IControlCenter
 
-    Public Sub Decommision() Implements IPlugin.Decommision
+    Public Sub Decommision() Implements IFunction.Decommision
 
     End Sub
 
@@ -36,11 +36,11 @@ Public Class ScriptFunction_ADPasswordExpiredScan
         Return {"Agent ID", "LDAPRoot", "Not Used", "Not Used"}
     End Function
 
-    Public Sub Initialize(host As IControlCenter) Implements IPlugin.Initialize
+    Public Sub Initialize(host As IControlCenter) Implements IFunction.Initialize
         myICC = host
     End Sub
 
-    ReadOnly Property Name As String Implements IPlugin.Name
+    ReadOnly Property Name As String Implements IFunction.Name
         Get
             Return "Habitat AD Password Expired Scan"
         End Get

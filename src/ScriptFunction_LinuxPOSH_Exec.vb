@@ -5,7 +5,7 @@ Public Class ScriptFunction_LinuxPOSH_Exec
     Implements IFunction
     Protected myICC As IControlCenter
 
-    Public Sub Decommision() Implements IPlugin.Decommision
+    Public Sub Decommision() Implements IFunction.Decommision
 
     End Sub
 
@@ -36,11 +36,11 @@ Public Class ScriptFunction_LinuxPOSH_Exec
         Return {"Agent ID", "POSH Command", "Not Used", "Not Used"}
     End Function
 
-    Public Sub Initialize(host As IControlCenter) Implements IPlugin.Initialize
+    Public Sub Initialize(host As IControlCenter) Implements IFunction.Initialize
         myICC = host
     End Sub
 
-    ReadOnly Property Name As String Implements IPlugin.Name
+    ReadOnly Property Name As String Implements IFunction.Name
         Get
             Return "Habitat PowerShell - Linux POSH Execute"
         End Get

@@ -14,7 +14,7 @@ Public Class StalledAgents_SC_Restart
     Implements LabTech.Interfaces.IFunction
     Protected myICC As LabTech.Interfaces.IControlCenter
 
-    Sub Decommision() Implements LabTech.Interfaces.IFunction.Decommission
+    Sub Decommision() Implements LabTech.Interfaces.IFunction.Decommision
 
     End Sub
 
