@@ -1,0 +1,30 @@
+' Test helper: one fresh database with the host's schema, the host stand-in over it and the plugin's tables.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Public Module TestHost
+    Private mHost As ControlCenterHost
+
+    Public Function Host() As ControlCenterHost
+        If mHost Is Nothing Then
+            Environment.SetEnvironmentVariable("HABITAT_DB_NAME", "habitat_test")
+            Dim admin As New MySqlConnector.MySqlConnectionStringBuilder(Settings.ConnectionString) With {.Database = ""}
+            mHost = New ControlCenterHost(admin.ConnectionString)
+            mHost.SetSQL("DROP DATABASE IF EXISTS habitat_test; CREATE DATABASE habitat_test;")
+            mHost = New ControlCenterHost(Settings.ConnectionString)
+            mHost.SetSQL(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "host-schema.sql")))
+            Dim perms As New clsPermissions()
+            perms.Initialize(mHost)
+        End If
+        Return mHost
+    End Function
+
+    ' Shows a view on a form, as the host's screens do, so that its VisibleChanged handlers load it.
+    Public Function Shown(view As Control) As Form
+        Dim f As New Form With {.Width = 1000, .Height = 700}
+        view.Dock = DockStyle.Fill
+        f.Controls.Add(view)
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+End Module
