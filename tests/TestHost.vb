@@ -6,10 +6,11 @@ Public Module TestHost
 
     Public Function Host() As ControlCenterHost
         If mHost Is Nothing Then
-            Environment.SetEnvironmentVariable("HABITAT_DB_NAME", "habitat_test")
+            Dim db = If(Environment.GetEnvironmentVariable("HABITAT_TEST_DB"), "habitat_test")
+            Environment.SetEnvironmentVariable("HABITAT_DB_NAME", db)
             Dim admin As New MySqlConnector.MySqlConnectionStringBuilder(Settings.ConnectionString) With {.Database = ""}
             mHost = New ControlCenterHost(admin.ConnectionString)
-            mHost.SetSQL("DROP DATABASE IF EXISTS habitat_test; CREATE DATABASE habitat_test;")
+            mHost.SetSQL("DROP DATABASE IF EXISTS " & db & "; CREATE DATABASE " & db & ";")
             mHost = New ControlCenterHost(Settings.ConnectionString)
             mHost.SetSQL(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "host-schema.sql")))
             Dim perms As New clsPermissions()
