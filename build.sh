@@ -35,7 +35,12 @@ case "${1:-test}" in
     mysql -uroot "$db" < stubs/ControlCenter/sample-data.sql
     dotnet build stubs/ControlCenter -v q -nologo
     dotnet build src -v q -nologo
-    run=(mono stubs/ControlCenter/bin/Debug/net48/ControlCenter.exe "${@:2}")
+    # The host's log folder (C:\Program Files\LabTech\Logs under MONO_IOMAP) lands below the working folder.
+    mkdir -p run && cd run
+    host=(mono ../stubs/ControlCenter/bin/Debug/net48/ControlCenter.exe)
+    "${host[@]}" --setup-only >/dev/null
+    mysql -uroot "$db" < ../stubs/ControlCenter/sample-plugin-data.sql
+    run=("${host[@]}" "${@:2}")
     [ -n "${DISPLAY:-}" ] || run=(xvfb-run -a "${run[@]}")
     exec "${run[@]}" ;;
   db) db_up ;;

@@ -1,5 +1,6 @@
 ' Part of the host stand-in program (Control Center): starts the host, its agent and ScreenConnect stand-ins,
-' loads the plugin and shows the main window. "--sync-once": load, sync once, wait for the agent, exit.
+' loads the plugin and shows the main window. "--sync-once": load, sync once, wait for the agent, exit;
+' "--setup-only": load the plugin (which creates its tables) and exit.
 Imports System.Linq
 Imports System.Threading
 
@@ -17,7 +18,9 @@ Public Module Program
             host.LogMessage("Host: ScreenConnect stand-in failed to start: " & ex.Message)
         End Try
         host.Plugins = LoadPlugins(PluginPath, host)
-        If args.Contains("--sync-once") Then
+        If args.Contains("--setup-only") Then
+            ' The plugin's tables now exist (IPermissions.Initialize): build.sh loads its sample rows next.
+        ElseIf args.Contains("--sync-once") Then
             host.SyncNow()
             Thread.Sleep(15000)
             host.LogMessage("Host: sync-once done")
