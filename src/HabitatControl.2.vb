@@ -628,12 +628,75 @@ Partial Public Class HabitatControl
 #End Region
 #Region "Help"
 
-    Private Sub lbl_Help_Click(sender As Object, e As EventArgs)
+    Private Sub lbl_Help_Click(sender As Object, e As EventArgs) Handles lbl_Help.Click
         NeedHelp()
     End Sub
 
-    Private Sub pbox_Help_Click(sender As Object, e As EventArgs)
+    Private Sub pbox_Help_Click(sender As Object, e As EventArgs) Handles pbox_Help.Click
         NeedHelp()
+    End Sub
+    Private Sub NeedHelp()
+        HabitatTabGroup.SelectedTab = AboutTab
+    End Sub
+#End Region
+#Region "Window"
+    Public Sub New(ByVal objHost As LabTech.Interfaces.IControlCenter)
+        InitializeComponent()
+        myICC = objHost
+        myICC2 = objHost
+        SquidLicense = New SquidLicense(objHost)
+        ' The plugin icons are blank placeholders, so each tile shows its tooltip as its name.
+        For Each pb As PictureBox In Panel_Plugins.Controls.OfType(Of PictureBox)().Where(Function(p) p.Width > 100).Concat({pbox_RefreshDashboard})
+            AddHandler pb.Paint, Sub(s As Object, pe As PaintEventArgs) TextRenderer.DrawText(pe.Graphics, ToolTip1.GetToolTip(s), Font, s.ClientRectangle, Color.DimGray, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.WordBreak)
+        Next
+    End Sub
+
+    Private Sub LoadDashboard(sender As Object, e As EventArgs) Handles Me.Load, pbox_RefreshDashboard.Click
+        ' A reload starts from the designer's titles (kept in each chart's Text), which the data subs
+        ' change only when they find nothing to show.
+        For Each c As Chart In {Chart2, Chart3, Chart4, Chart5, Chart6, Chart7, Chart8, Chart9, Chart10, Chart11, Chart_OS10Type, Chart_WindowsServerOS}
+            c.Titles(0).Text = c.Text
+        Next
+        Chart2Data()
+        Chart3Data()
+        Chart4Data()
+        Chart5Data()
+        Chart6Data()
+        Chart7Data()
+        Chart8Data()
+        Chart9Data()
+        Chart10Data()
+        Chart11Data()
+        getNewAgentsThisMonth()
+        getTicketsUpdatedToday()
+        getTicketsClosedToday()
+        getTicketsOpenedToday()
+        LoadOSTypeChartData()
+    End Sub
+
+    ' Each OS panel carries in its Tag the OS text its count matches; its labels pass clicks on to it.
+    Private Sub OSPanel_Click(sender As Object, e As EventArgs) Handles Panel_Win7Agents.Click, lbl_Windows7txt.Click, lbl_WIn7AgentsCount.Click, lbl_Windows7txtAgents.Click,
+            Panel_Win8_Agents.Click, lbl_Windows8txt.Click, lbl_Windows8AgentsCount.Click, lbl_Windows8txtAgents.Click,
+            Panel_Linux.Click, lbl_Linux.Click, lbl_LinuxAgentsCount.Click, lbl_LinuxAgent.Click,
+            Panel_Mac.Click, lbl_Mac.Click, lbl_MacOSXAgentsCount.Click, lbl_MacAgents.Click
+        Dim p As Control = If(TypeOf sender Is Panel, sender, sender.Parent)
+        OpenTool(New HabitatConsoleAgentOSViewer(myICC, p.Tag))
+    End Sub
+    Private Sub pbox_AgentStatusHistory_Click(sender As Object, e As EventArgs) Handles pbox_AgentStatusHistory.Click
+        OpenTool(New AgentStatus(myICC))
+    End Sub
+    Private Sub pbox_LicenseDialog_Click(sender As Object, e As EventArgs) Handles pbox_LicenseDialog.Click
+        OpenTool(New LicenseDialogForm(myICC))
+    End Sub
+    Private Sub pbox_ScriptManager_Click(sender As Object, e As EventArgs) Handles PictureBox4.Click
+        OpenTool(New LTScriptManagerConsole(myICC))
+    End Sub
+    Private Sub OpenTool(f As Form)
+        Try
+            f.Show()
+        Catch ex As Exception
+            myICC.LogMessage(String.Format("Habitat could not open {0} - {1}", f.Name, ex.Message))
+        End Try
     End Sub
 #End Region
 

@@ -340,7 +340,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             Dim ax As Axis = ca.AxisX, ay As Axis = ca.AxisY
             Dim fh As Single = Font.GetHeight(g)
             Dim catW As Single = If(ax.LabelStyle.Enabled, labels.Max(Function(l) g.MeasureString(If(l, ""), Font).Width), 0)
-            Dim valW As Single = If(ay.LabelStyle.Enabled, g.MeasureString(top.ToString(), Font).Width, 0)
+            Dim valW As Single = If(ay.LabelStyle.Enabled, Enumerable.Range(0, CInt(Math.Round(top / stepV)) + 1).Max(Function(k) g.MeasureString((k * stepV).ToString(), Font).Width), 0)
             Dim ang As Double = ax.LabelStyle.Angle * Math.PI / 180
             Dim sin As Single = CSng(Math.Abs(Math.Sin(ang))), cos As Single = CSng(Math.Abs(Math.Cos(ang)))
             Dim catDepth As Single = If(Not ax.LabelStyle.Enabled, 0, If(horiz, cos * catW + sin * fh, sin * catW + cos * fh))
