@@ -57,7 +57,14 @@ Public Class WifiScannerLocationView
     End Sub
 
     Private Sub View_Meun_Load(sender As System.Object, e As System.EventArgs) Handles Me.VisibleChanged
-
+        If Not Me.Visible Then Exit Sub
+        Try
+            ' GetSQL gives "-9999" when the location has no switch row yet, which reads as enabled.
+            myLoc = CInt(Val(myICC.GetSQL(String.Format("SELECT `Value` FROM plugin_p4a_habitat_properties WHERE `Name` = 'WiFiScannerLocationDisabled-{0}'", LocationID))))
+            loadData()
+        Catch ex As Exception
+            myICC.LogMessage("Habitat Wifi Scanner failed to load -> " & ex.Message)
+        End Try
     End Sub
 
     ''' <summary>
