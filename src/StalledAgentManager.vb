@@ -49,7 +49,7 @@ Public Class StalledAgentManager
 
             'Does the SC RMM+ Plugin Access Code Property Exist
             Dim paramSCRMM As String = myICC.GetSQL(String.Format("SELECT `Value` from plugin_lantero_habitat_properties where `Name` = 'ScreenConnectRMM+AccessCode'")) & ""
-            If paramSCRMM <> "" Then
+            If paramSCRMM <> "" AndAlso paramSCRMM <> "-9999" Then
                 ' The endpoint is built as URL:Port followed by the extension path. When the
                 ' config table gives nothing, the empty URL is only logged and the request is
                 ' still attempted.

@@ -92,7 +92,7 @@ Public Class StalledAgents_SC_Restart
             ' into an empty string.
             Dim sqlComputerID As String = (ComputerID & "").Replace("\", "\\").Replace("'", "''")
 
-            ' Appending "" makes a missing row an empty string, so the = "" checks below work.
+            ' Appending "" turns Nothing into ""; a missing row comes back as "-9999", so the checks below test both.
             ScreenConnectSessionGUID = myICC.GetSQL(String.Format("SELECT SessionGUID FROM plugin_screenconnect_scinstalled WHERE ComputerID = '{0}'", sqlComputerID)) & ""
 
             ' All three endpoints share URL:Port and the extension path. For example, Port 8040
@@ -107,14 +107,14 @@ Public Class StalledAgents_SC_Restart
 
             ' The access code is checked before the session GUID, so a missing code is reported
             ' first. Both checks return before any PowerShell runs.
-            If (ScreenConnectRMMPlus_AccessCode = "") Then
+            If (ScreenConnectRMMPlus_AccessCode = "" OrElse ScreenConnectRMMPlus_AccessCode = "-9999") Then
                 ' The format has no {1} placeholder, so ComputerID does not appear in this
                 ' message.
                 result = String.Format("The ScreenConnect RMM+ Access Code does not look to be set. Please set access code and verify that plugin is installed first. {0}", vbCrLf, ComputerID)
                 Return result
             End If
 
-            If (ScreenConnectSessionGUID = "") Then
+            If (ScreenConnectSessionGUID = "" OrElse ScreenConnectSessionGUID = "-9999") Then
                 result = String.Format("The ScreenConnect Session GUID for {1} does not exist. Verify that ScreenConnect is installed on agent.{0}", vbCrLf, ComputerID)
                 Return result
             End If
@@ -167,6 +167,8 @@ Public Class StalledAgents_SC_Restart
                     SCPSCommand = String.Format("Invoke-RestMethod -Method Post -Uri '{0}' -Body '[""{1}"", ""{2}""]' -ContentType 'application/json' ", screenconnectOnlineCheckURL, ScreenConnectRMMPlus_AccessCode, ScreenConnectSessionGUID)
                 End If
 
+                ' A new PSCommand per request: AddScript appends to the pipeline, which would send the earlier requests again.
+                shellCommand = New PSCommand
                 shellCommand.AddScript(SCPSCommand)
                 Shell.Commands = shellCommand
                 output = Shell.Invoke
@@ -192,6 +194,7 @@ Public Class StalledAgents_SC_Restart
                     Else
                         SCPSCommand = String.Format("Invoke-RestMethod -Method Post -Uri '{0}' -Body '[""{1}"", ""{2}"", ""net stop ltservice"", ""15""]' -ContentType 'application/json' ", ScreenConnectExecuteURL, ScreenConnectRMMPlus_AccessCode, ScreenConnectSessionGUID)
                     End If
+                    shellCommand = New PSCommand
                     shellCommand.AddScript(SCPSCommand)
                     Shell.Commands = shellCommand
                     output = Shell.Invoke
@@ -200,6 +203,7 @@ Public Class StalledAgents_SC_Restart
                     Else
                         SCPSCommand = String.Format("Invoke-RestMethod -Method Post -Uri '{0}' -Body '[""{1}"", ""{2}"", ""taskkill /im LTSVC.exe /f"", ""15""]' -ContentType 'application/json' ", ScreenConnectExecuteURL, ScreenConnectRMMPlus_AccessCode, ScreenConnectSessionGUID)
                     End If
+                    shellCommand = New PSCommand
                     shellCommand.AddScript(SCPSCommand)
                     Shell.Commands = shellCommand
                     output = Shell.Invoke
@@ -208,6 +212,7 @@ Public Class StalledAgents_SC_Restart
                     Else
                         SCPSCommand = String.Format("Invoke-RestMethod -Method Post -Uri '{0}' -Body '[""{1}"", ""{2}"", ""net start ltservice"", ""15""]' -ContentType 'application/json' ", ScreenConnectExecuteURL, ScreenConnectRMMPlus_AccessCode, ScreenConnectSessionGUID)
                     End If
+                    shellCommand = New PSCommand
                     shellCommand.AddScript(SCPSCommand)
                     Shell.Commands = shellCommand
                     output = Shell.Invoke
@@ -219,6 +224,7 @@ Public Class StalledAgents_SC_Restart
                     Else
                         SCPSCommand = String.Format("Invoke-RestMethod -Method Post -Uri '{0}' -Body '[""{1}"", ""{2}"", ""launchctl unload /Library/LaunchDaemons/com.labtechsoftware.LTSvc.plist"", ""15""]' -ContentType 'application/json' ", ScreenConnectExecuteURL, ScreenConnectRMMPlus_AccessCode, ScreenConnectSessionGUID)
                     End If
+                    shellCommand = New PSCommand
                     shellCommand.AddScript(SCPSCommand)
                     Shell.Commands = shellCommand
                     output = Shell.Invoke
@@ -227,6 +233,7 @@ Public Class StalledAgents_SC_Restart
                     Else
                         SCPSCommand = String.Format("Invoke-RestMethod -Method Post -Uri '{0}' -Body '[""{1}"", ""{2}"", ""launchctl unload /Library/LaunchDaemons/com.labtechsoftware.LTTray.plist"", ""15""]' -ContentType 'application/json' ", ScreenConnectExecuteURL, ScreenConnectRMMPlus_AccessCode, ScreenConnectSessionGUID)
                     End If
+                    shellCommand = New PSCommand
                     shellCommand.AddScript(SCPSCommand)
                     Shell.Commands = shellCommand
                     output = Shell.Invoke
@@ -235,6 +242,7 @@ Public Class StalledAgents_SC_Restart
                     Else
                         SCPSCommand = String.Format("Invoke-RestMethod -Method Post -Uri '{0}' -Body '[""{1}"", ""{2}"", ""launchctl load /Library/LaunchDaemons/com.labtechsoftware.LTSvc.plist"", ""15""]' -ContentType 'application/json' ", ScreenConnectExecuteURL, ScreenConnectRMMPlus_AccessCode, ScreenConnectSessionGUID)
                     End If
+                    shellCommand = New PSCommand
                     shellCommand.AddScript(SCPSCommand)
                     Shell.Commands = shellCommand
                     output = Shell.Invoke
@@ -243,6 +251,7 @@ Public Class StalledAgents_SC_Restart
                     Else
                         SCPSCommand = String.Format("Invoke-RestMethod -Method Post -Uri '{0}' -Body '[""{1}"", ""{2}"", ""launchctl load /Library/LaunchDaemons/com.labtechsoftware.LTTray.plist"", ""15""]' -ContentType 'application/json' ", ScreenConnectExecuteURL, ScreenConnectRMMPlus_AccessCode, ScreenConnectSessionGUID)
                     End If
+                    shellCommand = New PSCommand
                     shellCommand.AddScript(SCPSCommand)
                     Shell.Commands = shellCommand
                     output = Shell.Invoke
@@ -253,6 +262,7 @@ Public Class StalledAgents_SC_Restart
                     Else
                         SCPSCommand = String.Format("Invoke-RestMethod -Method Post -Uri '{0}' -Body '[""{1}"", ""{2}"", ""linux_agent stop"", ""15""]' -ContentType 'application/json' ", ScreenConnectExecuteURL, ScreenConnectRMMPlus_AccessCode, ScreenConnectSessionGUID)
                     End If
+                    shellCommand = New PSCommand
                     shellCommand.AddScript(SCPSCommand)
                     Shell.Commands = shellCommand
                     output = Shell.Invoke
@@ -261,6 +271,7 @@ Public Class StalledAgents_SC_Restart
                     Else
                         SCPSCommand = String.Format("Invoke-RestMethod -Method Post -Uri '{0}' -Body '[""{1}"", ""{2}"", ""linux_agent start"", ""15""]' -ContentType 'application/json' ", ScreenConnectExecuteURL, ScreenConnectRMMPlus_AccessCode, ScreenConnectSessionGUID)
                     End If
+                    shellCommand = New PSCommand
                     shellCommand.AddScript(SCPSCommand)
                     Shell.Commands = shellCommand
                     output = Shell.Invoke
@@ -289,7 +300,7 @@ Public Class StalledAgents_SC_Restart
     ''' Looks up the agent's ScreenConnect service. If its startup is Disabled, sets it to auto,
     ''' then sends command 58 with the service name. Returns "Success" or the error text.
     ''' </summary>
-    Private Function StartScreenConnect(ComputerID As String)
+    Friend Function StartScreenConnect(ComputerID As String)
 
         Dim result As String = ""
         Try
