@@ -237,7 +237,7 @@ Public Class StalledAgentManager
             lbl_BuggyAgents.Text = buggyAgents.Tables(0).Rows.Count
 
             ' When the property is absent, the label keeps its designer text "None".
-            If scanDate <> "" Then
+            If scanDate <> "" AndAlso scanDate <> "-9999" Then
                 lbl_BuggyTestScan.Text = scanDate
             End If
             dgv_BuggyAgents.Rows.Clear()

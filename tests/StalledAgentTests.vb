@@ -142,13 +142,23 @@ Public Class StalledAgentTests
     End Sub
 
     <Fact>
-    Public Sub ClearAgentRpcNeedsAnOnlineWindowsPeer()
+    Public Sub OfflineAgentsClearMenuOpensTheRpcTerminalWhichNeedsAnOnlineWindowsPeer()
         Dim h = Rows()
+        h.SetSQL("DELETE FROM plugin_lantero_habitat_properties WHERE Name = 'ScreenConnectRMM+AccessCode'")
         Dim sent = h.GetSQL("SELECT COUNT(*) FROM commands")
-        Dim f As New StalledAgent_ClearAgent(h, "613", "SA-LAB-TARGET", "RPC")
-        f.Show()
+        Dim m As New StalledAgentManager(h)
+        m.Show()
+        Application.DoEvents()
+        Dim dgv As DataGridView = m.Controls.Find("dgv_OfflineAgents", True)(0)
+        dgv.CurrentCell = dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(0).Value = "613").Cells(2)
+        Dim item As ToolStripMenuItem = GetType(StalledAgentManager).GetProperty("MenuItem1_Clear", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(m)
+        item.PerformClick()
+        Dim f = Application.OpenForms.OfType(Of StalledAgent_ClearAgent)().Single()
         Dim text = Terminal(f)
         f.Close()
+        m.Close()
+        Assert.Equal("Stalled Agent [SA-LAB-TARGET]", f.Text)
+        ' The location's only other online computer runs Linux.
         Assert.Contains("Result: Failed, no other Windows computer of this location is online.", text)
         Assert.Equal(sent, h.GetSQL("SELECT COUNT(*) FROM commands"))
     End Sub
