@@ -645,10 +645,6 @@ Partial Public Class HabitatControl
         myICC = objHost
         myICC2 = objHost
         SquidLicense = New SquidLicense(objHost)
-        ' The plugin icons are blank placeholders, so each tile shows its tooltip as its name.
-        For Each pb As PictureBox In Panel_Plugins.Controls.OfType(Of PictureBox)().Where(Function(p) p.Width > 100).Concat({pbox_RefreshDashboard})
-            AddHandler pb.Paint, Sub(s As Object, pe As PaintEventArgs) TextRenderer.DrawText(pe.Graphics, ToolTip1.GetToolTip(s), Font, s.ClientRectangle, Color.DimGray, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.WordBreak)
-        Next
     End Sub
 
     Private Sub LoadDashboard(sender As Object, e As EventArgs) Handles Me.Load, pbox_RefreshDashboard.Click
@@ -681,6 +677,9 @@ Partial Public Class HabitatControl
             Panel_Mac.Click, lbl_Mac.Click, lbl_MacOSXAgentsCount.Click, lbl_MacAgents.Click
         Dim p As Control = If(TypeOf sender Is Panel, sender, sender.Parent)
         OpenTool(New HabitatConsoleAgentOSViewer(myICC, p.Tag))
+    End Sub
+    Private Sub pbox_StalledAgentsPlugin_Click(sender As Object, e As EventArgs) Handles pbox_StalledAgentsPlugin.Click
+        OpenTool(New StalledAgentManager(myICC))
     End Sub
     Private Sub pbox_AgentStatusHistory_Click(sender As Object, e As EventArgs) Handles pbox_AgentStatusHistory.Click
         OpenTool(New AgentStatus(myICC))
