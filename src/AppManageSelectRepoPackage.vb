@@ -44,7 +44,7 @@ Public Class AppManageSelectRepoPackage
             lbl_Message.Visible = True
             lbl_Message.Refresh()
             Dim QS_param As Integer = CInt(lbox_Applications.SelectedValue)
-            Dim QS_Pack As Integer = CInt(lbox_Applications.SelectedItem)
+            Dim QS_Pack As Integer = CInt(CType(lbox_Applications.SelectedItem, DataRowView)("ID"))
             Dim QS_Check As Boolean
             Const QS_Start As String = "CURDATE()"
             Const QS_ScriptName As String = "Habitat Application Manager Service"
