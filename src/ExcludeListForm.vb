@@ -45,7 +45,7 @@ Public Class ExcludeListForm
         ' save.
         ut = String.Format("INSERT INTO plugin_lantero_habitat_printerstatus_clients (ClientID,ExcludeList) Values ({0},'{1}') ON DUPLICATE KEY UPDATE ExcludeList=Values(ExcludeList)", ClientID, excludeStr.Replace("\", "\\").Replace("'", "''"))
         myICC.SetSQL(ut)
-        ActiveForm.Close()
+        Me.Close()
 
 
     End Sub

@@ -58,7 +58,7 @@ Public Class GhostFilesClientView
     Private Sub LoadFiles(ComputerID)
         Try
             ' LIMIT 1 means the loop below runs at most once.
-            Dim tmpData As DataSet = myICC.GetDataSet(String.Format("SELECT HostFile,LMHostFile,ProtocolFile,NetworksFile,ServicesFile  FROM plugin_lantero_habitat_ghostfile_client_files WHERE ClientID = '{0}' and ComputerID = '{1}' Order By Name LIMIT 1", ClientID, ComputerID))
+            Dim tmpData As DataSet = myICC.GetDataSet(String.Format("SELECT HostFile,LMHostFile,ProtocolFile,NetworksFile,ServicesFile  FROM plugin_lantero_habitat_ghostfile_client_files WHERE ClientID = '{0}' LIMIT 1", ClientID))
             ' Unlike LoadAgentFiles, values are decoded without Trim and the boxes are not cleared
             ' first.
             For i As Integer = 0 To tmpData.Tables(0).Rows.Count - 1
@@ -287,7 +287,7 @@ Public Class GhostFilesClientView
     End Sub
 
 
-    Function ToBase64(ByVal stringToEncode As String) As String
+    Shared Function ToBase64(ByVal stringToEncode As String) As String
         ' Base64 output uses only letters, digits, "+", "/" and "=", so it can sit inside the
         ' quoted SQL literals above without breaking them. For example, "hi" gives bytes 68 69 and
         ' encodes to "aGk=".
@@ -295,7 +295,7 @@ Public Class GhostFilesClientView
         Return System.Convert.ToBase64String(byt)
     End Function
 
-    Function FromBase64(ByVal stringToDecode As String) As String
+    Shared Function FromBase64(ByVal stringToDecode As String) As String
         ' Throws FormatException on text that is not valid base64. Callers catch it, which leaves
         ' the remaining text boxes unfilled.
         Dim byt As Byte() = System.Convert.FromBase64String(stringToDecode)

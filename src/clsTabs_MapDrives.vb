@@ -22,7 +22,12 @@ Public Class clsTabs_MapDrives
     Public Function ConfigInit() As TabPage Implements ITabs.ConfigInit
         Try
             Dim ConfigTab As New TabPage("Habitat")
-            Return Nothing
+            Dim UserControlTab_uc As New UserControlTab(0, objHost)
+            ConfigTab.Controls.Add(UserControlTab_uc)
+            UserControlTab_uc.Dock = DockStyle.Fill
+            ConfigTab.Tag = My.Resources.Habitat_house_trans
+            AddHandler ConfigTab.ParentChanged, AddressOf OnTabLoad
+            Return ConfigTab
 
         Catch ex As Exception
             objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
