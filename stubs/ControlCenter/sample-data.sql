@@ -43,7 +43,8 @@ REPLACE INTO lt_scripts (ScriptID, FolderID, ScriptName, ScriptNotes, ScriptFlag
  (6009, 100, 'Habitat PatchMatic Service', 'KB scan and install', 0, NOW() - INTERVAL 3 DAY),
  (6010, 100, 'Habitat PoSh Maintenance', 'PowerShell and .NET versions', 0, NOW() - INTERVAL 1 DAY),
  (6011, 100, 'Habitat SAD Maintenance Service', 'Stalled agent detector', 0, NOW() - INTERVAL 1 HOUR),
- (6012, 100, 'Habitat WIFI Scan Service', 'WiFi devices and networks', 0, NOW() - INTERVAL 1 HOUR);
+ (6012, 100, 'Habitat WIFI Scan Service', 'WiFi devices and networks', 0, NOW() - INTERVAL 1 HOUR),
+ (6013, 100, 'Habitat Windows Backup Service', 'Windows Backup: backup now, event and archive scans', 0, NOW() - INTERVAL 1 DAY);
 REPLACE INTO runningscripts (ID, ComputerID, ScriptID, Running) VALUES (1, 6, 6010, 1), (2, 6, 6005, 1), (3, 1, 6012, 0);
 REPLACE INTO commands (CmdID, ComputerID, Command, Parameters, Status, Output, DateUpdated) VALUES
  (1, 6, 2, 'cmd!!! /C ipconfig', 2, '', NOW() - INTERVAL 3 HOUR), (2, 6, 2, 'cmd!!! /C whoami', 2, '', NOW() - INTERVAL 3 HOUR),
