@@ -1,4 +1,3 @@
-Imports LabTech.Interfaces
 ''' <summary>
 ''' Client tab: the client's computers and the applications managed on them. Right-click a
 ''' computer to install a package from the cache, an application to read its update log.

@@ -1,4 +1,3 @@
-Imports LabTech.Interfaces
 ''' <summary>
 ''' Computer tab of a Mac: its Homebrew status, packages and taps as the Brew scans stored them.
 ''' </summary>

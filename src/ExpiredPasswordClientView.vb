@@ -1,5 +1,3 @@
-Imports LabTech.Interfaces
-
 ''' <summary>
 ''' Client tab: the AD server and LDAP root that the AD password operator scans for this client
 ''' (expiry_configure), and the accounts its last scan found with their days left (expiry_email).

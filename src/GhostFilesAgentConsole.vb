@@ -1,4 +1,3 @@
-Imports LabTech.Interfaces
 ''' <summary>
 ''' One Windows computer's five network files (base64 in ghostfile_files): Save stores the file of the
 ''' open tab and schedules the maintenance script with the MYCMD value GhostFilesClientView uses.

@@ -1,4 +1,3 @@
-Imports LabTech.Interfaces
 ''' <summary>
 ''' Client tab of the Local Administrators Group Monitor: the client's MasterSwitch (CommandService.runLAGMScan
 ''' schedules scans for clients whose switch is 1), the members found in its computers' local administrators

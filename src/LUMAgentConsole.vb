@@ -1,4 +1,3 @@
-Imports LabTech.Interfaces
 ''' <summary>
 ''' Computer tab of a Linux computer: its update status and packages as the Linux Update Manager stored them.
 ''' </summary>

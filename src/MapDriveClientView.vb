@@ -1,4 +1,3 @@
-Imports LabTech.Interfaces
 ''' <summary>
 ''' One client's Windows computers; "Map a drive" opens MapDriveForm for the selected one.
 ''' </summary>

@@ -1,4 +1,3 @@
-Imports LabTech.Interfaces
 ''' <summary>
 ''' Computer tab: the computer's PowerShell and .NET versions, a version scan on request and a
 ''' saved POSH command run on this computer through ScriptFunction_POSH_command_Exec.

@@ -1,4 +1,3 @@
-Imports LabTech.Interfaces
 ''' <summary>
 ''' Client tab: the client's computers with their PowerShell and .NET versions, the four update
 ''' switches of powershell_config id 0, and the saved POSH commands and scripts (CMD stored as

@@ -1,4 +1,3 @@
-Imports LabTech.Interfaces
 ''' <summary>
 ''' Printers of one client's computers, without those whose name holds a keyword of the client's
 ''' exclude list (one keyword a line); "Exclude list" edits that list in ExcludeListForm.

@@ -1,5 +1,3 @@
-Imports LabTech.Interfaces
-
 ''' <summary>
 ''' Built with the host by the plugin's services and views; it holds the host and grants or refuses nothing.
 ''' </summary>

@@ -1,6 +1,3 @@
-Imports LabTech.Interfaces
-Imports System.Threading
-
 ''' <summary>
 ''' Terminal for one stalled agent. DoWhat "SCRESTART" restarts its agent through ScreenConnect,
 ''' "ScreenConnect" starts its ScreenConnect service, "RPC" restarts its LTService from another
@@ -11,7 +8,7 @@ Public Class StalledAgent_ClearAgent
     Dim mComputerID As Integer
     Dim mComputerName As String = ""
     Dim mDoWhat As String = ""
-    Dim trd As Thread
+    Dim trd As Threading.Thread
 
     Public Sub New(ByVal objClient As IControlCenter, ByVal ComputerID As Integer, ByVal ComputerName As String, ByVal DoWhat As String)
         Me.InitializeComponent()
@@ -23,7 +20,7 @@ Public Class StalledAgent_ClearAgent
     End Sub
 
     Private Sub View_Meun_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        trd = New Thread(AddressOf ClearAgent)
+        trd = New Threading.Thread(AddressOf ClearAgent)
         trd.IsBackground = True
         trd.Start()
     End Sub
@@ -96,7 +93,7 @@ Public Class StalledAgent_ClearAgent
         Say("> " & strCmd)
         Dim retId As Integer = myICC.SendCommand(PeerID, 2, "cmd!!! /C " & strCmd & Secret)
         While CInt(myICC.GetSQL("Select Status from commands where cmdid=" & retId)) < 3
-            Thread.Sleep(1000)
+            Threading.Thread.Sleep(1000)
         End While
         Dim output As String = myICC.GetCommandOutput(retId) & ""
         Say(output)

@@ -1,4 +1,3 @@
-Imports LabTech.Interfaces
 ''' <summary>
 ''' Client tab: sends `reg query "key" [/v "name"]` as a type 2 command to each online Windows
 ''' computer of the client and lists each computer's answer when its agent has replied.

@@ -1,5 +1,3 @@
-Imports LabTech.Interfaces
-
 ''' <summary>
 ''' Client tab: the client's Windows computers with their last safety scan. Right-click "View log"
 ''' opens the scan log of the selected computer in SafetyScanLogView.

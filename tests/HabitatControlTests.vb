@@ -1,6 +1,4 @@
 ' The main window (View > Habitat) and the tool windows it opens. IDs 500-599.
-Imports System.Reflection
-Imports System.Windows.Forms.DataVisualization.Charting
 
 Public Class HabitatControlTests
     Private Shared ReadOnly Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance

@@ -1,5 +1,4 @@
 ' Issue 10: the PowerShell client and computer tabs, through clsTabs_PowerShell as the host calls it. IDs 1010-1019.
-Imports System.Reflection
 
 Public Module Issue10Helpers
     Private agentsStarted As Boolean

@@ -1,4 +1,3 @@
-Imports System.Reflection
 
 ' MS Safety Scans client tab. IDs 1401-1409.
 Public Class SafetyScanTabTests

@@ -1,7 +1,6 @@
 ' The client tab of clsTabs_WindowsBackup on its own rows (IDs 900-999): client 900 with three Windows
 ' computers (901 online with a recent successful backup, 902 online with a failed one, 903 offline without
 ' any) and a Linux computer 904.
-Imports System.Reflection
 
 Public Class WindowsBackupTabTests
     Private Const T As String = "plugin_lantero_habitat_backup_windows_"

@@ -1,12 +1,6 @@
 ' Part of the host stand-in program: stands in for the host's agents. Each `commands` row with Status < 3, sent in
 ' the last hour, is answered on this machine, in a folder per computer (rootFolder/<ComputerID>/): type 49 writes a file
 ' (path!!!!!content), type 2 runs a command line (cmd!!! /C line, program!!!args, or a plain shell line) with /bin/sh.
-Imports System.Collections.Generic
-Imports System.Diagnostics
-Imports System.IO
-Imports System.Text.RegularExpressions
-Imports System.Threading
-Imports MySqlConnector
 
 Public Class AgentStandIn
     Private ReadOnly connStr As String

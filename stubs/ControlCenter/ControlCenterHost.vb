@@ -1,5 +1,4 @@
 ' Part of the host stand-in program (Control Center): the host object handed to the plugin, over MySqlConnector.
-Imports System.IO
 
 Public Class ControlCenterHost
     Implements IControlCenter4

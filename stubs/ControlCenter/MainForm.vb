@@ -1,7 +1,5 @@
 ' Part of the host stand-in program (Control Center): its main window, the client/location/computer and
 ' Config screens holding the plugin's tabs, and the Functions window.
-Imports System.Linq
-Imports System.Threading
 
 Public Class MainForm
     Inherits Form

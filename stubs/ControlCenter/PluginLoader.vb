@@ -1,6 +1,4 @@
 ' Part of the host stand-in program (Control Center): loads a plugin DLL the way the host does.
-Imports System.Linq
-Imports System.Reflection
 
 Public Module PluginLoader
     ' Creates every public class of the DLL that implements a host interface, initializes them (IPermissions

@@ -1,8 +1,6 @@
 ' Part of the host stand-in program (Control Center): starts the host, its agent and ScreenConnect stand-ins,
 ' loads the plugin and shows the main window. "--sync-once": load, sync once, wait for the agent, exit;
 ' "--setup-only": load the plugin (which creates its tables) and exit.
-Imports System.Linq
-Imports System.Threading
 
 Public Module Program
     <STAThread>

@@ -1,12 +1,5 @@
 ' Part of the host stand-in program: stands in for the remote-support server's extension web service
 ' (.../Service.ashx/WakeGuest, IsOnline, ExecuteCommand, AgentsOffline) with its own small table of sessions.
-Imports System.Collections.Generic
-Imports System.IO
-Imports System.Linq
-Imports System.Net
-Imports System.Text.RegularExpressions
-Imports System.Threading
-Imports MySqlConnector
 
 Public Class ScreenConnectStandIn
     Public Const ServicePath As String = "/App_Extensions/8e78224d-79db-4dbb-b62a-833276b46c6e/Service.ashx/"

@@ -1,5 +1,4 @@
 ' Part of the host stand-in program (Control Center): its settings, read from environment variables.
-Imports System.IO
 
 Public Module Settings
     Public ReadOnly DbHost As String = Env("HABITAT_DB_HOST", "127.0.0.1")

@@ -1,8 +1,5 @@
 ' Stand-in for the host's interface assembly (LabTech.Interfaces): the Control Center hands these
 ' types to its plugins. Only the types and members that the plugin calls are here.
-Imports System.Collections
-Imports System.Data
-Imports System.Windows.Forms
 
 Namespace LabTech.Interfaces
 

@@ -1,11 +1,5 @@
 ' Stand-in for PowerShell's hosting library (System.Management.Automation): only what the plugin calls.
 ' Invoke runs the commands with pwsh -NoProfile -NonInteractive and returns one PSObject per output line.
-Imports System.Collections.Generic
-Imports System.Collections.ObjectModel
-Imports System.Diagnostics
-Imports System.IO
-Imports System.Text
-Imports System.Text.RegularExpressions
 
 Namespace System.Management.Automation
 

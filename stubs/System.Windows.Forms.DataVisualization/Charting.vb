@@ -1,14 +1,6 @@
 ' Stand-in for the framework's charting library (System.Windows.Forms.DataVisualization). Mono's own
 ' throws NotImplementedException as soon as a ChartArea is added, so this one takes its place: only the
 ' types and members the plugin uses, drawn with GDI+ as plain columns/bars, lines and pies.
-Imports System.Collections.Generic
-Imports System.Collections.ObjectModel
-Imports System.ComponentModel
-Imports System.Data
-Imports System.Drawing
-Imports System.Drawing.Drawing2D
-Imports System.Linq
-Imports System.Windows.Forms
 
 Namespace System.Windows.Forms.DataVisualization.Charting
 
