@@ -85,8 +85,8 @@ Partial Public Class HabitatOperator_WindowsUpdates
                 myICC.LogMessage("Habitat Operations (Windows Upgrade Scheduler) Started. ")
                 For x = 0 To DS.Tables(0).Rows.Count - 1
                     Dim uid As Integer = Integer.Parse(CStr(DS.Tables(0).Rows(x)("ComputerID")))
-                    ' The value is parsed with the current culture and written back into NextRun
-                    ' in its default string form, which also follows the current culture.
+                    ' The value is parsed with the current culture and written into NextRun in the
+                    ' database's own date form, so the script runs at that time.
                     Dim opdate As DateTime = DateTime.Parse(CStr(DS.Tables(0).Rows(x)("Schedule")))
                     Dim wupol As Integer = Integer.Parse(CStr(DS.Tables(0).Rows(x)("PolicyID")))
                     Dim repeat As Boolean = False
@@ -96,7 +96,7 @@ Partial Public Class HabitatOperator_WindowsUpdates
                     If wupol > 0 Then
                         ' {5} is the scheduled time and {6} the policy, so the script runs at the
                         ' stored Schedule time rather than now.
-                        Dim puh As String = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},'{5}',0,false,{2},'CMD=INSTALLNOW|POLICY={6}|',{3},{4})", uid, scriptid, If(repeat, "10", "8"), "1", "CURDATE()", opdate, wupol)
+                        Dim puh As String = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},'{5}',0,false,{2},'CMD=INSTALLNOW|POLICY={6}|',{3},{4})", uid, scriptid, If(repeat, "10", "8"), "1", "CURDATE()", opdate.ToString("yyyy-MM-dd HH:mm:ss"), wupol)
                         myICC.SetSQL(puh)
                     Else
                         myICC.LogMessage(String.Format("Habitat Operations (Windows Upgrade Scheduler) failed for agentID [{0}] with missing policy", uid))
