@@ -85,7 +85,9 @@ Public Class ServiceTests
     Public Sub WindowsUpdatesScheduleTodaysUpgradesAtTheirTimeWithTheirPolicy()
         Dim upgrade = ScriptID("Habitat - OS Upgrade Service")
         H.SetSQL("INSERT INTO plugin_lantero_habitat_win10upgrades_agents (ComputerID, PolicyID, Schedule) VALUES (7810, 4, CURDATE() + INTERVAL 23 HOUR), (7811, 0, CURDATE() + INTERVAL 23 HOUR), (7812, 4, CURDATE() + INTERVAL 1 DAY)")
-        Invoke(Started(Of HabitatOperator_WindowsUpdates)(), "runCycle")
+        Dim wu = Started(Of HabitatOperator_WindowsUpdates)()
+        Invoke(wu, "runCycle")
+        Invoke(wu, "runCycle") ' the next sync leaves one schedule per agent
         Assert.Equal("CMD=INSTALLNOW|POLICY=4|", Scheduled(7810, upgrade))
         Assert.Equal("1", H.GetSQL($"SELECT CAST(NextRun AS DATETIME) = CURDATE() + INTERVAL 23 HOUR FROM scheduledscripts WHERE ComputerID = 7810 AND ScriptID = {upgrade}"))
         Assert.Equal("", Scheduled(7811, upgrade) & Scheduled(7812, upgrade))
