@@ -72,7 +72,7 @@ Public Class AppManageTabTests
 
     <Fact>
     Public Sub RegistrySearchAsksEachOnlineWindowsComputerAndShowsItsAnswer()
-        StartAgents()
+        StartAgent()
         h.SetSQL("DELETE FROM commands WHERE ComputerID IN (1111, 1112, 1113)")
         Dim tabs As New clsTabs_WindowsRegistrySearch()
         tabs.Initialize(h)

@@ -1,15 +1,10 @@
 ' The script functions through Execute; the agent stand-in answers their commands on this machine (IDs 7850-7859).
-Imports System.Threading.Tasks
 
 Public Class FunctionTests
     Private Shared ReadOnly H As ControlCenterHost = TestHost.Host()
-    Private Shared agent As AgentStandIn
 
     Public Sub New()
-        If agent Is Nothing Then
-            agent = New AgentStandIn(Settings.ConnectionString, Path.Combine(Path.GetTempPath(), "habitat-agents-test"))
-            agent.Start()
-        End If
+        StartAgent()
         H.SetSQL("REPLACE INTO computers (ComputerID, ClientID, LocationID, Name, OS) VALUES (7850, 7850, 7850, 'lnx-7850', 'Ubuntu 22.04.4 LTS Linux 5.15.0'), " &
                  "(7851, 7850, 7850, 'ws-7851', 'Microsoft Windows 10 Pro x64'), (7852, 7852, 7852, 'dc-7852', 'Microsoft Windows Server 2019 Standard x64'), (7853, 7853, 7853, 'dc-7853', 'Microsoft Windows Server 2019 Standard x64')")
     End Sub

@@ -1,15 +1,6 @@
 ' Issue 10: the PowerShell client and computer tabs, through clsTabs_PowerShell as the host calls it. IDs 1010-1019.
 
 Public Module Issue10Helpers
-    Private agentsStarted As Boolean
-
-    ' One agent stand-in for the whole test run, for the tests that wait for agent answers.
-    Public Sub StartAgents()
-        If agentsStarted Then Return
-        agentsStarted = True
-        Call New AgentStandIn(Settings.ConnectionString, Path.Combine(Path.GetTempPath(), "habitat-agents-test")).Start()
-    End Sub
-
     Public Function Find(Of T As Control)(parent As Control, name As String) As T
         Return CType(parent.Controls.Find(name, True)(0), T)
     End Function
@@ -81,7 +72,7 @@ Public Class PowerShellTabTests
 
     <Fact>
     Public Sub CommandAddedOnTheClientTabRunsOnTheComputerTab()
-        StartAgents()
+        StartAgent()
         h.SetSQL("DELETE FROM plugin_lantero_habitat_powershell_cmds WHERE Name = 'posh10''s echo'")
         Dim client = tabs.ClientInit(1010).Controls(0)
         Using Shown(client)

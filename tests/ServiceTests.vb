@@ -1,5 +1,4 @@
 ' The timed services: each cycle is run synchronously through the private method its thread runs (IDs 7800-7899).
-Imports System.Reflection
 
 Public Class ServiceTests
     Private ReadOnly H As ControlCenterHost = TestHost.Host()

@@ -1,6 +1,17 @@
 ' Stalled agents: the manager's four grids, the ScreenConnect restart function, the clear-agent terminal and the
 ' two settings forms. IDs 600-699; the ScreenConnect stand-in listens on ports 8146-8147.
 Public Class StalledAgentTests
+    Implements IDisposable
+
+    ' These tests answer the agent's commands themselves.
+    Public Sub New()
+        AgentPaused = True
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        AgentPaused = False
+    End Sub
+
     Private Shared Function Rows() As ControlCenterHost
         Dim h = Host()
         h.SetSQL("REPLACE INTO clients (ClientID, Name) VALUES (600, 'Stall Client');

@@ -19,6 +19,27 @@ Public Module TestHost
         Return mHost
     End Function
 
+    Public AgentPaused As Boolean
+    Private agentOn As Boolean
+
+    ' One agent stand-in for the whole run, for the tests that wait for agent answers; a test that
+    ' answers the commands itself pauses it.
+    Public Sub StartAgent()
+        If agentOn Then Return
+        agentOn = True
+        Dim agent As New AgentStandIn(Settings.ConnectionString, Path.Combine(Path.GetTempPath(), "habitat-agents-test"))
+        Call New Threading.Thread(Sub()
+                                      Do
+                                          Try
+                                              If Not AgentPaused Then agent.AnswerPending()
+                                          Catch ex As Exception
+                                              Console.WriteLine("Agent stand-in: " & ex.Message)
+                                          End Try
+                                          Threading.Thread.Sleep(500)
+                                      Loop
+                                  End Sub) With {.IsBackground = True}.Start()
+    End Sub
+
     ' Shows a view on a form, as the host's screens do, so that its VisibleChanged handlers load it.
     Public Function Shown(view As Control) As Form
         Dim f As New Form With {.Width = 1000, .Height = 700}

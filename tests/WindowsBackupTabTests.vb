@@ -156,7 +156,7 @@ Public Class WindowsBackupTabTests
     Public Sub RestorePointsShowTheComputersAnswer()
         Dim h = Seed()
         Dim view = Open()
-        Call New AgentStandIn(Settings.ConnectionString, Path.Combine(Path.GetTempPath(), "habitat-agents-test")).Start()
+        StartAgent()
         Dim grid = Find(Of DataGridView)(view, "dgv_Licenses")
         MenuClick(grid, Row(grid, "BK-ONE"), "License_Menu_AvailableRestorePoints")
         Dim terminal = Find(Of RichTextBox)(view, "tbox_Terminal")
