@@ -21,7 +21,7 @@ REPLACE INTO plugin_lantero_habitat_powershell_versions (ID, ComputerID, Major, 
  (1, 1, '5', '1', '19041', '3031', NOW()), (2, 2, '5', '1', '19041', '2673', NOW()), (3, 3, '5', '1', '17763', '1', NOW());
 REPLACE INTO plugin_lantero_habitat_powershell_dotnet_versions (ID, ComputerID, NetName, Version, LastUpdate) VALUES
  (1, 1, '.NET Framework 4.8', '4.8.04084', NOW()), (2, 3, '.NET Framework 4.7.2', '4.7.03190', NOW());
-REPLACE INTO plugin_lantero_habitat_powershell_cmds (ID, `Name`, CMD) VALUES (1, 'Uptime', 'KEdldC1EYXRlKSAtIChHZXQtUHJvY2VzcyAtSWQgJFBJRCkuU3RhcnRUaW1l');
+REPLACE INTO plugin_lantero_habitat_powershell_cmds (ID, `Name`, CMD) VALUES (1, 'Current date', 'R2V0LURhdGU=');
 REPLACE INTO plugin_lantero_habitat_app_manage_agent_apps (ID, ComputerID, AppName, Version, Status, LastUpdate) VALUES
  (1, 1, 'Google Chrome', '120.0.6099', 'Current', NOW()), (2, 2, '7-Zip', '23.01', 'Update available', NOW());
 REPLACE INTO plugin_lantero_habitat_app_manage_enable (ID, ComputerID, AppName, Enabled) VALUES (1, 1, 'Google Chrome', 1), (2, 2, '7-Zip', 0);
