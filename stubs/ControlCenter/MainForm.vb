@@ -15,7 +15,6 @@ Public Class MainForm
         fileMenu.MenuItems.Add("Sync now", Sub() host.SyncNow())
         fileMenu.MenuItems.Add("Functions...", Sub() Call New FunctionsForm(host).Show())
         fileMenu.MenuItems.Add("Config...", Sub() host.OpenScreen("Config", 0))
-        fileMenu.MenuItems.Add("Refresh list", Sub() LoadTree())
         fileMenu.MenuItems.Add("Exit", Sub() Close())
         Menu = New MainMenu({fileMenu, PluginMenu("Main", Function(m) m.CreateMainMenu()),
                              PluginMenu("Tools", Function(m) m.CreateToolsMenu()), PluginMenu("View", Function(m) m.CreateViewMenu())})

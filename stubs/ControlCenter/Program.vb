@@ -1,6 +1,5 @@
 ' Part of the host stand-in program (Control Center): starts the host, its agent and ScreenConnect stand-ins,
-' loads the plugin and shows the main window. "--sync-once": load, sync once, wait for the agent, exit;
-' "--setup-only": load the plugin (which creates its tables) and exit.
+' loads the plugin and shows the main window; "--setup-only": load the plugin (which creates its tables) and exit.
 
 Public Module Program
     <STAThread>
@@ -18,10 +17,6 @@ Public Module Program
         host.Plugins = LoadPlugins(PluginPath, host)
         If args.Contains("--setup-only") Then
             ' The plugin's tables now exist (IPermissions.Initialize): build.sh loads its sample rows next.
-        ElseIf args.Contains("--sync-once") Then
-            host.SyncNow()
-            Thread.Sleep(15000)
-            host.LogMessage("Host: sync-once done")
         Else
             Application.EnableVisualStyles()
             host.MainWindow = New MainForm(host)

@@ -5,30 +5,16 @@
 Namespace System.Windows.Forms.DataVisualization.Charting
 
     Public Enum SeriesChartType
-        Line = 3
         Spline = 4
         Bar = 7
         StackedBar = 8
         Column = 10
-        StackedColumn = 11
         Pie = 17
-        Doughnut = 18
     End Enum
 
     Public Enum ChartColorPalette
-        None
-        Bright
-        Grayscale
-        Excel
-        Light
-        Pastel
-        EarthTones
-        SemiTransparent
-        Berry
-        Chocolate
-        Fire
-        SeaGreen
-        BrightPastel
+        SeaGreen = 11
+        BrightPastel = 12
     End Enum
 
     <Flags> Public Enum LabelAutoFitStyles
@@ -234,7 +220,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             Next
             If ChartAreas.Count = 0 Then Return
             Dim shown As List(Of Series) = Series.Where(Function(s) s.Points.Count > 0).ToList()
-            Dim pie As Series = shown.FirstOrDefault(Function(s) s.ChartType = SeriesChartType.Pie OrElse s.ChartType = SeriesChartType.Doughnut)
+            Dim pie As Series = shown.FirstOrDefault(Function(s) s.ChartType = SeriesChartType.Pie)
             Dim items As New List(Of KeyValuePair(Of String, Color))
             If pie IsNot Nothing Then
                 For j As Integer = 0 To pie.Points.Count - 1
@@ -300,16 +286,11 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                 g.DrawString(txt, Font, Brushes.Black, rc.X + d / 2 + CSng(Math.Cos(m) * d * 0.33) - sz.Width / 2, rc.Y + d / 2 + CSng(Math.Sin(m) * d * 0.33) - sz.Height / 2)
                 start += sweep
             Next
-            If s.ChartType = SeriesChartType.Doughnut Then
-                Using b As New SolidBrush(BackColor)
-                    g.FillEllipse(b, rc.X + d / 4, rc.Y + d / 4, d / 2, d / 2)
-                End Using
-            End If
         End Sub
 
         Private Sub DrawXY(g As Graphics, ca As ChartArea, list As List(Of Series), cols As Color(), area As RectangleF)
-            Dim isStacked As Func(Of Series, Boolean) = Function(s) s.ChartType = SeriesChartType.StackedBar OrElse s.ChartType = SeriesChartType.StackedColumn
-            Dim isLine As Func(Of Series, Boolean) = Function(s) s.ChartType = SeriesChartType.Line OrElse s.ChartType = SeriesChartType.Spline
+            Dim isStacked As Func(Of Series, Boolean) = Function(s) s.ChartType = SeriesChartType.StackedBar
+            Dim isLine As Func(Of Series, Boolean) = Function(s) s.ChartType = SeriesChartType.Spline
             Dim horiz As Boolean = list.Any(Function(s) s.ChartType = SeriesChartType.Bar OrElse s.ChartType = SeriesChartType.StackedBar)
             Dim n As Integer = list.Max(Function(s) s.Points.Count)
             Dim maxV As Double = 0
@@ -420,7 +401,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                         End If
                     Next
                     If pts.Count > 1 Then
-                        If s.ChartType = SeriesChartType.Spline Then g.DrawCurve(pen, pts.ToArray()) Else g.DrawLines(pen, pts.ToArray())
+                        g.DrawCurve(pen, pts.ToArray())
                     End If
                 End Using
             Next
@@ -430,15 +411,6 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             Dim s As String
             Select Case p
                 Case ChartColorPalette.SeaGreen : s = "SeaGreen,MediumAquamarine,SteelBlue,DarkCyan,CadetBlue,MediumSeaGreen,MediumTurquoise,LightSteelBlue,DarkSeaGreen,SkyBlue"
-                Case ChartColorPalette.Bright : s = "Green,Blue,Purple,Lime,Fuchsia,Teal,Yellow,Gray,Aqua,Navy,Maroon,Red,Olive,Silver,Tomato,Moccasin"
-                Case ChartColorPalette.Grayscale : s = "#C8C8C8,#BDBDBD,#B2B2B2,#A7A7A7,#9C9C9C,#919191,#868686,#7B7B7B,#707070,#656565"
-                Case ChartColorPalette.Excel : s = "#9999FF,#993366,#FFFFCC,#CCFFFF,#660066,#FF8080,#0066CC,#CCCCFF,#000080,#FF00FF,#FFFF00,#00FFFF"
-                Case ChartColorPalette.Light : s = "Lavender,LavenderBlush,PeachPuff,LemonChiffon,MistyRose,Honeydew,AliceBlue,WhiteSmoke,AntiqueWhite,LightCyan"
-                Case ChartColorPalette.Pastel : s = "SkyBlue,LimeGreen,MediumOrchid,LightCoral,SteelBlue,YellowGreen,Turquoise,HotPink,Khaki,Tan,DarkSeaGreen,CornflowerBlue,Plum,CadetBlue"
-                Case ChartColorPalette.EarthTones : s = "#FF8000,DarkGoldenrod,#C04000,OliveDrab,Peru,#C0C000,ForestGreen,Chocolate,Olive,LightSeaGreen,SandyBrown,#004000,DarkSeaGreen,Firebrick,SaddleBrown"
-                Case ChartColorPalette.Berry : s = "BlueViolet,MediumOrchid,RoyalBlue,MediumVioletRed,Blue,Orchid,MediumSlateBlue,#C000C0,MediumBlue,Purple"
-                Case ChartColorPalette.Chocolate : s = "Sienna,Chocolate,DarkRed,Peru,Brown,SandyBrown,SaddleBrown,#C06000,Maroon,Tan"
-                Case ChartColorPalette.Fire : s = "Gold,Red,DeepPink,Crimson,DarkOrange,Magenta,Yellow,OrangeRed,MediumVioletRed,#DD4A4A"
                 Case Else : s = "#418CF0,#FCB441,#E0400A,#056492,#BFBFBF,#1A3B69,#FFE382,#129CDD,#CA6B4B,#005CDB,#F3D288,#506381,#F1B9A8,#E0830A,#7893BE"
             End Select
             Return s.Split(","c).Select(Function(c) ColorTranslator.FromHtml(c)).ToArray()
