@@ -115,7 +115,7 @@ Public Class AgentStatus
     Private Sub chartHistoryTimeline()
         Try
             ' Pull the SQL Command
-            Dim strSQL As String = "SELECT DATE(EntryDate) as DayOfYear, COUNT(Distinct(ComputerID)) as OfflineAgents, MAX(OnlineAgents) as OnlineAgents FROM plugin_lantero_habitat_agent_status GROUP BY DAY(EntryDate) ORDER BY EntryDate DESC LIMIT 30"
+            Dim strSQL As String = "SELECT DATE(EntryDate) as DayOfYear, COUNT(Distinct(ComputerID)) as OfflineAgents, MAX(OnlineAgents) as OnlineAgents FROM plugin_lantero_habitat_agent_status GROUP BY DATE(EntryDate) ORDER BY EntryDate DESC LIMIT 30"
             ' Convert it to a dataset
             Dim myData As DataSet = myICC.GetDataSet(strSQL)
             ' Clear the graph if there is old data

@@ -140,7 +140,7 @@ Partial Public Class BackupWindowsClientConsole
     Private Sub License_Menu_GetStatus_Click(sender As Object, e As EventArgs) Handles License_Menu_GetStatus.Click
         Try
             Dim Terminal As New BackupWindowsTerminal(myICC, SelectedComputer(dgv_Licenses), ClientID, "GetStatus")
-            Terminal.Show()
+            Terminal.ShowDialog()
         Catch ex As Exception
             myICC.LogMessage("Habitat Windows Backup failed to get the backup status with -> " & ex.Message)
         End Try

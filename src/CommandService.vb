@@ -70,10 +70,10 @@ Public Class CommandService
         Try
             If Not (WeAreExpired) Then
                 Dim checkTime As Integer = DateTime.Now.Minute
-                Dim maintCheck As Integer = 0
+                Static maintCheck As Integer = 0
                 getAgentStatus()
-                ' Scans and announcements are scheduled by each cycle that starts in minutes 30 to
-                ' 36 of the hour.
+                ' Scans and announcements are scheduled once an hour, by the first cycle that starts
+                ' in minutes 30 to 36.
                 If checkTime > 29 AndAlso checkTime < 37 AndAlso maintCheck = 0 Then
                     runLAGMScan()
                     AnnounceMaintenance()
@@ -434,7 +434,7 @@ Public Class CommandService
             ' counting Sunday as 0.
             If sameDayScan = 0 Then
                 dayOfWeek = dayOfWeek + 1
-                If dayOfWeek > 7 Then
+                If dayOfWeek > 6 Then
                     dayOfWeek = 0
                 End If
             End If

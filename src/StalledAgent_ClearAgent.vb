@@ -1,6 +1,6 @@
 ''' <summary>
-''' Terminal for one stalled agent. DoWhat "SCRESTART" restarts its agent through ScreenConnect,
-''' "ScreenConnect" starts its ScreenConnect service, "RPC" restarts its LTService from another
+''' Terminal for one stalled agent. DoWhat "SCRESTART" starts its ScreenConnect service,
+''' "ScreenConnect" restarts its agent through ScreenConnect, "RPC" restarts its LTService from another
 ''' online computer of its location. Each step and the result are written to the terminal.
 ''' </summary>
 Public Class StalledAgent_ClearAgent
@@ -49,11 +49,11 @@ Public Class StalledAgent_ClearAgent
             scr.Initialize(myICC)
             Select Case mDoWhat
                 Case "SCRESTART"
-                    Say(String.Format("Restarting the agent of {0} through ScreenConnect...", mComputerName))
-                    Say("Result: " & scr.Execute(mComputerID, "", "", "", New Hashtable, New Hashtable))
-                Case "ScreenConnect"
                     Say(String.Format("Starting the ScreenConnect service of {0}...", mComputerName))
                     Say("Result: " & scr.StartScreenConnect(mComputerID))
+                Case "ScreenConnect"
+                    Say(String.Format("Restarting the agent of {0} through ScreenConnect...", mComputerName))
+                    Say("Result: " & scr.Execute(mComputerID, "", "", "", New Hashtable, New Hashtable))
                 Case "RPC"
                     Say(String.Format("Restarting LTService of {0} from another computer of its location...", mComputerName))
                     Say("Result: " & RestartByRPC())

@@ -180,8 +180,8 @@ Public Class StalledAgents_SC_Restart
                 result = String.Format("Agents online status from Screenconnect is unavailable {0}", vbCrLf)
             End Try
 
-            ' Any reply containing a hyphen counts as not online. Contains is case-sensitive, so
-            ' the OS tests match only "Windows", "darwin" and "linux" in that exact case.
+            ' Any reply containing a hyphen counts as not online. The host's OS text reads "...Linux..."
+            ' or "...(Darwin ...)", so those two tests ignore case.
             If Not onlineCheck.Contains("-") Then
                 'The command runs are different depending on the OS type.
                 If (AgentOS.Contains("Windows")) Then
@@ -216,7 +216,7 @@ Public Class StalledAgents_SC_Restart
                     shellCommand.AddScript(SCPSCommand)
                     Shell.Commands = shellCommand
                     output = Shell.Invoke
-                ElseIf (AgentOS.Contains("darwin")) Then
+                ElseIf (AgentOS.ToLower().Contains("darwin")) Then
                     If (screenconnectOrigin <> "") Then
                         ' macOS order: unload LTSvc and then LTTray, then load LTSvc and then
                         ' LTTray. Both are unloaded before either is loaded again.
@@ -255,7 +255,7 @@ Public Class StalledAgents_SC_Restart
                     shellCommand.AddScript(SCPSCommand)
                     Shell.Commands = shellCommand
                     output = Shell.Invoke
-                ElseIf (AgentOS.Contains("linux")) Then
+                ElseIf (AgentOS.ToLower().Contains("linux")) Then
                     If (screenconnectOrigin <> "") Then
                         ' Linux: stop, then start.
                         SCPSCommand = String.Format("Invoke-RestMethod -Method Post -Uri '{0}' -Body '[""{1}"", ""{2}"", ""linux_agent stop"", ""15""]' -ContentType 'application/json' {3} ", ScreenConnectExecuteURL, ScreenConnectRMMPlus_AccessCode, ScreenConnectSessionGUID, SCPSCommand_headers)

@@ -111,6 +111,22 @@ Public Class HabitatControlTests
     End Sub
 
     <Fact>
+    Public Sub AgentStatusHistoryTimelineHasOnePointPerDate()
+        Dim h = TestHost.Host()
+        h.SetSQL("INSERT INTO plugin_lantero_habitat_agent_status (ComputerID, EntryDate, OnlineAgents) VALUES (520, '2020-11-14 10:00:00', 5), (520, '2020-12-14 10:00:00', 7);")
+        Dim w As New AgentStatus(h)
+        w.Show()
+        Dim graphs = Find(Of ComboBox)(w, "cbox_ViewGraphs")
+        graphs.SelectedItem = "History Timeline"
+        GetType(ComboBox).GetMethod("OnDropDownClosed", Hidden).Invoke(graphs, {EventArgs.Empty})
+        Dim labels = Find(Of Chart)(w, "Chart_HistoryTimeline").Series("Online").Points.Select(Function(p) p.AxisLabel).ToList()
+        w.Close()
+        h.SetSQL("DELETE FROM plugin_lantero_habitat_agent_status WHERE ComputerID = 520")
+        Assert.Contains(CStr(#11/14/2020#), labels)
+        Assert.Contains(CStr(#12/14/2020#), labels)
+    End Sub
+
+    <Fact>
     Public Sub ScriptManagerLockSetsBit16AndUnlockClearsIt()
         Dim h = TestHost.Host()
         h.SetSQL("REPLACE INTO lt_scripts (ScriptID, ScriptName, ScriptFlags) VALUES (500, 'Habitat Test 500', 2);")

@@ -1,5 +1,5 @@
 ' Stalled agents: the manager's four grids, the ScreenConnect restart function, the clear-agent terminal and the
-' two settings forms. IDs 600-699; the ScreenConnect stand-in listens on ports 8146-8147.
+' two settings forms. IDs 600-699; the ScreenConnect stand-in listens on ports 8146-8148.
 Public Class StalledAgentTests
     Implements IDisposable
 
@@ -106,10 +106,10 @@ Public Class StalledAgentTests
     End Sub
 
     <Fact>
-    Public Sub ClearAgentScRestartRestartsAnOnlineWindowsAgentThroughScreenConnect()
+    Public Sub ClearAgentScreenConnectRestartsAnOnlineWindowsAgentThroughScreenConnect()
         Dim h = Rows()
         Dim sc = ScreenConnect(h, 8147)
-        Dim f As New StalledAgent_ClearAgent(h, "604", "SA-SC-ONLINE", "SCRESTART")
+        Dim f As New StalledAgent_ClearAgent(h, "604", "SA-SC-ONLINE", "ScreenConnect")
         Try
             f.Show()
             Assert.Contains("Result: Success", Terminal(f))
@@ -123,9 +123,9 @@ Public Class StalledAgentTests
     End Sub
 
     <Fact>
-    Public Sub ClearAgentScreenConnectEnablesADisabledServiceAndStartsIt()
+    Public Sub ClearAgentScRestartEnablesADisabledScreenConnectServiceAndStartsIt()
         Dim h = Rows()
-        Dim f As New StalledAgent_ClearAgent(h, "606", "SA-SC-STOPPED", "ScreenConnect")
+        Dim f As New StalledAgent_ClearAgent(h, "606", "SA-SC-STOPPED", "SCRESTART")
         f.Show()
         Dim text = Terminal(f, Sub() h.SetSQL("UPDATE commands SET Status = 3, Output = 'OK' WHERE ComputerID = 606 AND Status < 3"))
         f.Close()
@@ -134,6 +134,23 @@ Public Class StalledAgentTests
         Assert.Equal("58", ds.Tables(0).Rows(0)(0).ToString())
         Assert.Equal("ScreenConnect Client (600)", ds.Tables(0).Rows(0)(1))
         Assert.Equal("cmd!!! /C sc config ""ScreenConnect Client (600)"" start= auto", ds.Tables(0).Rows(1)(1))
+    End Sub
+
+    <Fact>
+    Public Sub ScRestartSendsTheLinuxCommandsToAnOnlineLinuxAgent()
+        Dim h = Rows()
+        h.SetSQL("REPLACE INTO plugin_screenconnect_scinstalled (ComputerID, SessionGUID) VALUES (614, '61461461-0000-0000-0000-000000000614')")
+        Dim sc = ScreenConnect(h, 8148)
+        Dim fn As New StalledAgents_SC_Restart()
+        fn.Initialize(h)
+        Try
+            Assert.Equal("Success", fn.Execute("614", "", "", "", Nothing, Nothing))
+            Dim g = "61461461-0000-0000-0000-000000000614|"
+            Assert.Equal({g & "linux_agent stop", g & "linux_agent start"}, sc.Commands)
+        Finally
+            sc.Stop()
+            h.SetSQL("DELETE FROM plugin_lantero_habitat_properties WHERE Name = 'ScreenConnectRMM+AccessCode'")
+        End Try
     End Sub
 
     <Fact>

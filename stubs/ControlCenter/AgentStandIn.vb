@@ -1,12 +1,14 @@
 ' Part of the host stand-in program: stands in for the host's agents. Each `commands` row with Status < 3, sent in
 ' the last hour, is answered on this machine, in a folder per computer (rootFolder/<ComputerID>/): type 49 writes a file
 ' (path!!!!!content), type 2 runs a command line (cmd!!! /C line, program!!!args, or a plain shell line) with /bin/sh.
+' The computers online when it starts (contact in the last 5 minutes) check in on each poll; the others stay offline.
 
 Public Class AgentStandIn
     Private ReadOnly connStr As String
     Private ReadOnly root As String
     Private ReadOnly gate As New Object
     Private hasDateUpdated As Boolean?
+    Private onlineAtStart As String
 
     Public Sub New(connectionString As String, rootFolder As String)
         connStr = connectionString
@@ -17,6 +19,7 @@ Public Class AgentStandIn
         Dim t As New Thread(Sub()
                                 Do
                                     Try
+                                        CheckIn()
                                         AnswerPending()
                                     Catch ex As Exception
                                         Console.WriteLine("Agent stand-in: " & ex.Message)
@@ -25,6 +28,16 @@ Public Class AgentStandIn
                                 Loop
                             End Sub) With {.IsBackground = True}
         t.Start()
+    End Sub
+
+    Private Sub CheckIn()
+        Using cn As New MySqlConnection(connStr)
+            cn.Open()
+            If onlineAtStart Is Nothing Then onlineAtStart = Convert.ToString(New MySqlCommand("SELECT IFNULL(GROUP_CONCAT(ComputerID), '') FROM computers WHERE LastContact > NOW() - INTERVAL 5 MINUTE", cn).ExecuteScalar())
+            Dim up As New MySqlCommand("UPDATE computers SET LastContact = NOW() WHERE FIND_IN_SET(ComputerID, @ids)", cn)
+            up.Parameters.AddWithValue("@ids", onlineAtStart)
+            up.ExecuteNonQuery()
+        End Using
     End Sub
 
     Public Function AnswerPending() As Integer
