@@ -80,6 +80,7 @@ Public Class ScreenConnectStandIn
                             Commands.Add(guid & "|" & cmd)
                         End SyncLock
                         answer = "Executed: " & cmd
+                        Console.WriteLine("ScreenConnect stand-in: session {0} runs {1}", guid, cmd)
                     Case Else
                         status = 404 : answer = "Unknown method"
                 End Select

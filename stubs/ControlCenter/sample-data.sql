@@ -64,4 +64,5 @@ REPLACE INTO v_dv_patchgroupassignment (ComputerID, PatchingGroupName, PatchingG
 REPLACE INTO plugin_screenconnect_config (ID, URL, Port, AccessCode) VALUES (1, 'http://127.0.0.1', 8040, 'habitat-sc');
 REPLACE INTO plugin_screenconnect_scinstalled (ComputerID, SessionGUID) VALUES
  (1, '6b0e3c52-8f4a-4a43-9d0e-1c2f3a4b5c01'), (2, '00000000-0000-0000-0000-000000000000'), (3, '6b0e3c52-8f4a-4a43-9d0e-1c2f3a4b5c03'),
- (5, '6b0e3c52-8f4a-4a43-9d0e-1c2f3a4b5c05'), (6, '6b0e3c52-8f4a-4a43-9d0e-1c2f3a4b5c06');
+ (5, '6b0e3c52-8f4a-4a43-9d0e-1c2f3a4b5c05'), (6, '6b0e3c52-8f4a-4a43-9d0e-1c2f3a4b5c06'), (7, '6b0e3c52-8f4a-4a43-9d0e-1c2f3a4b5c07'),
+ (8, '6b0e3c52-8f4a-4a43-9d0e-1c2f3a4b5c08');
