@@ -27,7 +27,7 @@ Public Class StalledAgentTests
             REPLACE INTO commands (CmdID, ComputerID, Command, Parameters, Status, Output, DateUpdated) VALUES
              (600600, 600, 2, 'cmd!!! /C hostname', 2, '', NOW() - INTERVAL 2 HOUR), (600601, 601, 2, 'cmd!!! /C hostname', 2, '', NOW() - INTERVAL 2 HOUR);
             REPLACE INTO h_commands (CmdID, ComputerID, Output) VALUES (600600, 602, 'AmIBuggy-ERR an error occurred reading the agent state');
-            REPLACE INTO services (ComputerID, Name, State, Startup) VALUES (606, 'ScreenConnect Client (600)', 'Stopped', 'Disabled');
+            REPLACE INTO services (ComputerID, Name, State, Startup) VALUES (605, 'ScreenConnect Client (600)', 'Stopped', 'Auto'), (606, 'ScreenConnect Client (600)', 'Stopped', 'Disabled');
             REPLACE INTO passwords (PasswordID, ClientID, LocationID, Title, UserName, Password) VALUES (600, 600, 601, 'Stall Admin', 'STALL\\rpcadmin', 'Stall-Pass1'), (601, 600, 602, 'Stall Admin', 'STALL\\lab', 'x');
             REPLACE INTO plugin_lantero_habitat_properties (`Name`,`Value`) VALUES ('P4ARPCUserAccount', 'Stall Admin');
             REPLACE INTO plugin_screenconnect_scinstalled (ComputerID, SessionGUID) VALUES (604, '60460460-0000-0000-0000-000000000604'), (605, '60560560-0000-0000-0000-000000000605');")
@@ -66,7 +66,6 @@ Public Class StalledAgentTests
         Dim sc = ScreenConnect(h, 8146)
         Dim f As New StalledAgentManager(h)
         Try
-            sc.Sessions("60560560-0000-0000-0000-000000000605") = False
             f.Show()
             Dim until = Now.AddSeconds(60)
             ' The background load has finished once the grid holds 605 and as many rows as its count label.

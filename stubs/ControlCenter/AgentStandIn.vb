@@ -1,6 +1,7 @@
 ' Part of the host stand-in program: stands in for the host's agents. Each `commands` row with Status < 3, sent in
 ' the last hour, is answered on this machine, in a folder per computer (rootFolder/<ComputerID>/): type 49 writes a file
-' (path!!!!!content), type 2 runs a command line (cmd!!! /C line, program!!!args, or a plain shell line) with /bin/sh.
+' (path!!!!!content), type 2 runs a command line (cmd!!! /C line, program!!!args, or a plain shell line) with /bin/sh,
+' type 58 starts the service named in Parameters (its `services` row becomes Running).
 ' The computers online when it starts (contact in the last 5 minutes) check in on each poll; the others stay offline.
 
 Public Class AgentStandIn
@@ -77,6 +78,14 @@ Public Class AgentStandIn
                     Return "OK"
                 Case 2
                     Return Run(folder, params)
+                Case 58
+                    Using cn As New MySqlConnection(connStr)
+                        cn.Open()
+                        Dim up As New MySqlCommand("UPDATE services SET State = 'Running' WHERE ComputerID = @c AND Name = @n", cn)
+                        up.Parameters.AddWithValue("@c", computerID)
+                        up.Parameters.AddWithValue("@n", params)
+                        Return If(up.ExecuteNonQuery() > 0, "OK", "ERROR - no service named " & params)
+                    End Using
                 Case Else
                     Return String.Format("ERROR - command type {0} is not supported by the agent stand-in", type)
             End Select

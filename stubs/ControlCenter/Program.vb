@@ -19,6 +19,8 @@ Public Module Program
             ' The plugin's tables now exist (IPermissions.Initialize): build.sh loads its sample rows next.
         Else
             Application.EnableVisualStyles()
+            ' As the host on Windows does, a screen's unhandled exception is reported (here: logged) and the host goes on.
+            AddHandler Application.ThreadException, Sub(sender, e) host.LogMessage("Host: unhandled exception: " & e.Exception.ToString())
             host.MainWindow = New MainForm(host)
             Application.Run(host.MainWindow)
         End If

@@ -52,7 +52,7 @@ REPLACE INTO commands (CmdID, ComputerID, Command, Parameters, Status, Output, D
 REPLACE INTO h_commands (CmdID, ComputerID, Output) VALUES (1, 5, 'AmIBuggy-ERR an error occurred reading the agent state'), (2, 1, 'OK');
 REPLACE INTO services (ComputerID, Name, State, Startup) VALUES
  (1, 'ScreenConnect Client (4f1c2a9e7b3d8c10)', 'Running', 'Auto'), (3, 'ScreenConnect Client (4f1c2a9e7b3d8c10)', 'Running', 'Auto'),
- (6, 'ScreenConnect Client (4f1c2a9e7b3d8c10)', 'Stopped', 'Disabled'), (1, 'LTService', 'Running', 'Auto'), (6, 'LTService', 'Running', 'Auto');
+ (5, 'ScreenConnect Client (4f1c2a9e7b3d8c10)', 'Stopped', 'Disabled'), (6, 'ScreenConnect Client (4f1c2a9e7b3d8c10)', 'Running', 'Auto'), (1, 'LTService', 'Running', 'Auto'), (6, 'LTService', 'Running', 'Auto');
 REPLACE INTO passwords (PasswordID, ClientID, LocationID, Title, UserName, Password) VALUES
  (1, 1, 1, 'Domain Admin', 'HARBOR\\rpcadmin', 'Demo-Passw0rd!'), (2, 2, 3, 'Domain Admin', 'RIVERSIDE\\rpcadmin', 'Demo-Passw0rd!');
 REPLACE INTO extrafield (ID, Name) VALUES (1, 'Enable Habitat Announce Maintenance');
