@@ -17,10 +17,6 @@ Public Class FunctionTests
         Return t.Result
     End Function
 
-    Private Shared Function Base64(s As String) As String
-        Return Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(s))
-    End Function
-
     <Fact>
     Public Sub LinuxPoshReturnsTheCommandsOutput()
         Assert.Equal("42", Execute(New ScriptFunction_LinuxPOSH_Exec(), "7850", "Write-Output 42"))

@@ -82,7 +82,7 @@ Public Class PowerShellTabTests
             Find(Of TextBox)(client, "tbox_CMD").Text = "Write-Output 'posh10 ok'"
             Find(Of Button)(client, "btn_Add").PerformClick()
         End Using
-        Assert.Equal(Convert.ToBase64String(Text.Encoding.UTF8.GetBytes("Write-Output 'posh10 ok'")), h.GetSQL("SELECT CMD FROM plugin_lantero_habitat_powershell_cmds WHERE Name = 'posh10''s echo'"))
+        Assert.Equal(Base64("Write-Output 'posh10 ok'"), h.GetSQL("SELECT CMD FROM plugin_lantero_habitat_powershell_cmds WHERE Name = 'posh10''s echo'"))
 
         Dim agent = tabs.ComputerInit(1011).Controls(0)
         Using Shown(agent)

@@ -19,6 +19,11 @@ Public Module TestHost
         Return mHost
     End Function
 
+    ' The plugin stores commands and files as base64 of their UTF-8 text.
+    Public Function Base64(text As String) As String
+        Return Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(text))
+    End Function
+
     Public AgentPaused As Boolean
     Private agentOn As Boolean
 
