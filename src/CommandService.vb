@@ -32,6 +32,7 @@ Public Class CommandService
     End Sub
     'Sub runs when the plugin is unloaded in CC
     Public Sub Decommision() Implements LabTech.Interfaces.IPluginBase.Decommision
+        If trd_LT.IsAlive Then trd_LT.Abort()
         myICC = Nothing
     End Sub
     'Gets the plugin name used by IControlCenter method. . .
@@ -269,11 +270,11 @@ Public Class CommandService
                             Dim count As Integer = System.IO.File.ReadAllLines(file).Length
                             myICC.LogMessage(String.Format("Habitat Command (Manual Parse Server Logs) The file [{1}] has [{0}] log entries", count, two(4)))
 
-                            Dim objReader As New System.IO.StreamReader(file)
+                            Using objReader As New System.IO.StreamReader(file)
                             Do While objReader.Peek() <> -1
                                 'Line = object,time,message
                                 Dim text As String = objReader.ReadLine()
-                                If text = Nothing Then Exit Sub
+                                If text = Nothing Then Continue Do
                                 ' The limits of 3 and 2 keep any later '-' or ':' inside the
                                 ' message. The time's colons are safe because they sit in the
                                 ' second dash-separated part. A line with fewer separators throws,
@@ -295,6 +296,7 @@ Public Class CommandService
                                 End If
                                 line = line + 1
                             Loop
+                            End Using
                         End If
                     Catch ex As Exception
                         myICC.LogMessage($"Habitat Command (Manual Parse Server Logs) SQL failed for log file [{file}] with [{ex.Message}]")

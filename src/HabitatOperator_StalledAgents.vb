@@ -29,6 +29,7 @@ Partial Public Class HabitatOperator_StalledAgents
     End Sub
 
     Public Sub Decommision() Implements LabTech.Interfaces.ISync.Decommision
+        If trd_SAD.IsAlive Then trd_SAD.Abort()
         myICC = Nothing
     End Sub
     Public ReadOnly Property Name As String Implements LabTech.Interfaces.ISync.Name

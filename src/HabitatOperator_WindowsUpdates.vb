@@ -36,6 +36,7 @@ Partial Public Class HabitatOperator_WindowsUpdates
     End Sub
 
     Public Sub Decommision() Implements ISync.Decommision
+        If trd_WUA.IsAlive Then trd_WUA.Abort()
         Me.myICC = Nothing
     End Sub
 
@@ -53,6 +54,7 @@ Partial Public Class HabitatOperator_WindowsUpdates
                 trd_WUA.Start()
             Else
                 myICC.LogMessage(String.Format("Habitat Windows Updates thread still running - aborting thread"))
+                trd_WUA.Abort()
                 trd_WUA = New Thread(AddressOf runCycle)
                 myICC.LogMessage(String.Format("Habitat Windows Updates thread restarting"))
                 trd_WUA.IsBackground = True

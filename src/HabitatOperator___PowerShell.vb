@@ -37,6 +37,7 @@ Partial Public Class HabitatOperator___PowerShell
     End Sub
 
     Public Sub Decommision() Implements ISync.Decommision
+        If trd_PSH.IsAlive Then trd_PSH.Abort()
         Me.myICC = Nothing
     End Sub
 
@@ -159,6 +160,8 @@ Partial Public Class HabitatOperator___PowerShell
             ' The script is looked up before either flag is checked. A failed parse skips both the
             ' workstation and server passes, even if only one is enabled.
             Dim scriptid As Integer = Integer.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat PoSh Maintenance' LIMIT 1"))
+            ' Each cycle replaces the earlier upgrade requests instead of adding one more.
+            myICC.SetSQL(String.Format("Delete FROM scheduledscripts WHERE ScriptID = {0} AND Parameters = 'MYCMD=UPGRADEDN462|'", scriptid))
             If W_DotNet = True Then
                 myICC.LogMessage("PoSh Maintenance Running DotNet Update Checks for Workstations")
                 ' Picks computers with at least one .NET row but none matching '(4.6.2'. Computers
@@ -208,6 +211,7 @@ Partial Public Class HabitatOperator___PowerShell
     Private Sub runUpdatePoSh()
         Try
             Dim scriptid As Integer = Integer.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat PoSh Maintenance' LIMIT 1"))
+            myICC.SetSQL(String.Format("Delete FROM scheduledscripts WHERE ScriptID = {0} AND Parameters = 'MYCMD=UPGRADEPOSH|'", scriptid))
 
             If W_PoSh = True Then
                 myICC.LogMessage("PoSh Maintenance Running PoSh Update Checks for Workstations")

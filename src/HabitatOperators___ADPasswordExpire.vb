@@ -31,6 +31,7 @@ Implements ISync
         trd_ADPE = New System.Threading.Thread(AddressOf runCycle)
     End Sub
     Public Sub Decommision() Implements ISync.Decommision
+        If trd_ADPE.IsAlive Then trd_ADPE.Abort()
         myICC = Nothing
     End Sub
     Public ReadOnly Property Name As String Implements ISync.Name

@@ -49,6 +49,8 @@ Public Class ScriptFunction_ADPasswordExpiredScan
     Private Function runPSExec(ComputerID As String, LDAPRoot As String)
 
         Try
+            ' The agent's commands get ten minutes in all; an agent that is offline or stuck ends the function with a timeout.
+            Dim deadline = DateTime.Now.AddMinutes(10)
 
             Dim PSCommand As String = Nothing
             Dim cmdID As Integer
@@ -67,6 +69,7 @@ Public Class ScriptFunction_ADPasswordExpiredScan
                 cmdID = myICC.SendCommand(CType(ComputerID, Integer), 49, StringToSend)
                 While CInt(myICC.GetSQL($"Select Status from commands where cmdid={cmdID}")) < 3
                     Threading.Thread.Sleep(1000)
+                    If DateTime.Now > deadline Then Throw New TimeoutException()
                 End While
                 PSOutput = myICC.GetCommandOutput(cmdID)
                 If PSOutput.Contains("OK") Then
@@ -75,13 +78,16 @@ Public Class ScriptFunction_ADPasswordExpiredScan
 
                     While CInt(myICC.GetSQL($"Select Status from commands where cmdid={cmdID}")) < 3
                         Threading.Thread.Sleep(1000)
+                        If DateTime.Now > deadline Then Throw New TimeoutException()
                     End While
 
                     'So the LDAP scan returns an array (password expire date , UPN of AD account) we need to process this data for the module to consume.
                     PSOutput = myICC.GetCommandOutput(cmdID)
 
-                    If PSOutput.Contains("%clientid%") Then
-                        Dim OutputWithClient = PSOutput.Replace("%clientid%", myAgentID)
+                    ' Only the ('%clientid%','UPN','Name',DaysLeft) rows are taken from the output, as values, so the agent's text never runs as SQL.
+                    Dim OutputWithClient = String.Join(",", From row As Text.RegularExpressions.Match In Text.RegularExpressions.Regex.Matches(PSOutput, "\('%clientid%','((?:[^']|'')*)','((?:[^']|'')*)',(-?\d+)\)")
+                                                            Select $"('{myAgentID}','{row.Groups(1).Value.Replace("\", "\\")}','{row.Groups(2).Value.Replace("\", "\\")}',{row.Groups(3).Value})")
+                    If OutputWithClient <> "" Then
                         Dim sSQL As String = $"Delete from plugin_lantero_habitat_expiry_email WHERE ClientID = '{myAgentID}'; INSERT INTO  plugin_lantero_habitat_expiry_email (ClientID, UPN, Name, DaysLeft) Values {OutputWithClient};"
                         myICC.SetSQL(sSQL)
                         Dim SQL2 As String = "UPDATE plugin_lantero_habitat_expiry_configure SET LastRun = NOW() Where ComputerID = " & CInt(ComputerID)

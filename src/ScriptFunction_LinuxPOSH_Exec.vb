@@ -49,6 +49,8 @@ Public Class ScriptFunction_LinuxPOSH_Exec
     Private Function runPSExec(mComputerID As String, POSHCommand As String)
 
         Try
+            ' The agent's commands get ten minutes in all; an agent that is offline or stuck ends the function with a timeout.
+            Dim deadline = DateTime.Now.AddMinutes(10)
 
             Dim PSCommand As String = Nothing
             Dim cmdID As Integer
@@ -58,11 +60,13 @@ Public Class ScriptFunction_LinuxPOSH_Exec
                 cmdID = myICC.SendCommand(CType(mComputerID, Integer), 2, "cd /tmp/ && test -f /usr/bin/pwsh && echo ""File Exists""")
                 While CInt(myICC.GetSQL($"Select Status from commands where cmdid={cmdID}")) < 3
                     Threading.Thread.Sleep(1500)
+                    If DateTime.Now > deadline Then Throw New TimeoutException()
                 End While
                 If myICC.GetCommandOutput(cmdID).Contains("File Exists") Then
-                    cmdID = myICC.SendCommand(CType(mComputerID, Integer), 2, "cd /tmp/ && /usr/bin/pwsh -NoProfile -ExecutionPolicy unrestricted -command """ & POSHCommand & """")
+                    cmdID = myICC.SendCommand(CType(mComputerID, Integer), 2, "cd /tmp/ && /usr/bin/pwsh -NoProfile -ExecutionPolicy unrestricted -EncodedCommand " & Convert.ToBase64String(Text.Encoding.Unicode.GetBytes(POSHCommand)))
                     While CInt(myICC.GetSQL($"Select Status from commands where cmdid={cmdID}")) < 3
                         Threading.Thread.Sleep(1500)
+                        If DateTime.Now > deadline Then Throw New TimeoutException()
                     End While
                     PSOutput = myICC.GetCommandOutput(cmdID)
                     Return PSOutput

@@ -49,6 +49,8 @@ Public Class ScriptFunction_POSH_command_Exec
     Private Function runPSExec(mComputerID As String, POSHCommandName As String)
 
         Try
+            ' The agent's commands get ten minutes in all; an agent that is offline or stuck ends the function with a timeout.
+            Dim deadline = DateTime.Now.AddMinutes(10)
 
             Dim PSOutput As String = ""
             Dim theCMD As String = FromBase64(myICC.GetSQL($"SELECT CMD FROM plugin_lantero_habitat_powershell_cmds WHERE Name = '{If(POSHCommandName, "").Replace("\", "\\").Replace("'", "''")}'"))
@@ -59,11 +61,13 @@ Public Class ScriptFunction_POSH_command_Exec
                     Dim cmdID = myICC.SendCommand(CType(mComputerID, Integer), 2, "cd /tmp/ && test -f /usr/bin/pwsh && echo ""File Exists""")
                     While CInt(myICC.GetSQL($"Select Status from commands where cmdid={cmdID}")) < 3
                         Threading.Thread.Sleep(1500)
+                        If DateTime.Now > deadline Then Throw New TimeoutException()
                     End While
                     If myICC.GetCommandOutput(cmdID).Contains("File Exists") Then
-                        cmdID = myICC.SendCommand(CType(mComputerID, Integer), 2, "cd /tmp/ && /usr/bin/pwsh -NoProfile -ExecutionPolicy unrestricted -command """ & theCMD & """")
+                        cmdID = myICC.SendCommand(CType(mComputerID, Integer), 2, "cd /tmp/ && /usr/bin/pwsh -NoProfile -ExecutionPolicy unrestricted -EncodedCommand " & Convert.ToBase64String(Text.Encoding.Unicode.GetBytes(theCMD)))
                         While CInt(myICC.GetSQL($"Select Status from commands where cmdid={cmdID}")) < 3
                             Threading.Thread.Sleep(1500)
+                            If DateTime.Now > deadline Then Throw New TimeoutException()
                         End While
                         PSOutput = myICC.GetCommandOutput(cmdID)
                     Else
@@ -73,11 +77,13 @@ Public Class ScriptFunction_POSH_command_Exec
                     Dim cmdID = myICC.SendCommand(CType(mComputerID, Integer), 2, "cd /tmp/ && test -f /usr/local/bin/pwsh && echo ""File Exists""")
                     While CInt(myICC.GetSQL($"Select Status from commands where cmdid={cmdID}")) < 3
                         Threading.Thread.Sleep(1500)
+                        If DateTime.Now > deadline Then Throw New TimeoutException()
                     End While
                     If myICC.GetCommandOutput(cmdID).Contains("File Exists") Then
-                        cmdID = myICC.SendCommand(CType(mComputerID, Integer), 2, "cd /tmp/ && /usr/local/bin/pwsh -NoProfile -ExecutionPolicy unrestricted -command """ & theCMD & """")
+                        cmdID = myICC.SendCommand(CType(mComputerID, Integer), 2, "cd /tmp/ && /usr/local/bin/pwsh -NoProfile -ExecutionPolicy unrestricted -EncodedCommand " & Convert.ToBase64String(Text.Encoding.Unicode.GetBytes(theCMD)))
                         While CInt(myICC.GetSQL($"Select Status from commands where cmdid={cmdID}")) < 3
                             Threading.Thread.Sleep(1500)
+                            If DateTime.Now > deadline Then Throw New TimeoutException()
                         End While
                         PSOutput = myICC.GetCommandOutput(cmdID)
                     Else
@@ -85,11 +91,12 @@ Public Class ScriptFunction_POSH_command_Exec
                     End If
                 Else
                     'Lets create OneLine Script as string for now.
-                    Dim OneLineScriptString As String = $"@powershell -NoProfile -ExecutionPolicy unrestricted -Command ""{theCMD}"""
+                    Dim OneLineScriptString As String = $"@powershell -NoProfile -ExecutionPolicy unrestricted -EncodedCommand {Convert.ToBase64String(Text.Encoding.Unicode.GetBytes(theCMD))}"
                     'Now lets execute our file.
                     Dim cmdID = myICC.SendCommand(CType(mComputerID, Integer), 2, "cmd.exe!!! /c " & OneLineScriptString)
                     While CInt(myICC.GetSQL($"Select Status from commands where cmdid={cmdID}")) < 3
                         Threading.Thread.Sleep(1500)
+                        If DateTime.Now > deadline Then Throw New TimeoutException()
                     End While
                     PSOutput = myICC.GetCommandOutput(cmdID)
                 End If

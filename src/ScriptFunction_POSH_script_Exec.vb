@@ -56,6 +56,8 @@ Public Class ScriptFunction_POSH_script_Exec : Implements IFunction
 
     Private Function runPSExec(mComputerID As String, POSHScriptName As String, OptPrams As String)
         Try
+            ' The agent's commands get ten minutes in all; an agent that is offline or stuck ends the function with a timeout.
+            Dim deadline = DateTime.Now.AddMinutes(10)
             Dim result As String = ""
             Dim safeScriptName As String = Replace(Replace(POSHScriptName, "\", "\\"), "'", "''")
             Dim POSHContents As String = FromBase64(myICC.GetSQL($"SELECT CMD FROM plugin_p4a_habitat_powershell_scripts WHERE Name = '{safeScriptName}'"))
@@ -70,16 +72,19 @@ Public Class ScriptFunction_POSH_script_Exec : Implements IFunction
                     Dim PSPoshCmd As Integer = myICC.SendCommand(CInt(mComputerID), SoftTypes.PatchManagerScript, Temp)
                     While CInt(myICC.GetSQL("Select Status from commands where cmdid=" & PSPoshCmd)) < CommandStatus.Executed_Failed
                         Threading.Thread.Sleep(1500)
+                        If DateTime.Now > deadline Then Throw New TimeoutException()
                     End While
                     PSCmd = $"cd /tmp/ && /usr/bin/pwsh -NoProfile -ExecutionPolicy unrestricted -command ""Out-File -FilePath '{userFilePath}' -InputObject ([System.Text.Encoding]::UTF8.GetString([System.Convert]::FromBase64String([IO.File]::ReadAllText('{TempFilePath}'))) ) """
                     PSPoshCmd = myICC.SendCommand(CInt(mComputerID), SoftTypes.Powershel, PSCmd)
                     While CInt(myICC.GetSQL("Select Status from commands where cmdid=" & PSPoshCmd)) < CommandStatus.Executed_Failed
                         Threading.Thread.Sleep(1500)
+                        If DateTime.Now > deadline Then Throw New TimeoutException()
                     End While
                     PSCmd = $"cd /tmp/ && /usr/bin/pwsh -NoProfile -ExecutionPolicy unrestricted -file ""{userFilePath}"" {OptPrams}"
                     PSPoshCmd = myICC.SendCommand(CInt(mComputerID), SoftTypes.Powershel, PSCmd)
                     While CInt(myICC.GetSQL("Select Status from commands where cmdid=" & PSPoshCmd)) < CommandStatus.Executed_Failed
                         Threading.Thread.Sleep(1500)
+                        If DateTime.Now > deadline Then Throw New TimeoutException()
                     End While
                     result = myICC.GetCommandOutput(PSPoshCmd)
                 ElseIf myICC.GetComputer(CInt(mComputerID)).OS.Contains("Mac") Then
@@ -91,16 +96,19 @@ Public Class ScriptFunction_POSH_script_Exec : Implements IFunction
                     Dim PSPoshCmd As Integer = myICC.SendCommand(CInt(mComputerID), SoftTypes.PatchManagerScript, Temp)
                     While CInt(myICC.GetSQL("Select Status from commands where cmdid=" & PSPoshCmd)) < CommandStatus.Executed_Failed
                         Threading.Thread.Sleep(1500)
+                        If DateTime.Now > deadline Then Throw New TimeoutException()
                     End While
                     PSCmd = $"cd /tmp/ && /usr/local/bin/pwsh -NoProfile -ExecutionPolicy unrestricted -command ""Out-File -FilePath '{userFilePath}' -InputObject ([System.Text.Encoding]::UTF8.GetString([System.Convert]::FromBase64String([IO.File]::ReadAllText('{TempFilePath}'))) ) """
                     PSPoshCmd = myICC.SendCommand(CInt(mComputerID), SoftTypes.Powershel, PSCmd)
                     While CInt(myICC.GetSQL("Select Status from commands where cmdid=" & PSPoshCmd)) < CommandStatus.Executed_Failed
                         Threading.Thread.Sleep(1500)
+                        If DateTime.Now > deadline Then Throw New TimeoutException()
                     End While
                     PSCmd = $"cd /tmp/ && /usr/local/bin/pwsh -NoProfile -ExecutionPolicy unrestricted -file ""{userFilePath}"" {OptPrams}"
                     PSPoshCmd = myICC.SendCommand(CInt(mComputerID), SoftTypes.Powershel, PSCmd)
                     While CInt(myICC.GetSQL("Select Status from commands where cmdid=" & PSPoshCmd)) < CommandStatus.Executed_Failed
                         Threading.Thread.Sleep(1500)
+                        If DateTime.Now > deadline Then Throw New TimeoutException()
                     End While
                     result = myICC.GetCommandOutput(PSPoshCmd)
                 Else
@@ -112,16 +120,19 @@ Public Class ScriptFunction_POSH_script_Exec : Implements IFunction
                     Dim PSPoshCmd As Integer = myICC.SendCommand(CInt(mComputerID), SoftTypes.PatchManagerScript, Temp)
                     While CInt(myICC.GetSQL("Select Status from commands where cmdid=" & PSPoshCmd)) < CommandStatus.Executed_Failed
                         Threading.Thread.Sleep(1500)
+                        If DateTime.Now > deadline Then Throw New TimeoutException()
                     End While
                     PSCmd = $"@powershell -NoProfile -ExecutionPolicy unrestricted -command ""Out-File -FilePath '{userFilePath}' -InputObject ([System.Text.Encoding]::UTF8.GetString([System.Convert]::FromBase64String([IO.File]::ReadAllText('{TempFilePath}'))) ) """
                     PSPoshCmd = myICC.SendCommand(CInt(mComputerID), SoftTypes.Powershel, $"cmd!!! /C {PSCmd}")
                     While CInt(myICC.GetSQL("Select Status from commands where cmdid=" & PSPoshCmd)) < CommandStatus.Executed_Failed
                         Threading.Thread.Sleep(1500)
+                        If DateTime.Now > deadline Then Throw New TimeoutException()
                     End While
                     PSCmd = $"@powershell -NoProfile -ExecutionPolicy unrestricted -file ""{userFilePath}"" {OptPrams}"
                     PSPoshCmd = myICC.SendCommand(CInt(mComputerID), SoftTypes.Powershel, $"cmd!!! /C {PSCmd}")
                     While CInt(myICC.GetSQL("Select Status from commands where cmdid=" & PSPoshCmd)) < CommandStatus.Executed_Failed
                         Threading.Thread.Sleep(1500)
+                        If DateTime.Now > deadline Then Throw New TimeoutException()
                     End While
                     result = myICC.GetCommandOutput(PSPoshCmd)
                 End If

@@ -20,6 +20,7 @@ Public Class FunctionTests
     <Fact>
     Public Sub LinuxPoshReturnsTheCommandsOutput()
         Assert.Equal("42", Execute(New ScriptFunction_LinuxPOSH_Exec(), "7850", "Write-Output 42"))
+        Assert.Equal("n=42", Execute(New ScriptFunction_LinuxPOSH_Exec(), "7850", "$n = 42; Write-Output ""n=$n"""))
     End Sub
 
     <Fact>
@@ -29,8 +30,9 @@ Public Class FunctionTests
 
     <Fact>
     Public Sub PoshCommandRunsTheStoredCommandOnAWindowsAgent()
-        H.SetSQL($"REPLACE INTO plugin_lantero_habitat_powershell_cmds (`Name`, CMD) VALUES ('Echo7851', '{Base64("Write-Output 'posh-7851'")}')")
+        H.SetSQL($"REPLACE INTO plugin_lantero_habitat_powershell_cmds (`Name`, CMD) VALUES ('Echo7851', '{Base64("Write-Output 'posh-7851'")}'), ('Quoted7851', '{Base64("Write-Output ""posh 7851""")}')")
         Assert.Equal("posh-7851", Execute(New ScriptFunction_POSH_command_Exec(), "7851", "Echo7851"))
+        Assert.Equal("posh 7851", Execute(New ScriptFunction_POSH_command_Exec(), "7851", "Quoted7851"))
     End Sub
 
     <Fact>
@@ -51,9 +53,9 @@ Public Class FunctionTests
                  "DELETE FROM plugin_lantero_habitat_expiry_email WHERE ClientID = 7852; INSERT INTO plugin_lantero_habitat_expiry_email (ClientID, UPN, `Name`, DaysLeft) VALUES (7852, 'old@harbor.local', 'Old', 1); " &
                  "DROP TRIGGER IF EXISTS answer7852; " &
                  "CREATE TRIGGER answer7852 BEFORE INSERT ON commands FOR EACH ROW SET NEW.Status = IF(NEW.ComputerID = 7852, 3, NEW.Status), " &
-                 "NEW.Output = IF(NEW.ComputerID = 7852, IF(NEW.Command = 49, 'OK', '(''%clientid%'',''ann@harbor.local'',''Ann'',5),(''%clientid%'',''bob@harbor.local'',''Bob'',12)'), NEW.Output)")
+                 "NEW.Output = IF(NEW.ComputerID = 7852, IF(NEW.Command = 49, 'OK', 'WARNING: 1 account skipped\n(''%clientid%'',''ann@harbor.local'',''Ann'',5),(''%clientid%'',''bob@harbor.local'',''Bob'',12)'), NEW.Output)")
         ' In the agent's place, the trigger answers this computer's commands as they are queued: the file write
-        ' with OK, the run with two rows; no agent can answer them first.
+        ' with OK, the run with a warning and two rows; no agent can answer them first.
         Dim result As String
         Try
             result = Execute(New ScriptFunction_ADPasswordExpiredScan(), "7852", "DC=harbor,DC=local")

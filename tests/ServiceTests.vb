@@ -54,9 +54,9 @@ Public Class ServiceTests
         Computers("(7860, 7860, 7860, 'ws-7860', 'Microsoft Windows 10 Pro x64', NOW()), (7861, 7860, 7860, 'ws-7861', 'Microsoft Windows 10 Pro x64', NOW() - INTERVAL 1 HOUR), (7862, 7861, 7861, 'lnx-7862', 'Ubuntu Linux', NOW())")
         If H.GetSQL("SELECT ID FROM extrafield WHERE `Name` = 'Enable Habitat Announce Maintenance'") = "-9999" Then H.SetSQL("INSERT INTO extrafield (ID, `Name`) VALUES (7860, 'Enable Habitat Announce Maintenance')")
         Dim field = H.GetSQL("SELECT ID FROM extrafield WHERE `Name` = 'Enable Habitat Announce Maintenance'")
-        ' Unless Announce_Same_Day is 'True', the policy day is today's DayOfWeek + 1.
+        ' Unless Announce_Same_Day is 'True', the policy day is today's DayOfWeek + 1, Saturday's is Sunday (0).
         H.SetSQL($"REPLACE INTO extrafielddata (ID, ExtraFieldID, `Value`) VALUES (7860, {field}, '1'); " &
-                 $"REPLACE INTO installsoftwarepolicies (ID, `Name`, `Day`) VALUES (7860, 'Announce 7860', {CInt(Now.DayOfWeek) + 1}); " &
+                 $"REPLACE INTO installsoftwarepolicies (ID, `Name`, `Day`) VALUES (7860, 'Announce 7860', {(CInt(Now.DayOfWeek) + 1) Mod 7}); " &
                  "REPLACE INTO v_dv_patchgroupassignment (ComputerID, PatchingGroupName, PatchingGroupInstallPolicy) VALUES (7860, 'Patch Install - Workstations', 'Announce 7860'); " &
                  "REPLACE INTO plugin_lantero_habitat_lagm_config (ClientID, MasterSwitch) VALUES (7860, 1); INSERT INTO plugin_lantero_habitat_lagm_users (ComputerID, `Name`) VALUES (7862, 'root')")
         Dim cs = Started(Of CommandService)()
@@ -135,8 +135,10 @@ Public Class ServiceTests
             ps.PoShThread() ' loads the switches, then runs the branch of the hour
             H.SetSQL($"DELETE FROM scheduledscripts WHERE ScriptID = {posh}")
             ' The branch PoShThread takes before 05:00.
-            Invoke(ps, "runUpdateDotNet")
-            Invoke(ps, "runUpdatePoSh")
+            For cycle = 1 To 2 ' the next cycle replaces the requests
+                Invoke(ps, "runUpdateDotNet")
+                Invoke(ps, "runUpdatePoSh")
+            Next
             Assert.Equal("MYCMD=UPGRADEDN462|;MYCMD=UPGRADEPOSH|", Scheduled(7830, posh))
             Assert.Equal("", Scheduled(7831, posh) & Scheduled(7832, posh) & Scheduled(7833, posh))
         Finally

@@ -3,6 +3,6 @@ $maxAge = (Get-ADDefaultDomainPasswordPolicy).MaxPasswordAge.Days
 $users = Get-ADUser -SearchBase "@LDAPRoot@" -Filter {Enabled -eq $true -and PasswordNeverExpires -eq $false} -Properties PasswordLastSet
 $rows = foreach ($u in $users) {
     $left = $maxAge - ((Get-Date) - $u.PasswordLastSet).Days
-    "('%clientid%','$($u.UserPrincipalName)','$($u.Name -replace "'", "''")',$left)"
+    "('%clientid%','$($u.UserPrincipalName -replace "'", "''")','$($u.Name -replace "'", "''")',$left)"
 }
 $rows -join ','
