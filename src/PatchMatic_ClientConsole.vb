@@ -269,6 +269,8 @@ Public Class PatchMatic_ClientConsole
             Dim hti As DataGridView.HitTestInfo
             hti = dgv_Status.HitTest(e.X, e.Y)
             If hti.Type = DataGridViewHitTestType.Cell Then
+                ' The menu's actions act on the current row, so the clicked cell becomes current.
+                dgv_Status.CurrentCell = dgv_Status(hti.ColumnIndex, hti.RowIndex)
                 dgv_Status.ContextMenuStrip = StatusMenu
             ElseIf hti.Type = DataGridViewHitTestType.RowHeader Then
                 dgv_Status.ContextMenuStrip = StatusMenu
@@ -282,6 +284,7 @@ Public Class PatchMatic_ClientConsole
             Dim hti As DataGridView.HitTestInfo
             hti = dgv_Configs.HitTest(e.X, e.Y)
             If hti.Type = DataGridViewHitTestType.Cell Then
+                dgv_Configs.CurrentCell = dgv_Configs(hti.ColumnIndex, hti.RowIndex)
                 dgv_Configs.ContextMenuStrip = ConfigMenu
             ElseIf hti.Type = DataGridViewHitTestType.RowHeader Then
                 dgv_Configs.ContextMenuStrip = ConfigMenu
@@ -292,8 +295,8 @@ Public Class PatchMatic_ClientConsole
     End Sub
 
     Private Sub menu_Status_Scan_Click(sender As Object, e As EventArgs) Handles StatusItem_Scan.Click
-        ' A right-click does not move CurrentRow in a DataGridView, so this acts on the last
-        ' selected row.
+        ' This acts on the right-clicked or selected row; an empty grid has none.
+        If dgv_Status.CurrentRow Is Nothing Then Exit Sub
         Dim CurrentRow As Integer = dgv_Status.CurrentRow.Index
         Dim ComputerID As String = dgv_Status(0, CurrentRow).Value
         Try
@@ -307,11 +310,12 @@ Public Class PatchMatic_ClientConsole
             myICC.SetSQL(UpdateSQL)
             MessageBox.Show("Scan has been scheduled. Please allow a few minutes to complete.")
         Catch ex As Exception
-
+            MessageBox.Show(String.Format("Habitat Patchmatic scan failed to schedule with -> {0}", ex.Message))
         End Try
 
     End Sub
     Private Sub menu_Status_Enable_Click(sender As Object, e As EventArgs) Handles StatusItem_Enable.Click
+        If dgv_Status.CurrentRow Is Nothing Then Exit Sub
         Dim CurrentRow As Integer = dgv_Status.CurrentRow.Index
         Dim ComputerID As String = dgv_Status(0, CurrentRow).Value
         Dim Enabled As Boolean = dgv_Status(7, CurrentRow).Value
@@ -333,13 +337,14 @@ Public Class PatchMatic_ClientConsole
             End If
             loadStatus()
         Catch ex As Exception
-
+            MessageBox.Show(String.Format("Habitat Patchmatic failed to change the computer with -> {0}", ex.Message))
         End Try
 
     End Sub
 
     Private Sub menu_Config_Enable_Click(sender As Object, e As EventArgs) Handles ConfigMenu_Enable.Click
 
+        If dgv_Configs.CurrentRow Is Nothing Then Exit Sub
         Dim CurrentRow As Integer = dgv_Configs.CurrentRow.Index
         Dim KBID As String = dgv_Configs(1, CurrentRow).Value
         Dim LocationID As String = dgv_Configs(0, CurrentRow).Value
@@ -359,25 +364,26 @@ Public Class PatchMatic_ClientConsole
             End If
             loadConfigs()
         Catch ex As Exception
-
+            MessageBox.Show(String.Format("Habitat Patchmatic failed to change the KB config with -> {0}", ex.Message))
         End Try
 
 
     End Sub
     Private Sub menu_Config_Delete_Click(sender As Object, e As EventArgs) Handles ConfigMenu_Delete.Click
+        If dgv_Configs.CurrentRow Is Nothing Then Exit Sub
         Dim CurrentRow As Integer = dgv_Configs.CurrentRow.Index
         Dim KBID As String = dgv_Configs(1, CurrentRow).Value
         Dim LocationID As String = dgv_Configs(0, CurrentRow).Value
+        Dim OSVersion As String = dgv_Configs(4, CurrentRow).Value
         Try
 
 
-            ' Only KBID and LocationID are matched, so this removes that KB's rows for every OS
-            ' version at the location. The toggle above matches on all three.
-            Dim UpdateSQL As String = String.Format("DELETE FROM plugin_p4a_habitat_patchmatic_client_config  Where `KBID` = '{0}' and `LocationID` = '{1}'", SqlEscape(Trim(KBID)), SqlEscape(Trim(LocationID)))
+            ' KBID, LocationID and OSVersion are matched, as in the toggle above, so only this row goes.
+            Dim UpdateSQL As String = String.Format("DELETE FROM plugin_p4a_habitat_patchmatic_client_config  Where `KBID` = '{0}' and `LocationID` = '{1}' and OSVersion = '{2}'", SqlEscape(Trim(KBID)), SqlEscape(Trim(LocationID)), SqlEscape(Trim(OSVersion)))
             myICC.SetSQL(UpdateSQL)
             loadConfigs()
         Catch ex As Exception
-
+            MessageBox.Show(String.Format("Habitat Patchmatic failed to delete the KB config with -> {0}", ex.Message))
         End Try
 
 

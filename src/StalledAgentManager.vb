@@ -45,7 +45,8 @@ Public Class StalledAgentManager
         Try
             Dim paramAutomationID As String = myICC.GetSQL(String.Format("SELECT `Value` from plugin_lantero_habitat_properties where `Name` = 'ScreenConnectAutomateRestarts'")) & ""
             ' Both an empty value and "-9999" leave the text box untouched.
-            If paramAutomationID <> "" AndAlso paramAutomationID <> "-9999" Then tbox_AutomationID.Text = paramAutomationID
+            ' This runs on its own thread: the controls are changed through Invoke, on the form's thread.
+            If paramAutomationID <> "" AndAlso paramAutomationID <> "-9999" Then Invoke(New MethodInvoker(Sub() tbox_AutomationID.Text = paramAutomationID))
 
             'Does the SC RMM+ Plugin Access Code Property Exist
             Dim paramSCRMM As String = myICC.GetSQL(String.Format("SELECT `Value` from plugin_lantero_habitat_properties where `Name` = 'ScreenConnectRMM+AccessCode'")) & ""
@@ -115,8 +116,8 @@ Public Class StalledAgentManager
                 SCOFFLINESQL = offlineAgents
 
                 Dim offlineDS As DataSet = myICC.GetDataSet(offlineAgents)
-                ' The grid and count are replaced only when rows come back. With no rows, only the
-                ' label is shown.
+                ' With no rows, the grid is emptied, the count set to 0 and the label shown.
+                Invoke(New MethodInvoker(Sub()
                 If offlineDS.Tables(0).Rows.Count > 0 Then
                     lbl_OfflineSCAgentCount.Text = offlineDS.Tables(0).Rows.Count
                     dgv_OfflineSCAgents.Rows.Clear()
@@ -129,20 +130,28 @@ Public Class StalledAgentManager
                         dgv_OfflineSCAgents.Rows.Add(cmpid, cmp, lcl, lst)
                     Next
                 Else
+                    lbl_OfflineSCAgentCount.Text = 0
+                    dgv_OfflineSCAgents.Rows.Clear()
                     lbl_RMMPlusNeeded.Visible = True
                     lbl_RMMPlusNeeded.Text = "ScreenConnect reports no offline agents"
                     lbl_RMMPlusNeeded.Refresh()
                 End If
+                End Sub))
             Else
                 ' With no access code property, the label keeps its designer text about the plugin
                 ' version.
+                Invoke(New MethodInvoker(Sub()
                 lbl_RMMPlusNeeded.Visible = True
                 lbl_RMMPlusNeeded.Refresh()
+                End Sub))
             End If
         Catch ex As Exception
+            ' A window closed while the query ran has nothing left to show it on.
+            If Not IsDisposed Then Invoke(New MethodInvoker(Sub()
             lbl_RMMPlusNeeded.Visible = True
             lbl_RMMPlusNeeded.Text = "Error during plugin offline query."
             lbl_RMMPlusNeeded.Refresh()
+            End Sub))
             myICC.LogMessage("RMM+ Plugin Offline Agents Error:" & ex.Message)
         End Try
     End Sub
@@ -189,7 +198,7 @@ Public Class StalledAgentManager
                 End Try
             Next
         Catch ex As Exception
-
+            myICC.LogMessage("Stalled Agents loading failed: " & ex.Message)
         End Try
     End Sub
 
@@ -222,7 +231,7 @@ Public Class StalledAgentManager
                 End Try
             Next
         Catch ex As Exception
-
+            myICC.LogMessage("Offline Agents loading failed: " & ex.Message)
         End Try
     End Sub
 
@@ -278,6 +287,8 @@ Public Class StalledAgentManager
             ' If clicked on controls, then show context menu
             Dim info As System.Windows.Forms.DataGridView.HitTestInfo = dgv_StalledAgents.HitTest(e.X, e.Y)
             If (info.Type = System.Windows.Forms.DataGridViewHitTestType.Cell) Then
+                ' The menu's actions act on the current row, so the clicked cell becomes current.
+                dgv_StalledAgents.CurrentCell = dgv_StalledAgents(info.ColumnIndex, info.RowIndex)
                 ' The menu stays assigned after this, so later right-clicks anywhere on the grid
                 ' also show it.
                 dgv_StalledAgents.ContextMenuStrip = MenuStrip
@@ -295,6 +306,8 @@ Public Class StalledAgentManager
             ' If clicked on controls, then show context menu
             Dim info As System.Windows.Forms.DataGridView.HitTestInfo = dgv_OfflineAgents.HitTest(e.X, e.Y)
             If (info.Type = System.Windows.Forms.DataGridViewHitTestType.Cell) Then
+                ' The menu's actions act on the current row, so the clicked cell becomes current.
+                dgv_OfflineAgents.CurrentCell = dgv_OfflineAgents(info.ColumnIndex, info.RowIndex)
                 dgv_OfflineAgents.ContextMenuStrip = MenuStrip1
             ElseIf (info.Type = System.Windows.Forms.DataGridViewHitTestType.RowHeader) Then
                 dgv_OfflineAgents.ContextMenuStrip = MenuStrip1
@@ -310,6 +323,8 @@ Public Class StalledAgentManager
             ' If clicked on controls, then show context menu
             Dim info As System.Windows.Forms.DataGridView.HitTestInfo = dgv_OfflineSCAgents.HitTest(e.X, e.Y)
             If (info.Type = System.Windows.Forms.DataGridViewHitTestType.Cell) Then
+                ' The menu's actions act on the current row, so the clicked cell becomes current.
+                dgv_OfflineSCAgents.CurrentCell = dgv_OfflineSCAgents(info.ColumnIndex, info.RowIndex)
                 dgv_OfflineSCAgents.ContextMenuStrip = MenuStrip2
             ElseIf (info.Type = System.Windows.Forms.DataGridViewHitTestType.RowHeader) Then
                 dgv_OfflineSCAgents.ContextMenuStrip = MenuStrip2
@@ -322,8 +337,8 @@ Public Class StalledAgentManager
     Private Sub RestartSC_Click(sender As Object, e As EventArgs) Handles MenuItem2_RestartSC.Click
         Try
 
-            ' CurrentRow is the selected row, and a right-click does not move it. With an empty
-            ' grid, CurrentRow is Nothing and the catch swallows the error.
+            ' CurrentRow is the right-clicked or selected row. With an empty grid, CurrentRow is
+            ' Nothing and the catch swallows the error.
             Dim row As Integer = CInt(dgv_OfflineSCAgents.CurrentRow.Index)
             Dim SelID As String = dgv_OfflineSCAgents.Item(0, row).Value
             ' This grid has no image column, so Computer is at index 1 here but at index 2 in the
@@ -467,23 +482,24 @@ Public Class StalledAgentManager
                 pbox_DLLExists.Image = My.Resources.bullet_red
                 pbox_DLLExists.Refresh()
 
-                Dim strTemp As String = WindowsDrive & "\temp\"
+                ' The user's own temp folder: other users cannot change the batch before it runs elevated.
+                Dim strTemp As String = Path.GetTempPath()
                 If (Not System.IO.Directory.Exists(strTemp)) Then
                     System.IO.Directory.CreateDirectory(strTemp)
                 End If
 
-                strAuto = WindowsDrive & "\temp\System.Management.Automation.dll"
-                ' The DLL and the batch file are written from embedded resources into \temp before
-                ' the batch runs there.
+                strAuto = strTemp & "System.Management.Automation.dll"
+                ' The DLL and the batch file are written from embedded resources into that folder
+                ' before the batch runs there.
                 File.WriteAllBytes(strAuto, My.Resources.System_Management_Automation)
-                Dim strBat As String = WindowsDrive & "\temp\LTClientPrep.bat"
+                Dim strBat As String = strTemp & "LTClientPrep.bat"
                 File.WriteAllText(strBat, My.Resources.LTClientPrep)
 
                 Dim shpStart As New ProcessStartInfo
                 ' The "runas" verb needs shell execute. Process.Start does not wait, so the bullet
                 ' stays red until a later load finds the file.
                 shpStart.UseShellExecute = True
-                shpStart.WorkingDirectory = WindowsDrive & "\temp\"
+                shpStart.WorkingDirectory = strTemp
                 shpStart.FileName = "LTClientPrep.bat"
                 shpStart.Verb = "runas"
                 Process.Start(shpStart)

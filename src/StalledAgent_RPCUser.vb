@@ -32,7 +32,7 @@ Public Class StalledAgent_RPCUser
             ' Skipped if SetSQL throws, so the form then stays open.
             Me.Close()
         Catch ex As Exception
-
+            MessageBox.Show("Stalled Agents RPC user account was not saved: " & ex.Message)
         End Try
     End Sub
 

@@ -32,7 +32,7 @@ Public Class StalledAgent_SetForm
             ' Reached only if SetSQL did not throw; otherwise the form stays open.
             Me.Close()
         Catch ex As Exception
-
+            MessageBox.Show("Stalled Agents access code and origin were not saved: " & ex.Message)
         End Try
     End Sub
 

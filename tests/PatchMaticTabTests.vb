@@ -54,4 +54,37 @@ Public Class PatchMaticTabTests
         Assert.Equal("9:00 on Tuesday", CType(view.Controls.Find("dgv_Configs", True)(0), DataGridView)(5, 0).Value)
         f.Close()
     End Sub
+
+    Private Shared Function MenuItem(view As Control, name As String) As ToolStripMenuItem
+        Return GetType(PatchMatic_ClientConsole).GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(view)
+    End Function
+
+    <Fact>
+    Public Sub MenusActOnTheRightClickedRow()
+        Dim h = Host()
+        h.SetSQL("REPLACE INTO clients (ClientID, Name) VALUES (1446, 'Patch Client 3'), (1447, 'Patch Client Empty'); REPLACE INTO locations (LocationID, ClientID, Name) VALUES (1446, 1446, 'Patch Lab'), (1447, 1447, 'Empty Office');
+            REPLACE INTO computers (ComputerID, ClientID, LocationID, Name, OS) VALUES (1446, 1446, 1446, 'PM-A', 'Microsoft Windows 10 Pro'), (1448, 1446, 1446, 'PM-B', 'Microsoft Windows 10 Pro');
+            REPLACE INTO plugin_p4a_habitat_patchmatic_status (ComputerID, Status, Enabled) VALUES (1446, 'Success', 1), (1448, 'Success', 1);
+            REPLACE INTO plugin_p4a_habitat_patchmatic_kb (KBID, `DESC`, OSVERSION) VALUES ('KB1446', 'Stack fix', 'Windows 10'), ('KB1446', 'Stack fix', 'Windows 11');
+            REPLACE INTO plugin_p4a_habitat_patchmatic_client_config (ClientID, LocationID, KBID, OSVersion, ScheduleDay, ScheduleHour, Enabled) VALUES (1446, 1446, 'KB1446', 'Windows 10', 3, 14, 1), (1446, 1446, 'KB1446', 'Windows 11', 3, 14, 1);")
+        Dim f As Form = Nothing
+        Dim view = OpenTab(1446, f)
+        ' Row 0 is selected; the user right-clicks row 1 and picks the action.
+        Dim status = CType(view.Controls.Find("dgv_Status", True)(0), DataGridView)
+        RightClick(status, 1, 2)
+        Dim other = status(0, 0).Value
+        MenuItem(view, "StatusItem_Enable").PerformClick()
+        Assert.Equal("1", h.GetSQL($"SELECT Enabled FROM plugin_p4a_habitat_patchmatic_status WHERE ComputerID = {other}"))
+        Assert.Equal("0", h.GetSQL("SELECT Enabled FROM plugin_p4a_habitat_patchmatic_status WHERE ComputerID IN (1446, 1448) AND ComputerID <> " & other))
+        Dim configs = CType(view.Controls.Find("dgv_Configs", True)(0), DataGridView)
+        Dim kept = configs(4, 0).Value
+        RightClick(configs, 1, 2)
+        MenuItem(view, "ConfigMenu_Delete").PerformClick()
+        Assert.Equal(kept, h.GetSQL("SELECT GROUP_CONCAT(OSVersion) FROM plugin_p4a_habitat_patchmatic_client_config WHERE ClientID = 1446"))
+        f.Close()
+        ' A client with no computers: Scan has no row to act on.
+        view = OpenTab(1447, f)
+        MenuItem(view, "StatusItem_Scan").PerformClick()
+        f.Close()
+    End Sub
 End Class

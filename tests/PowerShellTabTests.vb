@@ -17,7 +17,9 @@ Public Module Issue10Helpers
     ' Right-clicks the grid's row as a user does and returns the menu that the grid then opens.
     Public Function RightClick(grid As DataGridView, row As Integer, column As Integer) As ContextMenuStrip
         Dim cell = grid.GetCellDisplayRectangle(column, row, False)
-        GetType(DataGridView).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New MouseEventArgs(MouseButtons.Right, 1, cell.X + 2, cell.Y + 2, 0)})
+        For Each raise In {"OnMouseDown", "OnMouseClick"}
+            GetType(DataGridView).GetMethod(raise, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New MouseEventArgs(MouseButtons.Right, 1, cell.X + 2, cell.Y + 2, 0)})
+        Next
         Return grid.ContextMenuStrip
     End Function
 
