@@ -194,20 +194,20 @@ Public Class AgentStatus
                 ' loop through the results
                 For i = 0 To myData.Tables(0).Rows.Count - 1
                     ' This converts a 24-hour value to a label. For example, 9 gives "9AM", 13
-                    ' gives "1PM", and 12 gives "0PM".
+                    ' gives "1PM", 12 gives "12PM" and 0 gives "12AM".
                     If myData.Tables(0).Rows(i)("HourOfDay") < 12 Then
-                        Me.Chart_HourOfDay.Series("Online").Points.AddXY(String.Format("{0}AM", myData.Tables(0).Rows(i)("HourOfDay")), {Integer.Parse(CStr(myData.Tables(0).Rows(i)("OnlineAgents")))})
+                        Me.Chart_HourOfDay.Series("Online").Points.AddXY(String.Format("{0}AM", If(myData.Tables(0).Rows(i)("HourOfDay") = 0, 12, myData.Tables(0).Rows(i)("HourOfDay"))), {Integer.Parse(CStr(myData.Tables(0).Rows(i)("OnlineAgents")))})
                     Else
-                        Me.Chart_HourOfDay.Series("Online").Points.AddXY(String.Format("{0}PM", myData.Tables(0).Rows(i)("HourOfDay") - 12), {Integer.Parse(CStr(myData.Tables(0).Rows(i)("OnlineAgents")))})
+                        Me.Chart_HourOfDay.Series("Online").Points.AddXY(String.Format("{0}PM", If(myData.Tables(0).Rows(i)("HourOfDay") = 12, 12, myData.Tables(0).Rows(i)("HourOfDay") - 12)), {Integer.Parse(CStr(myData.Tables(0).Rows(i)("OnlineAgents")))})
                     End If
                 Next
                 ' The same labels in the same row order as the Online loop keep both segments of
                 ' each bar on one category.
                 For i = 0 To myData.Tables(0).Rows.Count - 1
                     If myData.Tables(0).Rows(i)("HourOfDay") < 12 Then
-                        Me.Chart_HourOfDay.Series("Offline").Points.AddXY(String.Format("{0}AM", myData.Tables(0).Rows(i)("HourOfDay")), {Integer.Parse(CStr(myData.Tables(0).Rows(i)("OfflineAgents")))})
+                        Me.Chart_HourOfDay.Series("Offline").Points.AddXY(String.Format("{0}AM", If(myData.Tables(0).Rows(i)("HourOfDay") = 0, 12, myData.Tables(0).Rows(i)("HourOfDay"))), {Integer.Parse(CStr(myData.Tables(0).Rows(i)("OfflineAgents")))})
                     Else
-                        Me.Chart_HourOfDay.Series("Offline").Points.AddXY(String.Format("{0}PM", myData.Tables(0).Rows(i)("HourOfDay") - 12), {Integer.Parse(CStr(myData.Tables(0).Rows(i)("OfflineAgents")))})
+                        Me.Chart_HourOfDay.Series("Offline").Points.AddXY(String.Format("{0}PM", If(myData.Tables(0).Rows(i)("HourOfDay") = 12, 12, myData.Tables(0).Rows(i)("HourOfDay") - 12)), {Integer.Parse(CStr(myData.Tables(0).Rows(i)("OfflineAgents")))})
                     End If
                 Next
             End If

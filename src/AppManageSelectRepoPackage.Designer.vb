@@ -161,6 +161,7 @@ Partial Class AppManageSelectRepoPackage
         Me.lbl_Message.Size = New System.Drawing.Size(202, 16)
         Me.lbl_Message.TabIndex = 87
         Me.lbl_Message.Text = "Install From Local Cache Scheduled."
+        Me.lbl_Message.Visible = False
         '
         'AppManageSelectRepoPackage
         '

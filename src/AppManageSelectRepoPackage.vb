@@ -35,7 +35,7 @@ Public Class AppManageSelectRepoPackage
             lbox_Applications.DataSource = qsFiltered.Tables(0)
 
         Catch ex As Exception
-
+            MessageBox.Show("Habitat Applications Manager failed to load the packages with -> " & ex.Message)
         End Try
     End Sub
 
@@ -52,7 +52,7 @@ Public Class AppManageSelectRepoPackage
             Dim ASQL As String
 
             Dim ServiceID As Integer
-            ' If the script name is not found, Parse throws, the catch swallows it, and nothing is
+            ' If the script name is not found, Parse throws, the catch says so, and nothing is
             ' scheduled.
             ServiceID = Integer.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = '" & QS_ScriptName & "'"))
 
@@ -67,7 +67,8 @@ Public Class AppManageSelectRepoPackage
             lbl_Message.Visible = False
             lbl_Message.Refresh()
         Catch ex As Exception
-
+            lbl_Message.Visible = False
+            MessageBox.Show("Habitat Applications Manager did not schedule the install -> " & ex.Message)
         End Try
 
     End Sub

@@ -78,6 +78,7 @@ Partial Public Class BackupWindowsClientConsole
             End If
 
         Catch ex As Exception
+            myICC.LogMessage("Habitat Windows Backup failed to refresh the status with -> " & ex.Message)
         End Try
     End Sub
 

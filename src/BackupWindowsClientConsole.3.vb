@@ -12,7 +12,7 @@ Partial Public Class BackupWindowsClientConsole
                     ScannerOverride = 0
                 End If
                 ' An empty selection falls back to the default interval "8:00".
-                If Not sbox_OverrideScanInterval.SelectedItem.ToString = "" Then
+                If Not Convert.ToString(sbox_OverrideScanInterval.SelectedItem) = "" Then
                     ScannerOverrideInterval = sbox_OverrideScanInterval.SelectedItem.ToString
                 Else
                     ScannerOverrideInterval = "8:00"
@@ -24,7 +24,7 @@ Partial Public Class BackupWindowsClientConsole
                 ' quoted SQL literal; "8:00" passes through unchanged.
                 myICC.SetSQL(String.Format("INSERT INTO `plugin_lantero_habitat_backup_windows_clients` (`ClientID`,`Name`,`Value`) Values('{1}','BackupWindowsScannerOverrideInterval','{0}') ON DUPLICATE KEY UPDATE `Value`=Values(`Value`)", ScannerOverrideInterval.Replace("\", "\\").Replace("'", "''"), ClientID))
             Catch ex As Exception
-
+                myICC.LogMessage("Habitat Windows Backup failed to save the scan override with -> " & ex.Message)
             End Try
         Catch ex As Exception
 
@@ -37,14 +37,14 @@ Partial Public Class BackupWindowsClientConsole
     ''' </summary>
     Private Sub sbox_OverrideScanInterval_SelectedIndexChanged(sender As Object, e As EventArgs) Handles sbox_OverrideScanInterval.DropDownClosed
         Try
-            If Not sbox_OverrideScanInterval.SelectedItem.ToString = "" Then
+            If Not Convert.ToString(sbox_OverrideScanInterval.SelectedItem) = "" Then
                 ScannerOverrideInterval = sbox_OverrideScanInterval.SelectedItem.ToString
             Else
                 ScannerOverrideInterval = "8:00"
             End If
             myICC.SetSQL(String.Format("INSERT INTO `plugin_lantero_habitat_backup_windows_clients` (`ClientID`,`Name`,`Value`) Values('{1}','BackupWindowsScannerOverrideInterval','{0}') ON DUPLICATE KEY UPDATE `Value`=Values(`Value`)", ScannerOverrideInterval.Replace("\", "\\").Replace("'", "''"), ClientID))
         Catch ex As Exception
-
+            myICC.LogMessage("Habitat Windows Backup failed to save the scan override with -> " & ex.Message)
         End Try
     End Sub
 
@@ -58,7 +58,7 @@ Partial Public Class BackupWindowsClientConsole
                 myICC.SetSQL(String.Format("INSERT IGNORE INTO `plugin_lantero_habitat_backup_windows_clients` (`ClientID`,`Name`,`Value`) Values('{0}','PushLateBackups','0') ON DUPLICATE KEY UPDATE `Value`=Values(`Value`)", ClientID))
             End If
         Catch ex As Exception
-
+            myICC.LogMessage("Habitat Windows Backup failed to save PushLateBackups with -> " & ex.Message)
         End Try
     End Sub
     Private Sub cbox_BackupMonitor_CheckedChanged(sender As Object, e As EventArgs) Handles cbox_BackupMonitor.CheckedChanged
@@ -98,6 +98,8 @@ Partial Public Class BackupWindowsClientConsole
         If e.Button = Windows.Forms.MouseButtons.Right Then
             Dim hti As DataGridView.HitTestInfo = Grid.HitTest(e.X, e.Y)
             If hti.Type = DataGridViewHitTestType.Cell OrElse hti.Type = DataGridViewHitTestType.RowHeader OrElse hti.Type = DataGridViewHitTestType.ColumnHeader Then
+                ' The menu acts on the current row, so a clicked cell becomes current.
+                If hti.Type = DataGridViewHitTestType.Cell Then Grid.CurrentCell = Grid(hti.ColumnIndex, hti.RowIndex)
                 Grid.ContextMenuStrip = Menu
             End If
         End If

@@ -40,7 +40,7 @@ Public Class BackupWindowsLastLog
                 lbl_LogFile.Text = "None"
             End If
         Catch ex As Exception
-
+            tbox_Log.Text = "The log could not be loaded: " & ex.Message
         End Try
     End Sub
 End Class

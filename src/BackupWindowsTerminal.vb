@@ -30,26 +30,30 @@ Public Class BackupWindowsTerminal
         End If
     End Sub
 
+    ' This runs on its own thread: the terminal is written through Invoke, on the window's thread.
     Private Sub getBackupStatus()
 
-        tbox_Terminal.Text = String.Format("Checking to see if the backup is currently running {0}", vbNewLine)
-        tbox_Terminal.Refresh()
+        Invoke(Sub() tbox_Terminal.Text = String.Format("Checking to see if the backup is currently running {0}", vbNewLine))
+        Invoke(Sub() tbox_Terminal.Refresh())
 
         Dim otaskID As Integer
 
         Try
+            ' The agent's commands get ten minutes in all; an agent that is offline or stuck ends the run with a timeout.
+            Dim deadline = DateTime.Now.AddMinutes(10)
             Dim Ocommand As String
             Dim result As String = ""
 
             Ocommand = String.Format("wbadmin get status")
             otaskID = myICC.SendCommand(mComputerID, 2, "cmd!!! /C " & Ocommand)
 
-            tbox_Terminal.Text &= String.Format("Waiting for system to respond {0} ", vbNewLine)
+            Invoke(Sub() tbox_Terminal.Text &= String.Format("Waiting for system to respond {0} ", vbNewLine))
             ' Polls until the command status reaches 3 or higher; a status that is not numeric
             ' makes CInt throw and ends the whole run in the Catch.
             While CInt(myICC.GetSQL("Select Status from commands where cmdid=" & otaskID)) < 3
                 Thread.Sleep(2000)
-                tbox_Terminal.Text &= "."
+                If DateTime.Now > deadline Then Throw New TimeoutException()
+                Invoke(Sub() tbox_Terminal.Text &= ".")
             End While
 
             result = myICC.GetCommandOutput(otaskID)
@@ -57,11 +61,11 @@ Public Class BackupWindowsTerminal
                 ' Replace removes every "ERROR - ", not just a leading one.
                 result = result.Replace("ERROR - ", "")
             End If
-            tbox_Terminal.Text &= String.Format("{1}{0}{1} ", result, vbNewLine)
+            Invoke(Sub() tbox_Terminal.Text &= String.Format("{1}{0}{1} ", result, vbNewLine))
             ' Moving the caret to the end before ScrollToCaret keeps the newest output in view.
-            tbox_Terminal.SelectionStart = tbox_Terminal.Text.Length
-            tbox_Terminal.Refresh()
-            tbox_Terminal.ScrollToCaret()
+            Invoke(Sub() tbox_Terminal.SelectionStart = tbox_Terminal.Text.Length)
+            Invoke(Sub() tbox_Terminal.Refresh())
+            Invoke(Sub() tbox_Terminal.ScrollToCaret())
 
 
             Dim PSscriptPath As String = String.Format("%windir%\temp\DisplaySVersions.ps1")
@@ -74,28 +78,30 @@ Public Class BackupWindowsTerminal
             'make sure the script runs
             While CInt(myICC.GetSQL("Select Status from commands where cmdid=" & otaskID)) < 3
                 Thread.Sleep(1000)
+                If DateTime.Now > deadline Then Throw New TimeoutException()
             End While
 
-            tbox_Terminal.Text &= String.Format("Grabbing all available volume information {0}", vbNewLine)
-            tbox_Terminal.Refresh()
+            Invoke(Sub() tbox_Terminal.Text &= String.Format("Grabbing all available volume information {0}", vbNewLine))
+            Invoke(Sub() tbox_Terminal.Refresh())
 
             'send the command to the server
             otaskID = myICC.SendCommand(mComputerID, 2, "cmd!!! /C " & PSCommand)
             'wait for the commands to start
             While CInt(myICC.GetSQL("Select Status from commands where cmdid=" & otaskID)) < 3
                 Thread.Sleep(1000)
-                tbox_Terminal.Text &= "."
+                If DateTime.Now > deadline Then Throw New TimeoutException()
+                Invoke(Sub() tbox_Terminal.Text &= ".")
             End While
 
-            tbox_Terminal.Text &= String.Format("{0}", vbNewLine)
+            Invoke(Sub() tbox_Terminal.Text &= String.Format("{0}", vbNewLine))
 
             result = myICC.GetCommandOutput(otaskID)
-            tbox_Terminal.Text &= String.Format("{1} {0}", vbNewLine, result)
-            tbox_Terminal.Refresh()
+            Invoke(Sub() tbox_Terminal.Text &= String.Format("{1} {0}", vbNewLine, result))
+            Invoke(Sub() tbox_Terminal.Refresh())
         Catch ex As Exception
             ' Any failure skips the remaining steps and shows only the exception message.
-            tbox_Terminal.Text &= String.Format("{1} {0}", vbNewLine, ex.Message)
-            tbox_Terminal.Refresh()
+            If Not IsDisposed Then Invoke(Sub() tbox_Terminal.Text &= String.Format("{1} {0}", vbNewLine, ex.Message))
+            If Not IsDisposed Then Invoke(Sub() tbox_Terminal.Refresh())
         End Try
 
     End Sub

@@ -110,10 +110,11 @@ Public Class clsTabs_GhostFile
             XPage.Tag = My.Resources.Habitat_house_trans
             AddHandler XPage.ParentChanged, AddressOf OnTabLoad
             ' Only an exact count of 1 returns the page. A count of 0, or 2 if the ComputerID sat
-            ' on two rows, gives Nothing and the page built above is dropped.
+            ' on two rows, gives Nothing and the page built above is disposed.
             If checkWindows = 1 Then
                 Return XPage
             Else
+                XPage.Dispose()
                 Return Nothing
             End If
         Catch ex As Exception
@@ -477,6 +478,7 @@ Public Class clsTabs_Brew
             If checkMac = 1 Then
                 Return XPage
             Else
+                XPage.Dispose()
                 Return Nothing
             End If
         Catch ex As Exception
@@ -657,6 +659,7 @@ Public Class clsTabs_LUM
             If checkLinux = 1 Then
                 Return XPage
             Else
+                XPage.Dispose()
                 Return Nothing
             End If
         Catch ex As Exception

@@ -31,9 +31,9 @@ Public Class ExcludeListForm
 
         ' An empty box saves an empty string, which overwrites any list saved before.
         If tbox_ExcludeList.TextLength > 0 Then
-            For Each str As String In tbox_ExcludeList.Lines
+            For Each str As String In tbox_ExcludeList.Lines.Where(Function(l) l <> "")
                 ' Every line, the last included, ends with Environment.NewLine, so "a" and "b" are
-                ' stored as "a", newline, "b", newline.
+                ' stored as "a", newline, "b", newline; blank lines are left out.
                 excludeStr += str + Environment.NewLine
             Next
         End If

@@ -79,14 +79,13 @@ Public Class GhostFilesClientView
     Private Sub LoadAgentFiles(ComputerID)
         Try
             Dim tmpData As DataSet = myICC.GetDataSet(String.Format("SELECT HostFile,LMHostFile,ProtocolFile,NetworksFile,ServicesFile FROM plugin_lantero_habitat_ghostfile_files WHERE ComputerID = '{0}'  LIMIT 1", ComputerID))
+            ' The boxes are cleared first, so a computer with no stored row shows empty boxes.
+            tbox_HostFile.Text = ""
+            tbox_LMHostFile.Text = ""
+            tbox_ProtocolFile.Text = ""
+            tbox_NetworksFile.Text = ""
+            tbox_ServicesFile.Text = ""
             For i As Integer = 0 To tmpData.Tables(0).Rows.Count - 1
-                ' The boxes are cleared only when a row exists. For a computer with no stored row,
-                ' the loop never runs and the previous computer's text stays on screen.
-                tbox_HostFile.Text = ""
-                tbox_LMHostFile.Text = ""
-                tbox_ProtocolFile.Text = ""
-                tbox_NetworksFile.Text = ""
-                tbox_ServicesFile.Text = ""
                 ' Trim needs a String, so a DBNull column value throws here. The catch then stops
                 ' at that box, leaving it and the boxes after it empty.
                 tbox_HostFile.Text = Convert.ToString(FromBase64(Trim(tmpData.Tables(0).Rows(i).Item("HostFile"))))
@@ -138,6 +137,7 @@ Public Class GhostFilesClientView
             ' so Cancel does not undo anything.
             MessageBox.Show("Saving Host file to all selected systems", "Habitat - A ConnectWise Automate environment management plugin GhostFile Save", MessageBoxButtons.OKCancel, MessageBoxIcon.Information)
         Catch ex As Exception
+            MessageBox.Show("Saving failed: " & ex.Message, "Habitat GhostFile Save", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -163,6 +163,7 @@ Public Class GhostFilesClientView
 
             MessageBox.Show("Saving Services File to all selected systems", "Habitat - A ConnectWise Automate environment management plugin ServicesFile Save", MessageBoxButtons.OKCancel, MessageBoxIcon.Information)
         Catch ex As Exception
+            MessageBox.Show("Saving failed: " & ex.Message, "Habitat GhostFile Save", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -188,6 +189,7 @@ Public Class GhostFilesClientView
 
             MessageBox.Show("Saving Protocol File to all selected systems", "Habitat - A ConnectWise Automate environment management plugin ProtocolFile Save", MessageBoxButtons.OKCancel, MessageBoxIcon.Information)
         Catch ex As Exception
+            MessageBox.Show("Saving failed: " & ex.Message, "Habitat GhostFile Save", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -213,6 +215,7 @@ Public Class GhostFilesClientView
 
             MessageBox.Show("Saving Networks File to all selected systems", "Habitat - A ConnectWise Automate environment management plugin NetworksFile Save", MessageBoxButtons.OKCancel, MessageBoxIcon.Information)
         Catch ex As Exception
+            MessageBox.Show("Saving failed: " & ex.Message, "Habitat GhostFile Save", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -243,6 +246,7 @@ Public Class GhostFilesClientView
 
             MessageBox.Show("Saving LMHost File to all selected systems", "Habitat - A ConnectWise Automate environment management plugin LMHostFile Save", MessageBoxButtons.OKCancel, MessageBoxIcon.Information)
         Catch ex As Exception
+            MessageBox.Show("Saving failed: " & ex.Message, "Habitat GhostFile Save", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -269,6 +273,7 @@ Public Class GhostFilesClientView
 
             MessageBox.Show("Sending script to fetch current files from selected agents.", "Habitat - A ConnectWise Automate environment management plugin NetworksFile Save", MessageBoxButtons.OKCancel, MessageBoxIcon.Information)
         Catch ex As Exception
+            MessageBox.Show("Sending the fetch script failed: " & ex.Message, "Habitat GhostFile Save", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 

@@ -70,6 +70,8 @@ Public Class HabitatConsoleAgentOSViewer
         If e.Button = MouseButtons.Right Then
             Dim info = dgv_Agents.HitTest(e.X, e.Y)
             If info.Type = DataGridViewHitTestType.Cell Then
+                ' The menu acts on the current row, so the clicked cell becomes current.
+                dgv_Agents.CurrentCell = dgv_Agents(info.ColumnIndex, info.RowIndex)
                 dgv_Agents.ContextMenuStrip = Me.MenuStrip_Agent
 
             ElseIf info.Type = DataGridViewHitTestType.RowHeader Then
@@ -85,8 +87,8 @@ Public Class HabitatConsoleAgentOSViewer
     End Sub
     Private Sub menuItem_AgentConsole_Click(sender As Object, e As EventArgs) Handles MenuItem_AgentConsole.Click
         Try
-            ' Acts on CurrentRow, which a right-click does not move. Any error, such as there
-            ' being no current row, is dropped.
+            ' Acts on the right-clicked or selected row. Any error, such as there being no
+            ' current row, is shown.
             Dim selectedrowindex As Integer = dgv_Agents.CurrentRow.Index
             Dim selectedrow As String = dgv_Agents.Item(0, selectedrowindex).Value
             If TypeOf myICC4 Is Interfaces.IControlCenter4 Then
@@ -95,7 +97,7 @@ Public Class HabitatConsoleAgentOSViewer
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show("Habitat could not open the computer screen -> " & ex.Message)
         End Try
     End Sub
     Private Sub menuItem_ClientConsole_Click(sender As Object, e As EventArgs) Handles MenuItem_ClientConsole.Click
@@ -108,7 +110,7 @@ Public Class HabitatConsoleAgentOSViewer
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show("Habitat could not open the client screen -> " & ex.Message)
         End Try
     End Sub
     Private Sub menuItem_LocationConsole_Click(sender As Object, e As EventArgs) Handles MenuItem_LocationConsole.Click
@@ -121,7 +123,7 @@ Public Class HabitatConsoleAgentOSViewer
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show("Habitat could not open the location screen -> " & ex.Message)
         End Try
     End Sub
 #End Region

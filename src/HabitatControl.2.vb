@@ -316,14 +316,14 @@ Partial Public Class HabitatControl
             ' Hours is (total hours × 60 + total minutes) / 60. For example, 2 h plus 45 min gives
             ' (120 + 45) / 60 = 2.75. The CInt below rounds that to 3, and the Integer column
             ' keeps only whole hours.
-            Dim ds_Chart10 As DataSet = myICC.GetDataSet("SELECT Users.Name AS Users, ((SUM(hours)*60)+SUM(mins))/60 AS Hours  FROM (timeslips LEFT JOIN timecategory ON timecategory.id=timeslips.category)   LEFT JOIN users ON users.userid=timeslips.userid    WHERE  (timeslips.Date > CURDATE()) GROUP BY timeslips.userid ORDER BY Hours DESC;")
+            Dim ds_Chart10 As DataSet = myICC.GetDataSet("SELECT Users.Name AS Users, ((SUM(hours)*60)+SUM(mins))/60 AS Hours  FROM (timeslips LEFT JOIN timecategory ON timecategory.id=timeslips.category)   LEFT JOIN users ON users.userid=timeslips.userid    WHERE  (timeslips.Date >= CURDATE()) GROUP BY timeslips.userid ORDER BY Hours DESC;")
             Dim dr_Users As String
             Dim dr_Hours As Double
             If ds_Chart10.Tables(0).Rows.Count > 0 Then
 
                 For i As Integer = 0 To CInt(ds_Chart10.Tables(0).Rows.Count - 1)
                     ' CInt rounds half to even, so 4.5 becomes 4. A user with under half an hour
-                    ' today becomes 0, is left off the chart and sets the empty-chart title.
+                    ' today becomes 0 and is left off the chart.
                     dr_Hours = CInt(ds_Chart10.Tables.Item(0).Rows(i).Item("Hours"))
                     dr_Users = String.Format("{0}", ds_Chart10.Tables.Item(0).Rows(i).Item("Users"))
                     ' Timeslips whose user has no name are shown under "System".
@@ -337,9 +337,8 @@ Partial Public Class HabitatControl
                     End If
                 Next
 
-                ' One user at zero hours is enough to set this title, even when other users have
-                ' bars.
-                If TimeZeroCounter > 0 Then
+                ' The title says so only when no user has bars.
+                If TimeZeroCounter > 0 AndAlso dt_Chart10.Rows.Count = 0 Then
                     Chart10.Titles(0).Text = "No Billed Hours For Today"
                 End If
                 Me.Chart10.DataSource = dt_Chart10
@@ -386,7 +385,7 @@ Partial Public Class HabitatControl
                         TimeZeroCounter = 1
                     End If
                 Next
-                If TimeZeroCounter > 0 Then
+                If TimeZeroCounter > 0 AndAlso dt_Chart11.Rows.Count = 0 Then
                     Me.Chart11.Titles(0).Text = "No Billed Hours For This Week"
                 End If
                 Me.Chart11.DataSource = dt_Chart11

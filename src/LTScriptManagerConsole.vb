@@ -66,6 +66,8 @@ Public Class LTScriptManagerConsole
         If e.Button = MouseButtons.Right Then
             Dim hti As DataGridView.HitTestInfo = dgv_LTScripts.HitTest(e.X, e.Y)
             If hti.Type = DataGridViewHitTestType.Cell Then
+                ' The menu acts on the current row, so the clicked cell becomes current.
+                dgv_LTScripts.CurrentCell = dgv_LTScripts(hti.ColumnIndex, hti.RowIndex)
                 ' Once assigned, the menu stays attached to the grid for later right-clicks.
                 dgv_LTScripts.ContextMenuStrip = MenuStrip
             ElseIf hti.Type = DataGridViewHitTestType.RowHeader Then
@@ -90,6 +92,7 @@ Public Class LTScriptManagerConsole
             myICC.SetSQL(String.Format("UPDATE lt_scripts SET scriptflags=scriptflags | 16 WHERE scriptid={0};", scriptNumber))
             loadScripts()
         Catch ex As Exception
+            MessageBox.Show("The script was not changed: " & ex.Message)
         End Try
     End Sub
     Private Sub UnLockScript_Click(sender As Object, e As EventArgs) Handles StripMenu_UnlockScript.Click
@@ -103,6 +106,7 @@ Public Class LTScriptManagerConsole
             myICC.SetSQL(String.Format("UPDATE lt_scripts SET scriptflags=scriptflags & ~16 WHERE scriptid={0};", scriptNumber))
             loadScripts()
         Catch ex As Exception
+            MessageBox.Show("The script was not changed: " & ex.Message)
         End Try
     End Sub
     Private Sub DeleteScript_Click(sender As Object, e As EventArgs) Handles StripMenu_DeleteScript.Click
@@ -115,6 +119,7 @@ Public Class LTScriptManagerConsole
             myICC.SetSQL(String.Format("DELETE FROM lt_scripts WHERE scriptid={0};", scriptNumber))
             loadScripts()
         Catch ex As Exception
+            MessageBox.Show("The script was not changed: " & ex.Message)
         End Try
     End Sub
 

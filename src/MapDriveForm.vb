@@ -105,7 +105,7 @@ Public Class MapDriveForm
 
 
         Catch ex As Exception
-
+            tbox_terminal.Text = vbCrLf & "Map Drive Script was not scheduled: " & ex.Message
         End Try
 
     End Sub

@@ -87,7 +87,7 @@ Public Class WifiScannerLocationView
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(String.Format("Wifi Scanner hit an error -> {0}", ex.Message))
         End Try
     End Sub
 
@@ -99,12 +99,12 @@ Public Class WifiScannerLocationView
                 For i As Integer = 0 To (dsScans.Tables(0).Rows.Count - 1) Step 1
                     Dim StatusImage As Image = My.Resources.check_on
                     Dim cid As Integer = dsScans.Tables(0).Rows(i).Item("ComputerID")
-                    Dim dname As String = String.Format(dsScans.Tables(0).Rows(i).Item("Device")) & ""
-                    Dim adapCom As String = String.Format(dsScans.Tables(0).Rows(i).Item("AdapterCompany")) & ""
-                    Dim ipadress As String = String.Format(dsScans.Tables(0).Rows(i).Item("IPAddress")) & ""
-                    Dim lastStatus As String = String.Format(dsScans.Tables(0).Rows(i).Item("LastStatus")) & ""
-                    Dim firstdetect As String = String.Format(dsScans.Tables(0).Rows(i).Item("FirstDetect")) & ""
-                    Dim lastdetect As String = String.Format(dsScans.Tables(0).Rows(i).Item("LastDetect")) & ""
+                    Dim dname As String = String.Format("{0}", dsScans.Tables(0).Rows(i).Item("Device")) & ""
+                    Dim adapCom As String = String.Format("{0}", dsScans.Tables(0).Rows(i).Item("AdapterCompany")) & ""
+                    Dim ipadress As String = String.Format("{0}", dsScans.Tables(0).Rows(i).Item("IPAddress")) & ""
+                    Dim lastStatus As String = String.Format("{0}", dsScans.Tables(0).Rows(i).Item("LastStatus")) & ""
+                    Dim firstdetect As String = String.Format("{0}", dsScans.Tables(0).Rows(i).Item("FirstDetect")) & ""
+                    Dim lastdetect As String = String.Format("{0}", dsScans.Tables(0).Rows(i).Item("LastDetect")) & ""
                     ' Only the exact text "Offline" shows the off image. Any other status shows as
                     ' on.
                     If lastStatus = "Offline" Then
@@ -130,18 +130,18 @@ Public Class WifiScannerLocationView
             If dsNetwork.Tables(0).Rows.Count > 0 Then
                 For i As Integer = 0 To (dsNetwork.Tables(0).Rows.Count - 1) Step 1
                     Dim StatusImage As Image = My.Resources.check_on
-                    Dim cid As String = String.Format(dsNetwork.Tables(0).Rows(i).Item("ComputerID")) & ""
-                    Dim SSid As String = String.Format(dsNetwork.Tables(0).Rows(i).Item("SSID")) & ""
-                    Dim mac As String = String.Format(dsNetwork.Tables(0).Rows(i).Item("MacAddress")) & ""
-                    Dim maxSpeed As String = String.Format(dsNetwork.Tables(0).Rows(i).Item("MaxSpeed")) & ""
-                    Dim connected As String = String.Format(dsNetwork.Tables(0).Rows(i).Item("Connected")) & ""
+                    Dim cid As String = String.Format("{0}", dsNetwork.Tables(0).Rows(i).Item("ComputerID")) & ""
+                    Dim SSid As String = String.Format("{0}", dsNetwork.Tables(0).Rows(i).Item("SSID")) & ""
+                    Dim mac As String = String.Format("{0}", dsNetwork.Tables(0).Rows(i).Item("MacAddress")) & ""
+                    Dim maxSpeed As String = String.Format("{0}", dsNetwork.Tables(0).Rows(i).Item("MaxSpeed")) & ""
+                    Dim connected As String = String.Format("{0}", dsNetwork.Tables(0).Rows(i).Item("Connected")) & ""
                     ' This always appends " Ghz", for example 2.4 becomes "2.4 Ghz", and an empty
                     ' value becomes " Ghz".
-                    Dim frequency As String = String.Format(dsNetwork.Tables(0).Rows(i).Item("ChannelFreq")) & " Ghz"
-                    Dim lastdetect As String = String.Format(dsNetwork.Tables(0).Rows(i).Item("LastDetected")) & ""
-                    Dim auth As String = String.Format(dsNetwork.Tables(0).Rows(i).Item("Authentication")) & ""
-                    Dim Channel As String = String.Format(dsNetwork.Tables(0).Rows(i).Item("ChannelNumber")) & ""
-                    Dim signal As String = String.Format(dsNetwork.Tables(0).Rows(i).Item("LastSignal")) & ""
+                    Dim frequency As String = String.Format("{0}", dsNetwork.Tables(0).Rows(i).Item("ChannelFreq")) & " Ghz"
+                    Dim lastdetect As String = String.Format("{0}", dsNetwork.Tables(0).Rows(i).Item("LastDetected")) & ""
+                    Dim auth As String = String.Format("{0}", dsNetwork.Tables(0).Rows(i).Item("Authentication")) & ""
+                    Dim Channel As String = String.Format("{0}", dsNetwork.Tables(0).Rows(i).Item("ChannelNumber")) & ""
+                    Dim signal As String = String.Format("{0}", dsNetwork.Tables(0).Rows(i).Item("LastSignal")) & ""
                     If connected = "No" Then
                         StatusImage = My.Resources.check_off
                     End If

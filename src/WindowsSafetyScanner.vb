@@ -44,6 +44,7 @@ Public Class WindowsSafetyScanner
         If e.Button = Windows.Forms.MouseButtons.Right Then
             Dim hti As DataGridView.HitTestInfo = dgv_Scans.HitTest(e.X, e.Y)
             If hti.Type = DataGridViewHitTestType.Cell OrElse hti.Type = DataGridViewHitTestType.RowHeader Then
+                If hti.Type = DataGridViewHitTestType.Cell Then dgv_Scans.CurrentCell = dgv_Scans(hti.ColumnIndex, hti.RowIndex)
                 dgv_Scans.ContextMenuStrip = ScanMenu
             End If
         End If

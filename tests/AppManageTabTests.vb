@@ -46,6 +46,7 @@ Public Class AppManageTabTests
             RightClick(computers, RowWith(computers, 2, "APP-WS1"), 2).Items("ComputerItem_Install").PerformClick()
             Using dialog = OpenForm(Of AppManageSelectRepoPackage)()
                 Application.DoEvents()
+                Assert.False(Find(Of Label)(dialog, "lbl_Message").Visible)
                 Dim list = Find(Of ListBox)(dialog, "lbox_Applications")
                 list.SelectedValue = CInt(packageID)
                 Find(Of Button)(dialog, "btn_Execute").PerformClick()

@@ -57,15 +57,18 @@ Public Class HabitatControlTests
             h.SetSQL("INSERT INTO tickets (TicketID, Status) VALUES (500, 1), (501, 1), (502, 2), (503, 3), (504, 3), (505, 3);" &
                      "INSERT INTO computers (ComputerID, ClientID, LocationID, Name, OS, LastContact, DateAdded) VALUES " &
                      "(500, 500, 500, 'srv-500', 'Windows Server 2022', NOW(), NOW()), (501, 500, 500, 'srv-501', 'Windows Server 2019', NOW() - INTERVAL 1 HOUR, NOW()), " &
-                     "(502, 500, 500, 'ws-502', 'Windows 10 Pro', NOW(), NOW() - INTERVAL 1 YEAR);")
+                     "(502, 500, 500, 'ws-502', 'Windows 10 Pro', NOW(), NOW() - INTERVAL 1 YEAR);" &
+                     "INSERT INTO users (UserID, Name) VALUES (500, 'Biller 500'); INSERT INTO timeslips (ID, UserID, Hours, `Date`) VALUES (500, 500, 2, CURDATE());")
             Click(Find(Of PictureBox)(f, "pbox_RefreshDashboard"))
             Assert.Equal({before(0) + 2, before(1) + 1, before(2) + 3, before(3) + 2, before(4) + 1},
                          {Value(tickets, "New"), Value(tickets, "Open"), Value(tickets, "Stalled"), Value(servers, "All"), Value(servers, "Offline")})
             Assert.Equal("Tickets by Status", tickets.Titles(0).Text)
             ' Only agents added this calendar month count as new.
             Assert.Equal(newAgents + 2, CInt(Find(Of Label)(f, "lbl_NewAgents30days").Text))
+            ' A timeslip dated today without a time counts as today's.
+            Assert.Equal(2, Value(Find(Of Chart)(f, "Chart10"), "Biller 500"))
         Finally
-            h.SetSQL("DELETE FROM tickets WHERE TicketID BETWEEN 500 AND 505; DELETE FROM computers WHERE ComputerID BETWEEN 500 AND 502;")
+            h.SetSQL("DELETE FROM tickets WHERE TicketID BETWEEN 500 AND 505; DELETE FROM computers WHERE ComputerID BETWEEN 500 AND 502; DELETE FROM users WHERE UserID = 500; DELETE FROM timeslips WHERE ID = 500;")
             menu.Decommision()
         End Try
     End Sub

@@ -7,12 +7,17 @@ Public Class HostFileTests
     <Fact>
     Public Sub ClientViewShowsTheFirstComputersFilesWhenShown()
         Dim h = TestHost.Host()
-        h.SetSQL("INSERT INTO clients (ClientID, Name) VALUES (1200, 'Host Files A'); INSERT INTO computers (ComputerID, ClientID, LocationID, Name, OS) VALUES (1200, 1200, 1, 'A-WS', 'Microsoft Windows 10 Pro'), (1201, 1200, 1, 'B-WS', 'Microsoft Windows 11 Pro'), (1202, 1200, 1, 'A-LNX', 'Ubuntu Linux');" &
+        h.SetSQL("INSERT INTO clients (ClientID, Name) VALUES (1200, 'Host Files A'); INSERT INTO computers (ComputerID, ClientID, LocationID, Name, OS) VALUES (1200, 1200, 1, 'A-WS', 'Microsoft Windows 10 Pro'), (1201, 1200, 1, 'B-WS', 'Microsoft Windows 11 Pro'), (1202, 1200, 1, 'A-LNX', 'Ubuntu Linux'), (1204, 1200, 1, 'C-WS', 'Microsoft Windows 11 Pro');" &
                  "INSERT INTO plugin_lantero_habitat_ghostfile_files (ClientID, ComputerID, HostFile) VALUES (1200, 1200, '" & Base64("127.0.0.1 a-ws") & "'), (1200, 1201, '" & Base64("127.0.0.1 b-ws") & "')")
         Dim v As New GhostFilesClientView(1200, h)
         Using f = TestHost.Shown(v)
-            Assert.Equal(2, CType(v.Controls.Find("lbox_Workstations", True)(0), ListBox).Items.Count)
+            Dim list = CType(v.Controls.Find("lbox_Workstations", True)(0), ListBox)
+            Assert.Equal(3, list.Items.Count)
             Assert.Equal("127.0.0.1 a-ws", Box(v, "tbox_HostFile").Text)
+            ' C-WS has no stored files: its boxes are empty.
+            list.ClearSelected()
+            list.SelectedIndex = 2
+            Assert.Equal("", Box(v, "tbox_HostFile").Text)
         End Using
     End Sub
 

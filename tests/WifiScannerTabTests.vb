@@ -4,7 +4,7 @@ Public Class WifiScannerTabTests
         Host().SetSQL(String.Format("REPLACE INTO clients (ClientID, Name) VALUES ({0}, 'Wifi Client'); REPLACE INTO locations (LocationID, ClientID, Name) VALUES ({0}, {0}, 'Wifi Office');
             REPLACE INTO computers (ComputerID, ClientID, LocationID, Name, OS) VALUES ({0}, {0}, {0}, 'WIFI-{0}', 'Microsoft Windows 10 Pro');
             INSERT INTO plugin_p4a_habitat_wifiscan_devices (LocationID, ComputerID, Device, AdapterCompany, IPAddress, LastStatus) VALUES ({0}, {0}, 'printer-{0}', 'Acme', '10.0.0.9', 'Offline');
-            INSERT INTO plugin_p4a_habitat_wifiscan_networks (LocationID, ComputerID, SSID, MacAddress, MaxSpeed, Connected, ChannelFreq, ChannelNumber, Authentication, LastSignal) VALUES ({0}, {0}, 'Guest-{0}', 'aa:bb:cc:dd:ee:ff', '300', 'Yes', '2.4', '6', 'WPA2', '80');", id))
+            INSERT INTO plugin_p4a_habitat_wifiscan_networks (LocationID, ComputerID, SSID, MacAddress, MaxSpeed, Connected, ChannelFreq, ChannelNumber, Authentication, LastSignal) VALUES ({0}, {0}, 'Guest-{0} {{5G}}', 'aa:bb:cc:dd:ee:ff', NULL, 'Yes', '2.4', '6', 'WPA2', '80');", id))
     End Sub
 
     <Fact>
@@ -17,7 +17,9 @@ Public Class WifiScannerTabTests
         Assert.Equal("WIFI-1451", devices(0, 0).Value)
         Assert.Equal("printer-1451", devices(1, 0).Value)
         Dim networks = CType(view.Controls.Find("dgv_WifiNetworks", True)(0), DataGridView)
-        Assert.Equal("Guest-1451", networks(1, 0).Value)
+        ' Braces in a name and an empty column are shown as they are.
+        Assert.Equal("Guest-1451 {5G}", networks(1, 0).Value)
+        Assert.Equal("", networks(3, 0).Value)
         Assert.Equal("2.4 Ghz", networks(5, 0).Value)
         f.Close()
     End Sub

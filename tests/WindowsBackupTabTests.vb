@@ -72,6 +72,7 @@ Public Class WindowsBackupTabTests
         Dim h = Seed()
         Dim view = Open()
         Find(Of CheckBox)(view, "cbox_BackupMonitor").Checked = False
+        Find(Of CheckBox)(view, "cbox_OverrideScanner").Checked = True ' no interval chosen
         Dim closed = GetType(ComboBox).GetMethod("OnDropDownClosed", BindingFlags.NonPublic Or BindingFlags.Instance)
         For Each c In {"cbox_RetentionPeriod", "cbox_ScanInterval"}
             Dim cb = Find(Of ComboBox)(view, c)
@@ -82,6 +83,7 @@ Public Class WindowsBackupTabTests
         Assert.Equal("0", Setting("BackupMonitor"))
         Assert.Equal("7", Setting("RetentionPeriod"))
         Assert.Equal("8", Setting("ScanInterval"))
+        Assert.Equal("1|8:00", Setting("BackupWindowsScannerOverride") & "|" & Setting("BackupWindowsScannerOverrideInterval"))
     End Sub
 
     <Fact>
