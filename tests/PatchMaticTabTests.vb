@@ -55,10 +55,6 @@ Public Class PatchMaticTabTests
         f.Close()
     End Sub
 
-    Private Shared Function MenuItem(view As Control, name As String) As ToolStripMenuItem
-        Return GetType(PatchMatic_ClientConsole).GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(view)
-    End Function
-
     <Fact>
     Public Sub MenusActOnTheRightClickedRow()
         Dim h = Host()
@@ -71,20 +67,18 @@ Public Class PatchMaticTabTests
         Dim view = OpenTab(1446, f)
         ' Row 0 is selected; the user right-clicks row 1 and picks the action.
         Dim status = CType(view.Controls.Find("dgv_Status", True)(0), DataGridView)
-        RightClick(status, 1, 2)
         Dim other = status(0, 0).Value
-        MenuItem(view, "StatusItem_Enable").PerformClick()
+        RightClick(status, 1, 2).Items("StatusItem_Enable").PerformClick()
         Assert.Equal("1", h.GetSQL($"SELECT Enabled FROM plugin_p4a_habitat_patchmatic_status WHERE ComputerID = {other}"))
         Assert.Equal("0", h.GetSQL("SELECT Enabled FROM plugin_p4a_habitat_patchmatic_status WHERE ComputerID IN (1446, 1448) AND ComputerID <> " & other))
         Dim configs = CType(view.Controls.Find("dgv_Configs", True)(0), DataGridView)
         Dim kept = configs(4, 0).Value
-        RightClick(configs, 1, 2)
-        MenuItem(view, "ConfigMenu_Delete").PerformClick()
+        RightClick(configs, 1, 2).Items("ConfigMenu_Delete").PerformClick()
         Assert.Equal(kept, h.GetSQL("SELECT GROUP_CONCAT(OSVersion) FROM plugin_p4a_habitat_patchmatic_client_config WHERE ClientID = 1446"))
         f.Close()
-        ' A client with no computers: Scan has no row to act on.
+        ' A client with no computers: Scan, from the column header's menu, has no row to act on.
         view = OpenTab(1447, f)
-        MenuItem(view, "StatusItem_Scan").PerformClick()
+        RightClick(CType(view.Controls.Find("dgv_Status", True)(0), DataGridView), -1, 2).Items("StatusItem_Scan").PerformClick()
         f.Close()
     End Sub
 End Class

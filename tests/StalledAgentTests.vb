@@ -179,9 +179,7 @@ Public Class StalledAgentTests
         Dim dgv As DataGridView = m.Controls.Find("dgv_OfflineAgents", True)(0)
         ' Another row is selected; the user right-clicks 613's.
         dgv.CurrentCell = dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(0).Value <> "613").Cells(2)
-        RightClick(dgv, dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(0).Value = "613").Index, 2)
-        Dim item As ToolStripMenuItem = GetType(StalledAgentManager).GetProperty("MenuItem1_Clear", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(m)
-        item.PerformClick()
+        RightClick(dgv, dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(0).Value = "613").Index, 2).Items("MenuItem1_Clear").PerformClick()
         Dim f = Application.OpenForms.OfType(Of StalledAgent_ClearAgent)().Single()
         Dim text = Terminal(f)
         f.Close()
