@@ -1,4 +1,4 @@
-' Issue 11: the Applications Manager and Registry Search client tabs, through their tab classes. IDs 1110-1119.
+' The Applications Manager and Registry Search client tabs, through their tab classes. IDs 1110-1119.
 Public Class AppManageTabTests
     Private ReadOnly h As ControlCenterHost = Host()
 

@@ -1,40 +1,4 @@
-' Issue 10: the PowerShell client and computer tabs, through clsTabs_PowerShell as the host calls it. IDs 1010-1019.
-
-Public Module Issue10Helpers
-    Public Function Find(Of T As Control)(parent As Control, name As String) As T
-        Return CType(parent.Controls.Find(name, True)(0), T)
-    End Function
-
-    Public Function WaitFor(condition As Func(Of Boolean), seconds As Integer) As Boolean
-        Dim until = Now.AddSeconds(seconds)
-        Do Until condition() OrElse Now > until
-            Application.DoEvents()
-            Threading.Thread.Sleep(100)
-        Loop
-        Return condition()
-    End Function
-
-    ' Right-clicks the grid's row as a user does and returns the menu that the grid then opens.
-    Public Function RightClick(grid As DataGridView, row As Integer, column As Integer) As ContextMenuStrip
-        Dim cell = grid.GetCellDisplayRectangle(column, row, False)
-        For Each raise In {"OnMouseDown", "OnMouseClick"}
-            GetType(DataGridView).GetMethod(raise, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New MouseEventArgs(MouseButtons.Right, 1, cell.X + 2, cell.Y + 2, 0)})
-        Next
-        Return grid.ContextMenuStrip
-    End Function
-
-    Public Sub ShowPage(view As Control, index As Integer)
-        Find(Of TabControl)(view, "TabControl1").SelectedIndex = index
-        Application.DoEvents()
-    End Sub
-
-    Public Function RowWith(grid As DataGridView, column As Integer, text As String) As Integer
-        For Each r As DataGridViewRow In grid.Rows
-            If CStr(r.Cells(column).Value) = text Then Return r.Index
-        Next
-        Return -1
-    End Function
-End Module
+' The PowerShell client and computer tabs, through clsTabs_PowerShell as the host calls it. IDs 1010-1019.
 
 Public Class PowerShellTabTests
     Private ReadOnly h As ControlCenterHost = Host()
