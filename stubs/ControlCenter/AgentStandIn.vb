@@ -69,14 +69,14 @@ Public Class AgentStandIn
         Directory.CreateDirectory(Path.Combine(folder, "tmp"))
         Try
             Select Case type
-                Case 49
+                Case SoftTypes.PatchManagerScript
                     Dim i = params.IndexOf("!!!!!")
                     If i < 0 Then Return "ERROR - no file name before !!!!!"
                     Dim target = MapPath(folder, params.Substring(0, i).Trim())
                     Directory.CreateDirectory(Path.GetDirectoryName(target))
                     File.WriteAllText(target, params.Substring(i + 5))
                     Return "OK"
-                Case 2
+                Case SoftTypes.Powershel
                     Return Run(folder, params)
                 Case 58
                     Using cn As New MySqlConnection(connStr)
