@@ -1,5 +1,5 @@
 ''' <summary>
-''' Client tab: sends `reg query "key" [/v "name"]` as a type 2 command to each online Windows
+''' Client tab: sends `reg query "key" [/v "name"]` as a SoftTypes.Powershel command to each online Windows
 ''' computer of the client and lists each computer's answer when its agent has replied.
 ''' </summary>
 Public Class WindowsRegistryScanner_uc
@@ -26,7 +26,7 @@ Public Class WindowsRegistryScanner_uc
             Dim ds As DataSet = myICC.GetDataSet(String.Format("SELECT ComputerID, Name FROM computers WHERE ClientID = '{0}' AND OS LIKE '%Windows%' AND LastContact > date_add(now(),interval -5 minute) ORDER BY Name", ClientID))
             Dim Sent As New List(Of Integer)
             For Each r As DataRow In ds.Tables(0).Rows
-                Dim cmdID As Integer = myICC.SendCommand(CInt(r("ComputerID")), 2, RegCmd)
+                Dim cmdID As Integer = myICC.SendCommand(CInt(r("ComputerID")), SoftTypes.Powershel, RegCmd)
                 Sent.Add(cmdID)
                 dgv_Results.Rows.Add(New Object() {cmdID, r("Name") & "", "Waiting for the agent..."})
             Next
@@ -40,7 +40,7 @@ Public Class WindowsRegistryScanner_uc
                         Dim row As Integer = i
                         Dim Answer As String
                         Try
-                            While CInt(myICC.GetSQL("Select Status from commands where cmdid=" & Sent(row))) < 3
+                            While CInt(myICC.GetSQL("Select Status from commands where cmdid=" & Sent(row))) < CommandStatus.Executed_Failed
                                 Threading.Thread.Sleep(1500)
                             End While
                             Answer = myICC.GetCommandOutput(Sent(row))
