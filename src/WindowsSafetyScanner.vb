@@ -50,7 +50,7 @@ Public Class WindowsSafetyScanner
         End If
     End Sub
 
-    Private Sub menu_ViewLog_Click(sender As Object, e As EventArgs) Handles ScanItem_ViewLog.Click
+    Private Sub ScanItem_ViewLog_Click(sender As Object, e As EventArgs) Handles ScanItem_ViewLog.Click
         Try
             If dgv_Scans.CurrentRow Is Nothing Then Exit Sub
             ' A computer without a scan has no log to show.
