@@ -39,9 +39,9 @@ Public Class GhostFilesAgentConsole
     End Sub
 
     Private Sub ScheduleMaintenance(ByVal MyCmd As String, ByVal ReplaceScheduled As Boolean)
-        Dim ProcessID As Integer = Int32.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat GhostFile Maintenance'"))
-        Dim scriptQuery As String = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,8,'MYCMD={2}|',1,CURDATE())", ComputerID, ProcessID, MyCmd)
-        If ReplaceScheduled Then scriptQuery = String.Format("DELETE FROM scheduledscripts WHERE ComputerID = '{0}' and ScriptID = '{1}'; ", ComputerID, ProcessID) & scriptQuery
+        Dim ScriptID As Integer = Int32.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat GhostFile Maintenance'"))
+        Dim scriptQuery As String = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,8,'MYCMD={2}|',1,CURDATE())", ComputerID, ScriptID, MyCmd)
+        If ReplaceScheduled Then scriptQuery = String.Format("DELETE FROM scheduledscripts WHERE ComputerID = '{0}' and ScriptID = '{1}'; ", ComputerID, ScriptID) & scriptQuery
         myICC.SetSQL(scriptQuery)
     End Sub
 
