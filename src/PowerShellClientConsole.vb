@@ -70,7 +70,7 @@ Public Class PowerShellClientConsole
             For Each Type As String In {"Command", "Script"}
                 Dim ds As DataSet = myICC.GetDataSet(String.Format("SELECT `Name`, CMD FROM {0} ORDER BY `Name`", SavedTable(Type)))
                 For Each r As DataRow In ds.Tables(0).Rows
-                    dgv_Saved.Rows.Add(New Object() {Type, r("Name") & "", FromBase64(r("CMD") & "")})
+                    dgv_Saved.Rows.Add(New Object() {Type, r("Name") & "", GhostFilesClientView.FromBase64(r("CMD") & "")})
                 Next
             Next
         Catch ex As Exception
@@ -94,7 +94,7 @@ Public Class PowerShellClientConsole
     Private Sub btn_Add_Click(sender As Object, e As EventArgs) Handles btn_Add.Click
         Try
             If tbox_Name.Text.Trim = "" OrElse tbox_CMD.Text.Trim = "" Then Exit Sub
-            myICC.SetSQL(String.Format("INSERT INTO {0} (`Name`,CMD) Values ('{1}','{2}') ON DUPLICATE KEY UPDATE CMD = Values(CMD)", SavedTable(cbox_Type.Text), SqlEscape(tbox_Name.Text.Trim), ToBase64(tbox_CMD.Text)))
+            myICC.SetSQL(String.Format("INSERT INTO {0} (`Name`,CMD) Values ('{1}','{2}') ON DUPLICATE KEY UPDATE CMD = Values(CMD)", SavedTable(cbox_Type.Text), SqlEscape(tbox_Name.Text.Trim), GhostFilesClientView.ToBase64(tbox_CMD.Text)))
             tbox_Name.Text = ""
             tbox_CMD.Text = ""
             loadSaved()
@@ -123,13 +123,5 @@ Public Class PowerShellClientConsole
             myICC.LogMessage("Habitat PowerShell failed to delete a command with -> " & ex.Message)
         End Try
     End Sub
-
-    Function ToBase64(ByVal stringToEncode As String) As String
-        Return Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(stringToEncode))
-    End Function
-
-    Function FromBase64(ByVal stringToDecode As String) As String
-        Return System.Text.Encoding.UTF8.GetString(Convert.FromBase64String(stringToDecode))
-    End Function
 
 End Class
