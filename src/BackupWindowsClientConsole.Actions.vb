@@ -219,7 +219,7 @@ Partial Public Class BackupWindowsClientConsole
         End Try
     End Sub
 
-    ' Sends a command line (type 2) to the computer and shows its answer in the terminal when it
+    ' Sends a command line (SoftTypes.Powershel) to the computer and shows its answer in the terminal when it
     ' comes, without holding the screen.
     Private Sub RunOnAgent(ComputerID As Integer, Command As String)
         TabControl1.SelectedTab = TabPage5
@@ -228,8 +228,8 @@ Partial Public Class BackupWindowsClientConsole
         ScanThread = New Threading.Thread(Sub()
                                     Dim result As String
                                     Try
-                                        Dim otaskID As Integer = myICC.SendCommand(ComputerID, 2, "cmd!!! /C " & Command)
-                                        While CInt(myICC.GetSQL("Select Status from commands where cmdid=" & otaskID)) < 3
+                                        Dim otaskID As Integer = myICC.SendCommand(ComputerID, SoftTypes.Powershel, "cmd!!! /C " & Command)
+                                        While CInt(myICC.GetSQL("Select Status from commands where cmdid=" & otaskID)) < CommandStatus.Executed_Failed
                                             Threading.Thread.Sleep(2000)
                                         End While
                                         result = myICC.GetCommandOutput(otaskID)

@@ -45,12 +45,12 @@ Public Class BackupWindowsTerminal
             Dim result As String = ""
 
             Ocommand = String.Format("wbadmin get status")
-            otaskID = myICC.SendCommand(mComputerID, 2, "cmd!!! /C " & Ocommand)
+            otaskID = myICC.SendCommand(mComputerID, SoftTypes.Powershel, "cmd!!! /C " & Ocommand)
 
             Invoke(Sub() tbox_Terminal.Text &= String.Format("Waiting for system to respond {0} ", vbNewLine))
-            ' Polls until the command status reaches 3 or higher; a status that is not numeric
+            ' Polls until the command status reaches Executed_Failed or higher; a status that is not numeric
             ' makes CInt throw and ends the whole run in the Catch.
-            While CInt(myICC.GetSQL("Select Status from commands where cmdid=" & otaskID)) < 3
+            While CInt(myICC.GetSQL("Select Status from commands where cmdid=" & otaskID)) < CommandStatus.Executed_Failed
                 Thread.Sleep(2000)
                 If DateTime.Now > deadline Then Throw New TimeoutException()
                 Invoke(Sub() tbox_Terminal.Text &= ".")
@@ -74,9 +74,9 @@ Public Class BackupWindowsTerminal
 
             ' The script file must exist before PowerShell runs it, so this wait has to finish
             ' before the run command below is sent.
-            otaskID = myICC.SendCommand(mComputerID, 49, PSscript)
+            otaskID = myICC.SendCommand(mComputerID, SoftTypes.PatchManagerScript, PSscript)
             'make sure the script runs
-            While CInt(myICC.GetSQL("Select Status from commands where cmdid=" & otaskID)) < 3
+            While CInt(myICC.GetSQL("Select Status from commands where cmdid=" & otaskID)) < CommandStatus.Executed_Failed
                 Thread.Sleep(1000)
                 If DateTime.Now > deadline Then Throw New TimeoutException()
             End While
@@ -85,9 +85,9 @@ Public Class BackupWindowsTerminal
             Invoke(Sub() tbox_Terminal.Refresh())
 
             'send the command to the server
-            otaskID = myICC.SendCommand(mComputerID, 2, "cmd!!! /C " & PSCommand)
+            otaskID = myICC.SendCommand(mComputerID, SoftTypes.Powershel, "cmd!!! /C " & PSCommand)
             'wait for the commands to start
-            While CInt(myICC.GetSQL("Select Status from commands where cmdid=" & otaskID)) < 3
+            While CInt(myICC.GetSQL("Select Status from commands where cmdid=" & otaskID)) < CommandStatus.Executed_Failed
                 Thread.Sleep(1000)
                 If DateTime.Now > deadline Then Throw New TimeoutException()
                 Invoke(Sub() tbox_Terminal.Text &= ".")
