@@ -35,7 +35,7 @@ Partial Public Class BackupWindowsClientConsole
     ''' Bound to DropDownClosed, so this runs whenever the list closes, even with an unchanged
     ''' choice, and writes only the interval; the override flag keeps its stored value.
     ''' </summary>
-    Private Sub sbox_OverrideScanInterval_SelectedIndexChanged(sender As Object, e As EventArgs) Handles sbox_OverrideScanInterval.DropDownClosed
+    Private Sub sbox_OverrideScanInterval_DropDownClosed(sender As Object, e As EventArgs) Handles sbox_OverrideScanInterval.DropDownClosed
         Try
             If Not Convert.ToString(sbox_OverrideScanInterval.SelectedItem) = "" Then
                 ScannerOverrideInterval = sbox_OverrideScanInterval.SelectedItem.ToString
