@@ -15,7 +15,7 @@ Public Class SchedulerCalender
     End Sub
 
 
-    Private Sub MainMenuForm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+    Private Sub SchedulerCalender_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
 
     End Sub
 
