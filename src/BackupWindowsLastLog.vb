@@ -16,7 +16,7 @@ Public Class BackupWindowsLastLog
         mComputerID = ID
     End Sub 'New
 
-    Private Sub View_Meun_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub BackupWindowsLastLog_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         loadLog()
     End Sub
     Private Sub loadLog()

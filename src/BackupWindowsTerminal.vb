@@ -20,7 +20,7 @@ Public Class BackupWindowsTerminal
         mFunction = MyFunction
     End Sub
 
-    Private Sub View_Meun_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub BackupWindowsTerminal_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Only "GetStatus" starts any work; any other function leaves the terminal empty.
         If mFunction = "GetStatus" Then
             trd = New Thread(AddressOf getBackupStatus)

@@ -20,14 +20,14 @@ Public Class SchedulerCalender
     End Sub
 
 
-    Private Sub pbox_Cancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_Cancel.Click
+    Private Sub btn_Cancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_Cancel.Click
         Me.DialogResult = DialogResult.Cancel
         Me.Close()
     End Sub
     ''' <summary>
     ''' Set the result before Close, because a modal form closed without one returns Cancel.
     ''' </summary>
-    Private Sub pbox_Save_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_Save.Click
+    Private Sub btn_Save_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_Save.Click
         Me.DialogResult = DialogResult.OK
         Me.Close()
     End Sub
