@@ -88,11 +88,11 @@ Public Class StalledAgent_ClearAgent
         Return "Failed, LTService did not start."
     End Function
 
-    ' Sends a type 2 command to the peer, shows it without its secret part, waits for the answer and shows it.
+    ' Sends the command line to the peer (SoftTypes.Powershel), shows it without its secret part, waits for the answer and shows it.
     Private Function RunOnPeer(ByVal PeerID As Integer, ByVal strCmd As String, ByVal Secret As String) As String
         Say("> " & strCmd)
-        Dim retId As Integer = myICC.SendCommand(PeerID, 2, "cmd!!! /C " & strCmd & Secret)
-        While CInt(myICC.GetSQL("Select Status from commands where cmdid=" & retId)) < 3
+        Dim retId As Integer = myICC.SendCommand(PeerID, SoftTypes.Powershel, "cmd!!! /C " & strCmd & Secret)
+        While CInt(myICC.GetSQL("Select Status from commands where cmdid=" & retId)) < CommandStatus.Executed_Failed
             Threading.Thread.Sleep(1000)
         End While
         Dim output As String = myICC.GetCommandOutput(retId) & ""

@@ -323,11 +323,11 @@ Public Class StalledAgents_SC_Restart
                 Dim strCmd As String = String.Format("sc config ""{0}"" start= auto", ServiceName.Replace("""", ""))
                 ' CInt throws for a non-numeric ComputerID, and the Catch turns that into the
                 ' error result.
-                retId = myICC.SendCommand(CInt(ComputerID), 2, "cmd!!! /C " & strCmd)
+                retId = myICC.SendCommand(CInt(ComputerID), SoftTypes.Powershel, "cmd!!! /C " & strCmd)
 
-                ' Polls every two seconds until the command's Status is 3 or more. A non-numeric
+                ' Polls every two seconds until the command's Status reaches CommandStatus.Executed_Failed. A non-numeric
                 ' Status makes CInt throw.
-                While CInt(myICC.GetSQL("Select Status from commands where cmdid=" & retId)) < 3
+                While CInt(myICC.GetSQL("Select Status from commands where cmdid=" & retId)) < CommandStatus.Executed_Failed
                     Thread.Sleep(2000)
                 End While
                 output = myICC.GetCommandOutput(retId)
@@ -335,7 +335,7 @@ Public Class StalledAgents_SC_Restart
 
             retId = myICC.SendCommand(CInt(ComputerID), 58, ServiceName)
 
-            While CInt(myICC.GetSQL("Select Status from commands where cmdid=" & retId)) < 3
+            While CInt(myICC.GetSQL("Select Status from commands where cmdid=" & retId)) < CommandStatus.Executed_Failed
                 Thread.Sleep(2000)
             End While
             output = myICC.GetCommandOutput(retId)
