@@ -23,7 +23,7 @@ Public Class StalledAgentManager
     End Sub
 
 #Region "Stalled Agent Form Loading Functions"
-    Private Sub MainMenuForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub StalledAgentManager_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' This is a row count, not the stored value. Debug is 1 only when exactly one matching
         ' property row exists.
         Debug = myICC.GetSQL(String.Format("SELECT Count(`Value`) from plugin_lantero_habitat_properties where `Name` = 'StalledAgentDebug' and Value = '1';"))
@@ -281,7 +281,7 @@ Public Class StalledAgentManager
 #End Region
 
 #Region "Right Click Menu Selections"
-    Private Sub dvg_SystemOptionsMenuSelect(sender As Object, e As MouseEventArgs) Handles dgv_StalledAgents.MouseClick
+    Private Sub dgv_StalledAgents_MouseClick(sender As Object, e As MouseEventArgs) Handles dgv_StalledAgents.MouseClick
         ' If this was a right mouse click
         If (e.Button = System.Windows.Forms.MouseButtons.Right) Then
             ' If clicked on controls, then show context menu
@@ -300,7 +300,7 @@ Public Class StalledAgentManager
         End If
     End Sub
 
-    Private Sub dvg_SystemOptionsMenuSelectOfflineAgents(sender As Object, e As MouseEventArgs) Handles dgv_OfflineAgents.MouseClick
+    Private Sub dgv_OfflineAgents_MouseClick(sender As Object, e As MouseEventArgs) Handles dgv_OfflineAgents.MouseClick
         ' If this was a right mouse click
         If (e.Button = System.Windows.Forms.MouseButtons.Right) Then
             ' If clicked on controls, then show context menu
@@ -317,7 +317,7 @@ Public Class StalledAgentManager
         End If
     End Sub
 
-    Private Sub dvg_SystemOptionsMenuSelectOfflineSCAgents(sender As Object, e As MouseEventArgs) Handles dgv_OfflineSCAgents.MouseClick
+    Private Sub dgv_OfflineSCAgents_MouseClick(sender As Object, e As MouseEventArgs) Handles dgv_OfflineSCAgents.MouseClick
         ' If this was a right mouse click
         If (e.Button = System.Windows.Forms.MouseButtons.Right) Then
             ' If clicked on controls, then show context menu
@@ -363,7 +363,7 @@ Public Class StalledAgentManager
         End Try
     End Sub
 
-    Private Sub MissingWindowsMenuSelect_SetAccessCode_Click(sender As Object, e As EventArgs) Handles MenuItem_SetAccessCode.Click
+    Private Sub StalledAgentsMenuSelect_SetAccessCode_Click(sender As Object, e As EventArgs) Handles MenuItem_SetAccessCode.Click
         Try
             Dim ctr As New StalledAgent_SetForm(myICC)
             ctr.Show()
@@ -372,7 +372,7 @@ Public Class StalledAgentManager
         End Try
     End Sub
 
-    Private Sub MissingWindowsMenuSelect_Item_Click(sender As Object, e As EventArgs) Handles MenuItem_Clear.Click
+    Private Sub StalledAgentsMenuSelect_Item_Click(sender As Object, e As EventArgs) Handles MenuItem_Clear.Click
         Try
 
             Dim row As Integer = CInt(dgv_StalledAgents.CurrentRow.Index)
@@ -386,7 +386,7 @@ Public Class StalledAgentManager
         End Try
     End Sub
 
-    Private Sub MissingWindowsMenuSelect_Item_OpenConsoleClick(sender As Object, e As EventArgs) Handles MenuItem_OpenConsole.Click
+    Private Sub StalledAgentsMenuSelect_Item_OpenConsoleClick(sender As Object, e As EventArgs) Handles MenuItem_OpenConsole.Click
         Try
 
             Dim row As Integer = CInt(dgv_StalledAgents.CurrentRow.Index)
@@ -403,7 +403,7 @@ Public Class StalledAgentManager
         End Try
     End Sub
 
-    Private Sub MissingWindowsMenuSelect_Item_ScreenconnectClick(sender As Object, e As EventArgs) Handles MenuItem_ScreenConnect.Click
+    Private Sub StalledAgentsMenuSelect_Item_ScreenconnectClick(sender As Object, e As EventArgs) Handles MenuItem_ScreenConnect.Click
         Try
 
             Dim row As Integer = CInt(dgv_StalledAgents.CurrentRow.Index)

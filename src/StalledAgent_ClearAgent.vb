@@ -19,7 +19,7 @@ Public Class StalledAgent_ClearAgent
         Me.Text = String.Format("Stalled Agent [{0}]", mComputerName)
     End Sub
 
-    Private Sub View_Meun_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub StalledAgent_ClearAgent_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         trd = New Threading.Thread(AddressOf ClearAgent)
         trd.IsBackground = True
         trd.Start()

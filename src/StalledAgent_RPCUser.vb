@@ -15,7 +15,7 @@ Public Class StalledAgent_RPCUser
         Return (value & "").Replace("\", "\\").Replace("'", "''")
     End Function
 
-    Private Sub MainMenuForm_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub StalledAgent_RPCUser_Load(sender As Object, e As EventArgs) Handles Me.Load
         Dim execUser As String = myICC.GetSQL(String.Format("SELECT `Value` from plugin_lantero_habitat_properties where `Name` = 'P4ARPCUserAccount'")) & ""
         ' Empty, Nothing (turned into "" by the appended "") and "-9999" all count as unset, and
         ' the default is then written back.

@@ -11,7 +11,7 @@ Public Class StalledAgent_SetForm
         Return (value & "").Replace("\", "\\").Replace("'", "''")
     End Function
 
-    Private Sub MainMenuForm_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub StalledAgent_SetForm_Load(sender As Object, e As EventArgs) Handles Me.Load
         Dim execUser As String = myICC.GetSQL(String.Format("SELECT `Value` from plugin_lantero_habitat_properties where `Name` = 'ScreenConnectRMM+AccessCode'")) & ""
         ' Empty, Nothing and "-9999" leave the box blank; unlike StalledAgent_RPCUser, no default
         ' is written.
