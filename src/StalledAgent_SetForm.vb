@@ -12,16 +12,16 @@ Public Class StalledAgent_SetForm
     End Function
 
     Private Sub StalledAgent_SetForm_Load(sender As Object, e As EventArgs) Handles Me.Load
-        Dim execUser As String = myICC.GetSQL(String.Format("SELECT `Value` from plugin_lantero_habitat_properties where `Name` = 'ScreenConnectRMM+AccessCode'")) & ""
+        Dim accessCode As String = myICC.GetSQL(String.Format("SELECT `Value` from plugin_lantero_habitat_properties where `Name` = 'ScreenConnectRMM+AccessCode'")) & ""
         ' Empty, Nothing and "-9999" leave the box blank; unlike StalledAgent_RPCUser, no default
         ' is written.
-        If execUser <> "" AndAlso execUser <> "-9999" Then
-            tbox_AccessCode.Text = execUser
+        If accessCode <> "" AndAlso accessCode <> "-9999" Then
+            tbox_AccessCode.Text = accessCode
         End If
 
-        Dim origUser As String = myICC.GetSQL(String.Format("SELECT `Value` from plugin_lantero_habitat_properties where `Name` = 'ScreenConnectRMM+AllowedOrigin'")) & ""
-        If origUser <> "" AndAlso origUser <> "-9999" Then
-            tbox_AllowedOrigin.Text = origUser
+        Dim allowedOrigin As String = myICC.GetSQL(String.Format("SELECT `Value` from plugin_lantero_habitat_properties where `Name` = 'ScreenConnectRMM+AllowedOrigin'")) & ""
+        If allowedOrigin <> "" AndAlso allowedOrigin <> "-9999" Then
+            tbox_AllowedOrigin.Text = allowedOrigin
         End If
     End Sub
     Private Sub btn_Save_Click(sender As Object, e As EventArgs) Handles btn_Save.Click
