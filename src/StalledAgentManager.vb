@@ -163,21 +163,21 @@ Public Class StalledAgentManager
             ' give RunningCMDs = 6. Online is 'Yes' when the last contact was within 5 minutes.
             Dim StalledAgents As String = "SELECT IF(computers.LastContact > date_add(now(),interval -5 minute),'Yes','No') As Online,rs.computerid AS 'ComputerID', computers.name 'ComputerName',  rs.scriptid 'LastScriptID', COUNT(*) AS 'RunningCMDs', c.`dateupdated`  FROM runningscripts rs LEFT JOIN commands c USING (computerid) LEFT JOIN computers ON rs.computerid=computers.computerid  WHERE rs.running=1 AND c.status = 2 GROUP BY c.computerid;"
 
-            Dim offlineAgents As DataSet = myICC.GetDataSet(StalledAgents)
+            Dim stalledDS As DataSet = myICC.GetDataSet(StalledAgents)
             ' The label counts every row returned, including rows dropped by the RunCMD check
             ' below. The label can therefore be higher than the number of grid rows.
-            lbl_StalledAgents.Text = offlineAgents.Tables(0).Rows.Count
+            lbl_StalledAgents.Text = stalledDS.Tables(0).Rows.Count
             dgv_StalledAgents.Rows.Clear()
 
-            For i = 0 To offlineAgents.Tables(0).Rows.Count - 1
+            For i = 0 To stalledDS.Tables(0).Rows.Count - 1
                 Try
-                    Dim cmpid As String = CStr(offlineAgents.Tables(0).Rows(i).Item("ComputerID") & "")
-                    Dim cmpOnline As String = CStr(offlineAgents.Tables(0).Rows(i).Item("Online") & "")
-                    Dim cmp As String = CStr(offlineAgents.Tables(0).Rows(i).Item("ComputerName") & "")
-                    Dim SID As String = CStr(offlineAgents.Tables(0).Rows(i).Item("LastScriptID") & "")
-                    Dim RunCMD As Integer = offlineAgents.Tables(0).Rows(i).Item("RunningCMDs")
+                    Dim cmpid As String = CStr(stalledDS.Tables(0).Rows(i).Item("ComputerID") & "")
+                    Dim cmpOnline As String = CStr(stalledDS.Tables(0).Rows(i).Item("Online") & "")
+                    Dim cmp As String = CStr(stalledDS.Tables(0).Rows(i).Item("ComputerName") & "")
+                    Dim SID As String = CStr(stalledDS.Tables(0).Rows(i).Item("LastScriptID") & "")
+                    Dim RunCMD As Integer = stalledDS.Tables(0).Rows(i).Item("RunningCMDs")
 
-                    Dim LastTimeRun As String = CStr(offlineAgents.Tables(0).Rows(i).Item("dateupdated") & "")
+                    Dim LastTimeRun As String = CStr(stalledDS.Tables(0).Rows(i).Item("dateupdated") & "")
                     ' Only computers with at least 2 counted pairs are listed.
                     If RunCMD >= 2 Then
                         Dim image As Image = My.Resources.bullet_green
