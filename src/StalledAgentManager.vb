@@ -208,17 +208,17 @@ Public Class StalledAgentManager
             ' hours, which gives the green bullet that the tab legend describes.
             Dim offlineAgents As String = "SELECT c.computerid, c.name as ComputerName, a.name as ClientName, IF(c.LastContact > date_add(now(),interval -24 hour),'Yes','No') As SeenResently, c.LastContact from computers c LEFT JOIN clients a ON a.clientid = c.clientid WHERE c.LastContact < date_add(now(),interval -5 minute) ORDER BY a.Name;"
 
-            Dim offLine18 As DataSet = myICC.GetDataSet(offlineAgents)
-            lbl_OfflineAgents.Text = offLine18.Tables(0).Rows.Count
+            Dim offlineDS As DataSet = myICC.GetDataSet(offlineAgents)
+            lbl_OfflineAgents.Text = offlineDS.Tables(0).Rows.Count
             dgv_OfflineAgents.Rows.Clear()
 
-            For i = 0 To offLine18.Tables(0).Rows.Count - 1
+            For i = 0 To offlineDS.Tables(0).Rows.Count - 1
                 Try
-                    Dim cmpid As String = CStr(offLine18.Tables(0).Rows(i).Item("ComputerID") & "")
-                    Dim cmp As String = CStr(offLine18.Tables(0).Rows(i).Item("ComputerName") & "")
-                    Dim lcl As String = CStr(offLine18.Tables(0).Rows(i).Item("ClientName") & "")
-                    Dim checkedin As String = CStr(offLine18.Tables(0).Rows(i).Item("SeenResently") & "")
-                    Dim lst As String = CStr(offLine18.Tables(0).Rows(i).Item("LastContact") & "")
+                    Dim cmpid As String = CStr(offlineDS.Tables(0).Rows(i).Item("ComputerID") & "")
+                    Dim cmp As String = CStr(offlineDS.Tables(0).Rows(i).Item("ComputerName") & "")
+                    Dim lcl As String = CStr(offlineDS.Tables(0).Rows(i).Item("ClientName") & "")
+                    Dim checkedin As String = CStr(offlineDS.Tables(0).Rows(i).Item("SeenResently") & "")
+                    Dim lst As String = CStr(offlineDS.Tables(0).Rows(i).Item("LastContact") & "")
                     Dim image As Image = My.Resources.bullet_green
                     If checkedin = "No" Then
                         image = My.Resources.bullet_red
