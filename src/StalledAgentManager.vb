@@ -23,7 +23,7 @@ Public Class StalledAgentManager
     End Sub
 
 #Region "Stalled Agent Form Loading Functions"
-    Private Sub MainMenuForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub StalledAgentManager_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' This is a row count, not the stored value. Debug is 1 only when exactly one matching
         ' property row exists.
         Debug = myICC.GetSQL(String.Format("SELECT Count(`Value`) from plugin_lantero_habitat_properties where `Name` = 'StalledAgentDebug' and Value = '1';"))
@@ -163,21 +163,21 @@ Public Class StalledAgentManager
             ' give RunningCMDs = 6. Online is 'Yes' when the last contact was within 5 minutes.
             Dim StalledAgents As String = "SELECT IF(computers.LastContact > date_add(now(),interval -5 minute),'Yes','No') As Online,rs.computerid AS 'ComputerID', computers.name 'ComputerName',  rs.scriptid 'LastScriptID', COUNT(*) AS 'RunningCMDs', c.`dateupdated`  FROM runningscripts rs LEFT JOIN commands c USING (computerid) LEFT JOIN computers ON rs.computerid=computers.computerid  WHERE rs.running=1 AND c.status = 2 GROUP BY c.computerid;"
 
-            Dim offlineAgents As DataSet = myICC.GetDataSet(StalledAgents)
+            Dim stalledDS As DataSet = myICC.GetDataSet(StalledAgents)
             ' The label counts every row returned, including rows dropped by the RunCMD check
             ' below. The label can therefore be higher than the number of grid rows.
-            lbl_StalledAgents.Text = offlineAgents.Tables(0).Rows.Count
+            lbl_StalledAgents.Text = stalledDS.Tables(0).Rows.Count
             dgv_StalledAgents.Rows.Clear()
 
-            For i = 0 To offlineAgents.Tables(0).Rows.Count - 1
+            For i = 0 To stalledDS.Tables(0).Rows.Count - 1
                 Try
-                    Dim cmpid As String = CStr(offlineAgents.Tables(0).Rows(i).Item("ComputerID") & "")
-                    Dim cmpOnline As String = CStr(offlineAgents.Tables(0).Rows(i).Item("Online") & "")
-                    Dim cmp As String = CStr(offlineAgents.Tables(0).Rows(i).Item("ComputerName") & "")
-                    Dim SID As String = CStr(offlineAgents.Tables(0).Rows(i).Item("LastScriptID") & "")
-                    Dim RunCMD As Integer = offlineAgents.Tables(0).Rows(i).Item("RunningCMDs")
+                    Dim cmpid As String = CStr(stalledDS.Tables(0).Rows(i).Item("ComputerID") & "")
+                    Dim cmpOnline As String = CStr(stalledDS.Tables(0).Rows(i).Item("Online") & "")
+                    Dim cmp As String = CStr(stalledDS.Tables(0).Rows(i).Item("ComputerName") & "")
+                    Dim SID As String = CStr(stalledDS.Tables(0).Rows(i).Item("LastScriptID") & "")
+                    Dim RunCMD As Integer = stalledDS.Tables(0).Rows(i).Item("RunningCMDs")
 
-                    Dim LastTimeRun As String = CStr(offlineAgents.Tables(0).Rows(i).Item("dateupdated") & "")
+                    Dim LastTimeRun As String = CStr(stalledDS.Tables(0).Rows(i).Item("dateupdated") & "")
                     ' Only computers with at least 2 counted pairs are listed.
                     If RunCMD >= 2 Then
                         Dim image As Image = My.Resources.bullet_green
@@ -208,17 +208,17 @@ Public Class StalledAgentManager
             ' hours, which gives the green bullet that the tab legend describes.
             Dim offlineAgents As String = "SELECT c.computerid, c.name as ComputerName, a.name as ClientName, IF(c.LastContact > date_add(now(),interval -24 hour),'Yes','No') As SeenResently, c.LastContact from computers c LEFT JOIN clients a ON a.clientid = c.clientid WHERE c.LastContact < date_add(now(),interval -5 minute) ORDER BY a.Name;"
 
-            Dim offLine18 As DataSet = myICC.GetDataSet(offlineAgents)
-            lbl_OfflineAgents.Text = offLine18.Tables(0).Rows.Count
+            Dim offlineDS As DataSet = myICC.GetDataSet(offlineAgents)
+            lbl_OfflineAgents.Text = offlineDS.Tables(0).Rows.Count
             dgv_OfflineAgents.Rows.Clear()
 
-            For i = 0 To offLine18.Tables(0).Rows.Count - 1
+            For i = 0 To offlineDS.Tables(0).Rows.Count - 1
                 Try
-                    Dim cmpid As String = CStr(offLine18.Tables(0).Rows(i).Item("ComputerID") & "")
-                    Dim cmp As String = CStr(offLine18.Tables(0).Rows(i).Item("ComputerName") & "")
-                    Dim lcl As String = CStr(offLine18.Tables(0).Rows(i).Item("ClientName") & "")
-                    Dim checkedin As String = CStr(offLine18.Tables(0).Rows(i).Item("SeenResently") & "")
-                    Dim lst As String = CStr(offLine18.Tables(0).Rows(i).Item("LastContact") & "")
+                    Dim cmpid As String = CStr(offlineDS.Tables(0).Rows(i).Item("ComputerID") & "")
+                    Dim cmp As String = CStr(offlineDS.Tables(0).Rows(i).Item("ComputerName") & "")
+                    Dim lcl As String = CStr(offlineDS.Tables(0).Rows(i).Item("ClientName") & "")
+                    Dim checkedin As String = CStr(offlineDS.Tables(0).Rows(i).Item("SeenResently") & "")
+                    Dim lst As String = CStr(offlineDS.Tables(0).Rows(i).Item("LastContact") & "")
                     Dim image As Image = My.Resources.bullet_green
                     If checkedin = "No" Then
                         image = My.Resources.bullet_red
@@ -281,7 +281,7 @@ Public Class StalledAgentManager
 #End Region
 
 #Region "Right Click Menu Selections"
-    Private Sub dvg_SystemOptionsMenuSelect(sender As Object, e As MouseEventArgs) Handles dgv_StalledAgents.MouseClick
+    Private Sub dgv_StalledAgents_MouseClick(sender As Object, e As MouseEventArgs) Handles dgv_StalledAgents.MouseClick
         ' If this was a right mouse click
         If (e.Button = System.Windows.Forms.MouseButtons.Right) Then
             ' If clicked on controls, then show context menu
@@ -300,7 +300,7 @@ Public Class StalledAgentManager
         End If
     End Sub
 
-    Private Sub dvg_SystemOptionsMenuSelectOfflineAgents(sender As Object, e As MouseEventArgs) Handles dgv_OfflineAgents.MouseClick
+    Private Sub dgv_OfflineAgents_MouseClick(sender As Object, e As MouseEventArgs) Handles dgv_OfflineAgents.MouseClick
         ' If this was a right mouse click
         If (e.Button = System.Windows.Forms.MouseButtons.Right) Then
             ' If clicked on controls, then show context menu
@@ -317,7 +317,7 @@ Public Class StalledAgentManager
         End If
     End Sub
 
-    Private Sub dvg_SystemOptionsMenuSelectOfflineSCAgents(sender As Object, e As MouseEventArgs) Handles dgv_OfflineSCAgents.MouseClick
+    Private Sub dgv_OfflineSCAgents_MouseClick(sender As Object, e As MouseEventArgs) Handles dgv_OfflineSCAgents.MouseClick
         ' If this was a right mouse click
         If (e.Button = System.Windows.Forms.MouseButtons.Right) Then
             ' If clicked on controls, then show context menu
@@ -363,7 +363,7 @@ Public Class StalledAgentManager
         End Try
     End Sub
 
-    Private Sub MissingWindowsMenuSelect_SetAccessCode_Click(sender As Object, e As EventArgs) Handles MenuItem_SetAccessCode.Click
+    Private Sub StalledAgentsMenuSelect_SetAccessCode_Click(sender As Object, e As EventArgs) Handles MenuItem_SetAccessCode.Click
         Try
             Dim ctr As New StalledAgent_SetForm(myICC)
             ctr.Show()
@@ -372,7 +372,7 @@ Public Class StalledAgentManager
         End Try
     End Sub
 
-    Private Sub MissingWindowsMenuSelect_Item_Click(sender As Object, e As EventArgs) Handles MenuItem_Clear.Click
+    Private Sub StalledAgentsMenuSelect_Item_Click(sender As Object, e As EventArgs) Handles MenuItem_Clear.Click
         Try
 
             Dim row As Integer = CInt(dgv_StalledAgents.CurrentRow.Index)
@@ -386,7 +386,7 @@ Public Class StalledAgentManager
         End Try
     End Sub
 
-    Private Sub MissingWindowsMenuSelect_Item_OpenConsoleClick(sender As Object, e As EventArgs) Handles MenuItem_OpenConsole.Click
+    Private Sub StalledAgentsMenuSelect_Item_OpenConsoleClick(sender As Object, e As EventArgs) Handles MenuItem_OpenConsole.Click
         Try
 
             Dim row As Integer = CInt(dgv_StalledAgents.CurrentRow.Index)
@@ -403,7 +403,7 @@ Public Class StalledAgentManager
         End Try
     End Sub
 
-    Private Sub MissingWindowsMenuSelect_Item_ScreenconnectClick(sender As Object, e As EventArgs) Handles MenuItem_ScreenConnect.Click
+    Private Sub StalledAgentsMenuSelect_Item_ScreenconnectClick(sender As Object, e As EventArgs) Handles MenuItem_ScreenConnect.Click
         Try
 
             Dim row As Integer = CInt(dgv_StalledAgents.CurrentRow.Index)
