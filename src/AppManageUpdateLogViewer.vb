@@ -15,7 +15,7 @@ Public Class AppManageUpdateLogViewer
         mComputerID = CInt(ID)
     End Sub
 
-    Private Sub AgentStatus_uc_VisibleChanged(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub AppManageUpdateLogViewer_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' Doubling backslashes and quotes keeps the app name inside the SQL string literal;
         ' Nothing becomes empty.

@@ -19,7 +19,7 @@ Public Class ExcludeListForm
 
     End Sub
 
-    Private Sub View_Meun_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub ExcludeListForm_Load(sender As Object, e As EventArgs) Handles Me.Load
 
         loadExcludeList()
 

@@ -10,7 +10,7 @@ Public Class MapDriveForm
         ComputerID = ID
         ClientID = CID
     End Sub
-    Private Sub View_Meun_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub MapDriveForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         cbox_Console.SelectedIndex = 0
         cbox_DriveLetter.SelectedIndex = 24

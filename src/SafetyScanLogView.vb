@@ -16,7 +16,7 @@ Public Class SafetyScanLogView
 
     End Sub
 
-    Private Sub View_Meun_Load(ByVal sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub SafetyScanLogView_Load(ByVal sender As Object, e As EventArgs) Handles MyBase.Load
 
         Try
             Dim qry = String.Format("SELECT ScanLog FROM `plugin_lantero_habitat_safety_scans` WHERE ComputerID ='{0}';", mComputerID)

@@ -56,7 +56,7 @@ Public Class WifiScannerLocationView
         End Try
     End Sub
 
-    Private Sub View_Meun_Load(sender As System.Object, e As System.EventArgs) Handles Me.VisibleChanged
+    Private Sub WifiScannerLocationView_VisibleChanged(sender As System.Object, e As System.EventArgs) Handles Me.VisibleChanged
         If Not Me.Visible Then Exit Sub
         Try
             ' GetSQL gives "-9999" when the location has no switch row yet, which reads as enabled.
@@ -159,7 +159,7 @@ Public Class WifiScannerLocationView
     ''' This runs on the UI thread, so Refresh forces the new caption to paint before the queries
     ''' below block the control.
     ''' </summary>
-    Private Sub btn_RescanLoaction_Click(sender As System.Object, e As System.EventArgs) Handles btn_ScanLocation.Click
+    Private Sub btn_ScanLocation_Click(sender As System.Object, e As System.EventArgs) Handles btn_ScanLocation.Click
         btn_ScanLocation.Text = "Pushing Scans.."
         btn_ScanLocation.Refresh()
 
