@@ -3,7 +3,7 @@ Imports LabTech.Interfaces
 
 Public Class AppManageUpdateLogViewer
 
-    Private AppID As String
+    Private AppName As String
     Private mComputerID As Integer
     Private myICC As IControlCenter
     Private MyMessage As String = ""
@@ -11,7 +11,7 @@ Public Class AppManageUpdateLogViewer
     Sub New(ByVal objClient As IControlCenter, ByVal ID As String, ByVal App As String)
         InitializeComponent()
         myICC = objClient
-        AppID = App
+        AppName = App
         mComputerID = CInt(ID)
     End Sub
 
@@ -19,7 +19,7 @@ Public Class AppManageUpdateLogViewer
 
         ' Doubling backslashes and quotes keeps the app name inside the SQL string literal;
         ' Nothing becomes empty.
-        MyMessage = Convert.ToString(myICC.GetSQL(String.Format("SELECT Message FROM plugin_lantero_habitat_app_manage_update_log WHERE AgentID = '{0}' and AppName = '{1}' ", mComputerID, If(AppID, "").Replace("\", "\\").Replace("'", "''"))))
+        MyMessage = Convert.ToString(myICC.GetSQL(String.Format("SELECT Message FROM plugin_lantero_habitat_app_manage_update_log WHERE AgentID = '{0}' and AppName = '{1}' ", mComputerID, If(AppName, "").Replace("\", "\\").Replace("'", "''"))))
         ' An empty or "-9999" result counts as no stored log.
         If MyMessage <> "" AndAlso MyMessage <> "-9999" Then
             tbox_Message.Text = MyMessage
