@@ -18,7 +18,7 @@ Public Class WifiScannerLocationView
     Dim SuperAdminID As String = ""
     Dim myICC2 As IControlCenter2
     Dim SquidLicense As Object
-    Dim myLoc As Integer = 0
+    Dim LocationDisabled As Integer = 0
 
     ''' <summary>
     ''' The same client object is held under both interfaces, so construction throws if it does not
@@ -35,12 +35,12 @@ Public Class WifiScannerLocationView
     End Sub
 
     ''' <summary>
-    ''' A myLoc of 1 means scanning is off, so both grids are emptied instead of queried. Any
+    ''' A LocationDisabled of 1 means scanning is off, so both grids are emptied instead of queried. Any
     ''' exception here is dropped without a message.
     ''' </summary>
     Private Sub loadData()
         Try
-            If myLoc = 1 Then
+            If LocationDisabled = 1 Then
                 ' This does not fire CheckedChanged again when the box is already checked, because
                 ' that event is raised only on a change.
                 cbox_DisableLocation.Checked = True
@@ -60,7 +60,7 @@ Public Class WifiScannerLocationView
         If Not Me.Visible Then Exit Sub
         Try
             ' GetSQL gives "-9999" when the location has no switch row yet, which reads as enabled.
-            myLoc = CInt(Val(myICC.GetSQL(String.Format("SELECT `Value` FROM plugin_p4a_habitat_properties WHERE `Name` = 'WiFiScannerLocationDisabled-{0}'", LocationID))))
+            LocationDisabled = CInt(Val(myICC.GetSQL(String.Format("SELECT `Value` FROM plugin_p4a_habitat_properties WHERE `Name` = 'WiFiScannerLocationDisabled-{0}'", LocationID))))
             loadData()
         Catch ex As Exception
             myICC.LogMessage("Habitat Wifi Scanner failed to load -> " & ex.Message)
@@ -77,12 +77,12 @@ Public Class WifiScannerLocationView
             If cbox_DisableLocation.Checked Then
                 myICC.SetSQL(String.Format("REPLACE INTO plugin_p4a_habitat_properties (`Name`,`Value`) Values ('WiFiScannerLocationDisabled-{0}','1')", LocationID))
 
-                myLoc = 1
+                LocationDisabled = 1
                 loadData()
             Else
                 myICC.SetSQL(String.Format("REPLACE INTO plugin_p4a_habitat_properties (`Name`,`Value`) Values ('WiFiScannerLocationDisabled-{0}','0')", LocationID))
 
-                myLoc = 0
+                LocationDisabled = 0
                 loadData()
             End If
 
@@ -171,11 +171,11 @@ Public Class WifiScannerLocationView
             Dim scriptID As Integer = Integer.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat WIFI Scan Service' LIMIT 1"))
             ' Only computers with a Wifi adapter that made contact in the last 5 minutes are
             ' queued. Distinct keeps a computer with several adapters down to one scan.
-            Dim scriptsql As String = String.Format("SELECT Distinct(a.ComputerID) As ComputerID  FROM v_networkadapters a LEFT JOIN computers c On a.ComputerID = c.ComputerID WHERE a.AdapterType = 'Wifi adapter' and c.LocationID = '{0}' and c.LastContact > date_add(now(),interval -5 minute);", LocationID)
-            Dim datasets As DataSet = myICC.GetDataSet(scriptsql)
-            For i As Integer = 0 To (datasets.Tables(0).Rows.Count - 1) Step 1
+            Dim computerSql As String = String.Format("SELECT Distinct(a.ComputerID) As ComputerID  FROM v_networkadapters a LEFT JOIN computers c On a.ComputerID = c.ComputerID WHERE a.AdapterType = 'Wifi adapter' and c.LocationID = '{0}' and c.LastContact > date_add(now(),interval -5 minute);", LocationID)
+            Dim dsComputers As DataSet = myICC.GetDataSet(computerSql)
+            For i As Integer = 0 To (dsComputers.Tables(0).Rows.Count - 1) Step 1
                 'Loop through each computer in that locaiton and push the scan to it.
-                Dim computerID As Integer = Integer.Parse(datasets.Tables(0).Rows(i).Item("ComputerID"))
+                Dim computerID As Integer = Integer.Parse(dsComputers.Tables(0).Rows(i).Item("ComputerID"))
                 ' ClientSideScript is always False, so Priority is always "8".
                 Dim ClientSideScript As Boolean = False
                 Dim Priority As String
