@@ -38,13 +38,10 @@ Public Class ExcludeListForm
             Next
         End If
 
-        Dim ut As String = ""
-
         ' Backslashes and single quotes are doubled so the list stays inside the MySQL string
         ' literal. ON DUPLICATE KEY UPDATE keeps one row per client and replaces its list on each
         ' save.
-        ut = String.Format("INSERT INTO plugin_lantero_habitat_printerstatus_clients (ClientID,ExcludeList) Values ({0},'{1}') ON DUPLICATE KEY UPDATE ExcludeList=Values(ExcludeList)", ClientID, excludeStr.Replace("\", "\\").Replace("'", "''"))
-        myICC.SetSQL(ut)
+        myICC.SetSQL(String.Format("INSERT INTO plugin_lantero_habitat_printerstatus_clients (ClientID,ExcludeList) Values ({0},'{1}') ON DUPLICATE KEY UPDATE ExcludeList=Values(ExcludeList)", ClientID, excludeStr.Replace("\", "\\").Replace("'", "''")))
         Me.Close()
 
 

@@ -20,8 +20,7 @@ Public Class SafetyScanLogView
 
         Try
             Dim qry = String.Format("SELECT ScanLog FROM `plugin_lantero_habitat_safety_scans` WHERE ComputerID ='{0}';", mComputerID)
-            Dim outLog = myICC.GetSQL(qry)
-            tbox_Log.Text = outLog
+            tbox_Log.Text = myICC.GetSQL(qry)
 
         Catch ex As Exception
             ' Any exception leaves the viewer empty and shows only this message; details are
