@@ -19,7 +19,7 @@ Public Class MapDriveForm
     Private Sub btn_MapIt_Click(sender As Object, e As EventArgs) Handles btn_MapIt.Click
         Dim targetDriveLetter As String = ""
         Dim targetConsole As String = ""
-        Dim targetNetworkPath As String = tbox_NetPath.Text.ToString
+        Dim targetNetworkPath As String = tbox_NetPath.Text
         targetNetworkPath = targetNetworkPath.Replace("\", "\\") ' gives us latitude
         targetNetworkPath = targetNetworkPath.Replace("'", "''")
         Try
@@ -41,16 +41,16 @@ Public Class MapDriveForm
             If rb_MapClient_Yes.Checked = True Then targetClient = "Yes"
 
             Dim targetUser As String = ""
-            If tbox_Username.Text.ToString = "" Then
+            If tbox_Username.Text = "" Then
                 ' we have no user name, lets stay with the account that runs the scripts. (save creds and special characters will bite us in the ass here)
             Else
-                targetUser = String.Format("/user:{0}", tbox_Username.Text.ToString)
+                targetUser = String.Format("/user:{0}", tbox_Username.Text)
                 targetUser = targetUser.Replace("\", "\\") ' gives us latitude
                 targetUser = targetUser.Replace("'", "''")
                 targetSaveCreds = ""
             End If
 
-            Dim targetPassword As String = tbox_Password.Text.ToString
+            Dim targetPassword As String = tbox_Password.Text
             targetPassword = targetPassword.Replace("\", "\\").Replace("'", "''")
             If targetUser = "" Then targetPassword = ""
 
