@@ -35,7 +35,7 @@ Partial Class WifiScannerLocationView
         Me.Column10 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Column1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Column2 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.FILEID = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.IPAddress = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Column3 = New System.Windows.Forms.DataGridViewImageColumn()
         Me.Column4 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Column5 = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -167,7 +167,7 @@ Partial Class WifiScannerLocationView
         Me.dgv_Wifiscans.BackgroundColor = System.Drawing.SystemColors.ControlLightLight
         Me.dgv_Wifiscans.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.dgv_Wifiscans.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.dgv_Wifiscans.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column10, Me.Column1, Me.Column2, Me.FILEID, Me.Column3, Me.Column4, Me.Column5})
+        Me.dgv_Wifiscans.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column10, Me.Column1, Me.Column2, Me.IPAddress, Me.Column3, Me.Column4, Me.Column5})
         Me.dgv_Wifiscans.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgv_Wifiscans.Location = New System.Drawing.Point(0, 0)
         Me.dgv_Wifiscans.MultiSelect = False
@@ -200,13 +200,13 @@ Partial Class WifiScannerLocationView
         Me.Column2.Name = "Column2"
         Me.Column2.ReadOnly = True
         '
-        'FILEID
+        'IPAddress
         '
-        Me.FILEID.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.None
-        Me.FILEID.HeaderText = "IP Address"
-        Me.FILEID.Name = "FILEID"
-        Me.FILEID.ReadOnly = True
-        Me.FILEID.Width = 120
+        Me.IPAddress.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.None
+        Me.IPAddress.HeaderText = "IP Address"
+        Me.IPAddress.Name = "IPAddress"
+        Me.IPAddress.ReadOnly = True
+        Me.IPAddress.Width = 120
         '
         'Column3
         '
@@ -420,7 +420,7 @@ Partial Class WifiScannerLocationView
     Friend WithEvents Column10 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents FILEID As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents IPAddress As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column3 As System.Windows.Forms.DataGridViewImageColumn
     Friend WithEvents Column4 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column5 As System.Windows.Forms.DataGridViewTextBoxColumn
