@@ -66,17 +66,17 @@ Public Class ScriptFunction_ADPasswordExpiredScan
                 Dim StringToSend As String = scriptLocation & "!!!!!" & Convert.ToString(My.Resources.HabitatADPasswordScan)
                 StringToSend = StringToSend.Replace("@LDAPRoot@", LDAPRoot)
 
-                cmdID = myICC.SendCommand(CType(ComputerID, Integer), 49, StringToSend)
-                While CInt(myICC.GetSQL($"Select Status from commands where cmdid={cmdID}")) < 3
+                cmdID = myICC.SendCommand(CType(ComputerID, Integer), SoftTypes.PatchManagerScript, StringToSend)
+                While CInt(myICC.GetSQL($"Select Status from commands where cmdid={cmdID}")) < CommandStatus.Executed_Failed
                     Threading.Thread.Sleep(1000)
                     If DateTime.Now > deadline Then Throw New TimeoutException()
                 End While
                 PSOutput = myICC.GetCommandOutput(cmdID)
                 If PSOutput.Contains("OK") Then
                     PSCommand = $"@powershell -NoProfile -ExecutionPolicy unrestricted -File {scriptLocation}"
-                    cmdID = myICC.SendCommand(CType(ComputerID, Integer), 2, "cmd!!! /C " & PSCommand)
+                    cmdID = myICC.SendCommand(CType(ComputerID, Integer), SoftTypes.Powershel, "cmd!!! /C " & PSCommand)
 
-                    While CInt(myICC.GetSQL($"Select Status from commands where cmdid={cmdID}")) < 3
+                    While CInt(myICC.GetSQL($"Select Status from commands where cmdid={cmdID}")) < CommandStatus.Executed_Failed
                         Threading.Thread.Sleep(1000)
                         If DateTime.Now > deadline Then Throw New TimeoutException()
                     End While

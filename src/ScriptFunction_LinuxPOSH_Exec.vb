@@ -57,14 +57,14 @@ Public Class ScriptFunction_LinuxPOSH_Exec
             Dim PSOutput As String = ""
             'Lets first ensure this is a linux system
             If myICC.GetComputer(CType(mComputerID, Integer)).OS.Contains("Linux") Then
-                cmdID = myICC.SendCommand(CType(mComputerID, Integer), 2, "cd /tmp/ && test -f /usr/bin/pwsh && echo ""File Exists""")
-                While CInt(myICC.GetSQL($"Select Status from commands where cmdid={cmdID}")) < 3
+                cmdID = myICC.SendCommand(CType(mComputerID, Integer), SoftTypes.Powershel, "cd /tmp/ && test -f /usr/bin/pwsh && echo ""File Exists""")
+                While CInt(myICC.GetSQL($"Select Status from commands where cmdid={cmdID}")) < CommandStatus.Executed_Failed
                     Threading.Thread.Sleep(1500)
                     If DateTime.Now > deadline Then Throw New TimeoutException()
                 End While
                 If myICC.GetCommandOutput(cmdID).Contains("File Exists") Then
-                    cmdID = myICC.SendCommand(CType(mComputerID, Integer), 2, "cd /tmp/ && /usr/bin/pwsh -NoProfile -ExecutionPolicy unrestricted -EncodedCommand " & Convert.ToBase64String(Text.Encoding.Unicode.GetBytes(POSHCommand)))
-                    While CInt(myICC.GetSQL($"Select Status from commands where cmdid={cmdID}")) < 3
+                    cmdID = myICC.SendCommand(CType(mComputerID, Integer), SoftTypes.Powershel, "cd /tmp/ && /usr/bin/pwsh -NoProfile -ExecutionPolicy unrestricted -EncodedCommand " & Convert.ToBase64String(Text.Encoding.Unicode.GetBytes(POSHCommand)))
+                    While CInt(myICC.GetSQL($"Select Status from commands where cmdid={cmdID}")) < CommandStatus.Executed_Failed
                         Threading.Thread.Sleep(1500)
                         If DateTime.Now > deadline Then Throw New TimeoutException()
                     End While

@@ -58,14 +58,14 @@ Public Class ScriptFunction_POSH_command_Exec
                 'Lets get our Habitat POSH command for running
                 'Now lets determine if Linux or Windows as this will determine how we execute the command.
                 If myICC.GetComputer(CType(mComputerID, Integer)).OS.Contains("Linux") Then 'Look for LabTech Agent For Debian Linux
-                    Dim cmdID = myICC.SendCommand(CType(mComputerID, Integer), 2, "cd /tmp/ && test -f /usr/bin/pwsh && echo ""File Exists""")
-                    While CInt(myICC.GetSQL($"Select Status from commands where cmdid={cmdID}")) < 3
+                    Dim cmdID = myICC.SendCommand(CType(mComputerID, Integer), SoftTypes.Powershel, "cd /tmp/ && test -f /usr/bin/pwsh && echo ""File Exists""")
+                    While CInt(myICC.GetSQL($"Select Status from commands where cmdid={cmdID}")) < CommandStatus.Executed_Failed
                         Threading.Thread.Sleep(1500)
                         If DateTime.Now > deadline Then Throw New TimeoutException()
                     End While
                     If myICC.GetCommandOutput(cmdID).Contains("File Exists") Then
-                        cmdID = myICC.SendCommand(CType(mComputerID, Integer), 2, "cd /tmp/ && /usr/bin/pwsh -NoProfile -ExecutionPolicy unrestricted -EncodedCommand " & Convert.ToBase64String(Text.Encoding.Unicode.GetBytes(theCMD)))
-                        While CInt(myICC.GetSQL($"Select Status from commands where cmdid={cmdID}")) < 3
+                        cmdID = myICC.SendCommand(CType(mComputerID, Integer), SoftTypes.Powershel, "cd /tmp/ && /usr/bin/pwsh -NoProfile -ExecutionPolicy unrestricted -EncodedCommand " & Convert.ToBase64String(Text.Encoding.Unicode.GetBytes(theCMD)))
+                        While CInt(myICC.GetSQL($"Select Status from commands where cmdid={cmdID}")) < CommandStatus.Executed_Failed
                             Threading.Thread.Sleep(1500)
                             If DateTime.Now > deadline Then Throw New TimeoutException()
                         End While
@@ -74,14 +74,14 @@ Public Class ScriptFunction_POSH_command_Exec
                         PSOutput = "Powershell executable not found at location /usr/bin/pwsh exiting... "
                     End If
                 ElseIf myICC.GetComputer(CType(mComputerID, Integer)).OS.Contains("Mac") Then 'Look for LabTech Agent For macos/Darwin
-                    Dim cmdID = myICC.SendCommand(CType(mComputerID, Integer), 2, "cd /tmp/ && test -f /usr/local/bin/pwsh && echo ""File Exists""")
-                    While CInt(myICC.GetSQL($"Select Status from commands where cmdid={cmdID}")) < 3
+                    Dim cmdID = myICC.SendCommand(CType(mComputerID, Integer), SoftTypes.Powershel, "cd /tmp/ && test -f /usr/local/bin/pwsh && echo ""File Exists""")
+                    While CInt(myICC.GetSQL($"Select Status from commands where cmdid={cmdID}")) < CommandStatus.Executed_Failed
                         Threading.Thread.Sleep(1500)
                         If DateTime.Now > deadline Then Throw New TimeoutException()
                     End While
                     If myICC.GetCommandOutput(cmdID).Contains("File Exists") Then
-                        cmdID = myICC.SendCommand(CType(mComputerID, Integer), 2, "cd /tmp/ && /usr/local/bin/pwsh -NoProfile -ExecutionPolicy unrestricted -EncodedCommand " & Convert.ToBase64String(Text.Encoding.Unicode.GetBytes(theCMD)))
-                        While CInt(myICC.GetSQL($"Select Status from commands where cmdid={cmdID}")) < 3
+                        cmdID = myICC.SendCommand(CType(mComputerID, Integer), SoftTypes.Powershel, "cd /tmp/ && /usr/local/bin/pwsh -NoProfile -ExecutionPolicy unrestricted -EncodedCommand " & Convert.ToBase64String(Text.Encoding.Unicode.GetBytes(theCMD)))
+                        While CInt(myICC.GetSQL($"Select Status from commands where cmdid={cmdID}")) < CommandStatus.Executed_Failed
                             Threading.Thread.Sleep(1500)
                             If DateTime.Now > deadline Then Throw New TimeoutException()
                         End While
@@ -93,8 +93,8 @@ Public Class ScriptFunction_POSH_command_Exec
                     'Lets create OneLine Script as string for now.
                     Dim OneLineScriptString As String = $"@powershell -NoProfile -ExecutionPolicy unrestricted -EncodedCommand {Convert.ToBase64String(Text.Encoding.Unicode.GetBytes(theCMD))}"
                     'Now lets execute our file.
-                    Dim cmdID = myICC.SendCommand(CType(mComputerID, Integer), 2, "cmd.exe!!! /c " & OneLineScriptString)
-                    While CInt(myICC.GetSQL($"Select Status from commands where cmdid={cmdID}")) < 3
+                    Dim cmdID = myICC.SendCommand(CType(mComputerID, Integer), SoftTypes.Powershel, "cmd.exe!!! /c " & OneLineScriptString)
+                    While CInt(myICC.GetSQL($"Select Status from commands where cmdid={cmdID}")) < CommandStatus.Executed_Failed
                         Threading.Thread.Sleep(1500)
                         If DateTime.Now > deadline Then Throw New TimeoutException()
                     End While
