@@ -57,7 +57,7 @@ Public Class ScriptFunction_ADPasswordExpiredScan
             Dim PSOutput As String = ""
             Dim tmpDirectory = "c:\windows\ltsvc\"
 
-            Dim myAgentID As String = CStr(myICC.GetComputer(CInt(ComputerID)).ClientID)
+            Dim clientID As String = CStr(myICC.GetComputer(CInt(ComputerID)).ClientID)
 
             If myICC.GetComputer(CType(ComputerID, Integer)).OS.Contains("Windows") Then
 
@@ -86,9 +86,9 @@ Public Class ScriptFunction_ADPasswordExpiredScan
 
                     ' Only the ('%clientid%','UPN','Name',DaysLeft) rows are taken from the output, as values, so the agent's text never runs as SQL.
                     Dim OutputWithClient = String.Join(",", From row As Text.RegularExpressions.Match In Text.RegularExpressions.Regex.Matches(PSOutput, "\('%clientid%','((?:[^']|'')*)','((?:[^']|'')*)',(-?\d+)\)")
-                                                            Select $"('{myAgentID}','{row.Groups(1).Value.Replace("\", "\\")}','{row.Groups(2).Value.Replace("\", "\\")}',{row.Groups(3).Value})")
+                                                            Select $"('{clientID}','{row.Groups(1).Value.Replace("\", "\\")}','{row.Groups(2).Value.Replace("\", "\\")}',{row.Groups(3).Value})")
                     If OutputWithClient <> "" Then
-                        Dim sSQL As String = $"Delete from plugin_lantero_habitat_expiry_email WHERE ClientID = '{myAgentID}'; INSERT INTO  plugin_lantero_habitat_expiry_email (ClientID, UPN, Name, DaysLeft) Values {OutputWithClient};"
+                        Dim sSQL As String = $"Delete from plugin_lantero_habitat_expiry_email WHERE ClientID = '{clientID}'; INSERT INTO  plugin_lantero_habitat_expiry_email (ClientID, UPN, Name, DaysLeft) Values {OutputWithClient};"
                         myICC.SetSQL(sSQL)
                         Dim SQL2 As String = "UPDATE plugin_lantero_habitat_expiry_configure SET LastRun = NOW() Where ComputerID = " & CInt(ComputerID)
                         myICC.SetSQL(SQL2)
