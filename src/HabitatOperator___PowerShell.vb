@@ -100,8 +100,8 @@ Partial Public Class HabitatOperator___PowerShell
             ' The hour comes from the local clock as a two-digit string. At 04:59 it reads "04",
             ' so 4 < 5 and the update passes run. From 05:00 to 23:59 only the version scan is
             ' queued.
-            Dim tyme_time As Integer = CInt(DateTime.Now.ToString("HH"))
-            If tyme_time < 5 Then
+            Dim hour As Integer = CInt(DateTime.Now.ToString("HH"))
+            If hour < 5 Then
                 runUpdateDotNet()
                 runUpdatePoSh()
             Else
