@@ -73,8 +73,8 @@ Implements ISync
             'Adding LDAP Scan Script to run on target agents.
             Dim ScriptID As Integer = Integer.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat AD Password Expired Notifier' LIMIT 1"))
             Dim LDAPAgentID As Integer = Integer.Parse(LDAP_Devices.Tables(0).Rows(iLD)("ComputerID"))
-            Dim IsWindows As Boolean = False
-            Dim SQL As String = $"Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({LDAPAgentID},{ScriptID},Now(),0,false,{If(IsWindows = True, "10", "8")},'MYCMD=LDAPSCAN|',{"1"},{"CURDATE()"})"
+            Dim ScriptPriority As Boolean = False
+            Dim SQL As String = $"Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({LDAPAgentID},{ScriptID},Now(),0,false,{If(ScriptPriority = True, "10", "8")},'MYCMD=LDAPSCAN|',{"1"},{"CURDATE()"})"
             myICC.SetSQL(SQL)
             myICC.LogMessage("AD Password Expired Scanning -> ComputerID " & LDAPAgentID)
             Dim SQL2 As String = "UPDATE plugin_lantero_habitat_expiry_configure SET LastRun = NOW() Where ComputerID = " & LDAPAgentID
