@@ -262,13 +262,13 @@ Public Class CommandService
                         ' With a limit of 5, the last element keeps the rest of the path. For
                         ' example, C:\Program Files\LabTech\Logs\sub\Plugin_x.txt gives
                         ' "sub\Plugin_x.txt" as element 4, which is stored as LogName.
-                        Dim two As Array = Split(file, "\", 5)
-                        If two(4) <> "" Then
+                        Dim pathParts As Array = Split(file, "\", 5)
+                        If pathParts(4) <> "" Then
                             Dim line As Integer = 0
                             ' The file is read in full once just to report its line count, then
                             ' read again line by line.
                             Dim count As Integer = System.IO.File.ReadAllLines(file).Length
-                            myICC.LogMessage(String.Format("Habitat Command (Manual Parse Server Logs) The file [{1}] has [{0}] log entries", count, two(4)))
+                            myICC.LogMessage(String.Format("Habitat Command (Manual Parse Server Logs) The file [{1}] has [{0}] log entries", count, pathParts(4)))
 
                             Using objReader As New System.IO.StreamReader(file)
                             Do While objReader.Peek() <> -1
@@ -290,9 +290,9 @@ Public Class CommandService
                                 ' The date part a/b/c with time t becomes "c-a-b t".
                                 Dim logdate As String = $"{firstSplit(2)}-{firstSplit(0)}-{firstSplit(1)} {secondSplit(1)}"
                                 If line = 0 Then
-                                    valueString = $"('{SqlEscape(two(4).Trim())}','{SqlEscape(logdate)}','{SqlEscape(threeSplit(0).Trim())}','{message.Trim()}')"
+                                    valueString = $"('{SqlEscape(pathParts(4).Trim())}','{SqlEscape(logdate)}','{SqlEscape(threeSplit(0).Trim())}','{message.Trim()}')"
                                 Else
-                                    valueString = valueString & $",('{SqlEscape(two(4).Trim())}','{SqlEscape(logdate)}','{SqlEscape(threeSplit(0).Trim())}','{message.Trim()}')"
+                                    valueString = valueString & $",('{SqlEscape(pathParts(4).Trim())}','{SqlEscape(logdate)}','{SqlEscape(threeSplit(0).Trim())}','{message.Trim()}')"
                                 End If
                                 line = line + 1
                             Loop
