@@ -150,7 +150,6 @@ Public Class CommandService
             If ds.Tables(0).Rows.Count > 0 Then
                 myICC.LogMessage("Command Manager [version 1.0.1.3] has [" & ds.Tables(0).Rows.Count & "] pending commands")
                 For i = 0 To ds.Tables(0).Rows.Count - 1
-                    Dim step_id As Integer = 0
                     ' Appending "" turns a NULL column into an empty string.
                     Dim Command As String = ds.Tables(0).Rows(i)("Command") & ""
                     Dim Name As String = ds.Tables(0).Rows(i)("Name") & ""
@@ -158,7 +157,6 @@ Public Class CommandService
                     ' A NULL or non-numeric ID throws and ends the whole batch. The remaining
                     ' commands stay pending for the next cycle.
                     Dim ID As Integer = CInt(ds.Tables(0).Rows(i)("ID"))
-                    Dim result As String = ""
                     If Type = "MYSQL" Then
                         runSQLCommands(ID, Name, Command)
                     ElseIf Type = "HOSTCOMMAND" Then
