@@ -29,7 +29,7 @@ Public Class clsTabs_GhostFile
     Public ReadOnly Property Name As String Implements Interfaces.ITabs.Name
         Get
             ' Every class in this file returns this same name text.
-            Return "Habitat Config v" & Version
+            Return "Habitat Config v" & mVersion
         End Get
     End Property
 
@@ -42,7 +42,7 @@ Public Class clsTabs_GhostFile
         Catch ex As Exception
             ' ex.TargetSite names the method that threw, which may be inside a pane constructor
             ' rather than this method.
-            objHost.LogMessage("PluginHabitat v" & Version & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -71,7 +71,7 @@ Public Class clsTabs_GhostFile
             Return XPage
 
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & Version & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -84,7 +84,7 @@ Public Class clsTabs_GhostFile
         Try
             Return Nothing
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & Version & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -118,7 +118,7 @@ Public Class clsTabs_GhostFile
                 Return Nothing
             End If
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & Version & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
 
@@ -239,7 +239,7 @@ Public Class clsTabs_LAGM
 
     Public ReadOnly Property Name As String Implements Interfaces.ITabs.Name
         Get
-            Return "Habitat Config v" & Version
+            Return "Habitat Config v" & mVersion
         End Get
     End Property
 
@@ -250,7 +250,7 @@ Public Class clsTabs_LAGM
             Return Nothing
 
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & Version & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -273,7 +273,7 @@ Public Class clsTabs_LAGM
             Return XPage
 
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & Version & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -286,7 +286,7 @@ Public Class clsTabs_LAGM
         Try
             Return Nothing
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & Version & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -300,7 +300,7 @@ Public Class clsTabs_LAGM
             'return empty
             Return Nothing
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & Version & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -414,7 +414,7 @@ Public Class clsTabs_Brew
 
     Public ReadOnly Property Name As String Implements Interfaces.ITabs.Name
         Get
-            Return "Habitat Config v" & Version
+            Return "Habitat Config v" & mVersion
         End Get
     End Property
 
@@ -425,7 +425,7 @@ Public Class clsTabs_Brew
             Return Nothing
 
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & Version & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -438,7 +438,7 @@ Public Class clsTabs_Brew
         Try
             Return Nothing
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & Version & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -451,7 +451,7 @@ Public Class clsTabs_Brew
         Try
             Return Nothing
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & Version & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -482,7 +482,7 @@ Public Class clsTabs_Brew
                 Return Nothing
             End If
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & Version & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -595,7 +595,7 @@ Public Class clsTabs_LUM
 
     Public ReadOnly Property Name As String Implements Interfaces.ITabs.Name
         Get
-            Return "Habitat Config v" & Version
+            Return "Habitat Config v" & mVersion
         End Get
     End Property
 
@@ -606,7 +606,7 @@ Public Class clsTabs_LUM
             Return Nothing
 
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & Version & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -619,7 +619,7 @@ Public Class clsTabs_LUM
         Try
             Return Nothing
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & Version & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -632,7 +632,7 @@ Public Class clsTabs_LUM
         Try
             Return Nothing
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & Version & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -663,7 +663,7 @@ Public Class clsTabs_LUM
                 Return Nothing
             End If
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & Version & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
 
@@ -777,7 +777,7 @@ Public Class clsTabs_NETScanAgentConsole
 
     Public ReadOnly Property Name As String Implements Interfaces.ITabs.Name
         Get
-            Return "Habitat Config v" & Version
+            Return "Habitat Config v" & mVersion
         End Get
     End Property
 
@@ -787,7 +787,7 @@ Public Class clsTabs_NETScanAgentConsole
             Return Nothing
 
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & Version & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -800,7 +800,7 @@ Public Class clsTabs_NETScanAgentConsole
         Try
             Return Nothing
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & Version & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -814,7 +814,7 @@ Public Class clsTabs_NETScanAgentConsole
 
             Return Nothing
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & Version & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -836,7 +836,7 @@ Public Class clsTabs_NETScanAgentConsole
 
             Return Nothing
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & Version & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
