@@ -166,7 +166,7 @@ Partial Public Class clsPermissions
 
     Public ReadOnly Property Name() As String Implements IControlCenterPlugin.Name
         Get
-            Return "Habitat Permissions v" & CStr(1.0)
+            Return "Habitat Permissions v" & mVersion
         End Get
     End Property
 End Class

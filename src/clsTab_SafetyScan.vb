@@ -14,7 +14,7 @@ Public Class clsTab_SafetyScan : Implements ITabs
 
     Public ReadOnly Property Name() As String Implements LabTech.Interfaces.ITabs.Name
         Get
-            Return "Habitat Config v" & 1.0R
+            Return "Habitat Config v" & mVersion
         End Get
     End Property
 
@@ -22,7 +22,7 @@ Public Class clsTab_SafetyScan : Implements ITabs
         Try
             Return Nothing
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & 1.0R & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -44,7 +44,7 @@ Public Class clsTab_SafetyScan : Implements ITabs
             AddHandler objTab.ParentChanged, AddressOf OnTabLoad
             Return objTab
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & 1.0R & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -56,7 +56,7 @@ Public Class clsTab_SafetyScan : Implements ITabs
         Try
             Return Nothing
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & 1.0R & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -68,7 +68,7 @@ Public Class clsTab_SafetyScan : Implements ITabs
         Try
             Return Nothing
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & 1.0R & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function

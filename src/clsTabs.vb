@@ -24,9 +24,9 @@ Public Class clsTabs_PowerShell
 
     Public ReadOnly Property Name() As String Implements ITabs.Name
         Get
-            ' The Double 1.0 concatenates as "1", so this returns "Habitat Config v1". All five
+            ' mVersion, the Double 1, concatenates as "1", so this returns "Habitat Config v1". All five
             ' classes return this same name.
-            Return "Habitat Config v" & 1.0
+            Return "Habitat Config v" & mVersion
         End Get
     End Property
 
@@ -37,7 +37,7 @@ Public Class clsTabs_PowerShell
             ' The log reads "PluginHabitat v1 commited an error in " followed by the failing
             ' method and the message. TargetSite names the method that threw, which may be inside
             ' a view constructor.
-            objHost.LogMessage("PluginHabitat v" & 1.0 & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -68,7 +68,7 @@ Public Class clsTabs_PowerShell
         Catch ex As Exception
             ' TargetSite may name the console's constructor rather than ClientInit. Returning
             ' Nothing leaves the client screen without this tab.
-            objHost.LogMessage("PluginHabitat v" & 1.0 & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -81,7 +81,7 @@ Public Class clsTabs_PowerShell
         Try
             Return Nothing
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & 1.0 & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -105,7 +105,7 @@ Public Class clsTabs_PowerShell
             AddHandler NewTab.ParentChanged, AddressOf OnTabLoad
             Return NewTab
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & 1.0 & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -216,7 +216,7 @@ Public Class clsTabs_AppManage
 
     Public ReadOnly Property Name() As String Implements ITabs.Name
         Get
-            Return "Habitat Config v" & 1.0
+            Return "Habitat Config v" & mVersion
         End Get
     End Property
 
@@ -224,7 +224,7 @@ Public Class clsTabs_AppManage
         Try
             Return Nothing
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & 1.0 & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -249,7 +249,7 @@ Public Class clsTabs_AppManage
             AddHandler NewTab.ParentChanged, AddressOf OnTabLoad
             Return NewTab
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & 1.0 & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -262,7 +262,7 @@ Public Class clsTabs_AppManage
         Try
             Return Nothing
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & 1.0 & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -275,7 +275,7 @@ Public Class clsTabs_AppManage
         Try
             Return Nothing
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & 1.0 & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -377,7 +377,7 @@ Public Class clsTabs_WifiScanner
 
     Public ReadOnly Property Name() As String Implements ITabs.Name
         Get
-            Return "Habitat Config v" & 1.0
+            Return "Habitat Config v" & mVersion
         End Get
     End Property
 
@@ -386,7 +386,7 @@ Public Class clsTabs_WifiScanner
             Dim NewTab As New TabPage("Habitat")
             Return Nothing
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & 1.0 & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -399,7 +399,7 @@ Public Class clsTabs_WifiScanner
         Try
             Return Nothing
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & 1.0 & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -433,7 +433,7 @@ Public Class clsTabs_WifiScanner
                 Return Nothing
             End If
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & 1.0 & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -446,7 +446,7 @@ Public Class clsTabs_WifiScanner
         Try
             Return Nothing
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & 1.0 & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -547,7 +547,7 @@ Public Class clsTabs_WindowsBackup
 
     Public ReadOnly Property Name() As String Implements ITabs.Name
         Get
-            Return "Habitat Config v" & 1.0
+            Return "Habitat Config v" & mVersion
         End Get
     End Property
 
@@ -555,7 +555,7 @@ Public Class clsTabs_WindowsBackup
         Try
             Return Nothing
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & 1.0 & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -580,7 +580,7 @@ Public Class clsTabs_WindowsBackup
             AddHandler NewTab.ParentChanged, AddressOf OnTabLoad
             Return NewTab
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & 1.0 & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -593,7 +593,7 @@ Public Class clsTabs_WindowsBackup
         Try
             Return Nothing
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & 1.0 & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -606,7 +606,7 @@ Public Class clsTabs_WindowsBackup
         Try
             Return Nothing
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & 1.0 & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -707,7 +707,7 @@ Public Class clsTabs_WindowsRegistrySearch
 
     Public ReadOnly Property Name() As String Implements ITabs.Name
         Get
-            Return "Habitat Config v" & 1.0
+            Return "Habitat Config v" & mVersion
         End Get
     End Property
 
@@ -715,7 +715,7 @@ Public Class clsTabs_WindowsRegistrySearch
         Try
             Return Nothing
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & 1.0 & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -740,7 +740,7 @@ Public Class clsTabs_WindowsRegistrySearch
             AddHandler NewTab.ParentChanged, AddressOf OnTabLoad
             Return NewTab
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & 1.0 & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -753,7 +753,7 @@ Public Class clsTabs_WindowsRegistrySearch
         Try
             Return Nothing
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & 1.0 & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -766,7 +766,7 @@ Public Class clsTabs_WindowsRegistrySearch
         Try
             Return Nothing
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & 1.0 & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function

@@ -17,8 +17,8 @@ Public Class clsTabs_PrinterStatus
 #Region "Main UI"
     Public ReadOnly Property Name As String Implements LabTech.Interfaces.ITabs.Name
         Get
-            ' The Double 1.0 concatenates as "1", so this yields "Habitat Config v1".
-            Return "Habitat Config v" & 1.0 & ""
+            ' mVersion, the Double 1, concatenates as "1", so this yields "Habitat Config v1".
+            Return "Habitat Config v" & mVersion & ""
         End Get
     End Property
 #End Region
@@ -29,7 +29,7 @@ Public Class clsTabs_PrinterStatus
             Return Nothing
         Catch ex As Exception
             ' TargetSite names the method that threw, which may be deeper than ConfigInit.
-            objHost.LogMessage("PluginHabitat v" & 1.0 & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -56,7 +56,7 @@ Public Class clsTabs_PrinterStatus
 
             Return tp
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & 1.0 & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             ' On failure the host gets Nothing, which shows no tab.
             Return Nothing
         End Try
@@ -71,7 +71,7 @@ Public Class clsTabs_PrinterStatus
         Try
             Return Nothing
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & 1.0 & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
@@ -85,7 +85,7 @@ Public Class clsTabs_PrinterStatus
         Try
             Return Nothing
         Catch ex As Exception
-            objHost.LogMessage("PluginHabitat v" & 1.0 & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
+            objHost.LogMessage("PluginHabitat v" & mVersion & " commited an error in " & ex.TargetSite.Name & " " & ex.Message)
             Return Nothing
         End Try
     End Function
