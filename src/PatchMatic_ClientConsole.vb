@@ -402,18 +402,18 @@ Public Class PatchMatic_ClientConsole
             Dim Hour As String = DirectCast(cbox_HOD.SelectedItem, KeyValuePair(Of String, String)).Key
             Dim Day As String = DirectCast(cbox_DOW.SelectedItem, KeyValuePair(Of String, String)).Key
 
-            Dim KBID As String = DirectCast(cbox_KB.SelectedItem, KeyValuePair(Of String, String)).Value
+            Dim KBItem As String = DirectCast(cbox_KB.SelectedItem, KeyValuePair(Of String, String)).Value
             ' Each KB item's Value has the form "KBID<=>OSVERSION<=>DESC", so after the split
-            ' KBIDS(0) is the KB number and KBIDS(1) is the OS version. For example,
+            ' KBParts(0) is the KB number and KBParts(1) is the OS version. For example,
             ' "KB100<=>Win10<=>Fix" gives {"KB100", "Win10", "Fix"}. The placeholder shown for an
-            ' empty library has no separator, so KBIDS(1) is out of range and the save ends in the
+            ' empty library has no separator, so KBParts(1) is out of range and the save ends in the
             ' error message.
-            Dim KBIDS() As String = Regex.Split(KBID, "<=>")
+            Dim KBParts() As String = Regex.Split(KBItem, "<=>")
 
 
             ' When the insert hits an existing key, only ScheduleDay and ScheduleHour change.
             ' Enabled keeps its stored value, so saving again does not re-enable a disabled entry.
-            Dim UpdateSQL As String = String.Format("INSERT INTO `plugin_p4a_habitat_patchmatic_client_config` (`ClientID`,`LocationID`,`ScheduleDay`,`ScheduleHour`,`KBID`,`Enabled`, `OSVersion`) Values ('{0}','{1}','{2}','{3}','{4}','1','{5}') ON DUPLICATE KEY Update `ScheduleDay` = Values(`ScheduleDay`), `ScheduleHour` = Values(`ScheduleHour`); ", ClientID, SqlEscape(LocationID), Day, Hour, SqlEscape(KBIDS(0)), SqlEscape(Trim(KBIDS(1))))
+            Dim UpdateSQL As String = String.Format("INSERT INTO `plugin_p4a_habitat_patchmatic_client_config` (`ClientID`,`LocationID`,`ScheduleDay`,`ScheduleHour`,`KBID`,`Enabled`, `OSVersion`) Values ('{0}','{1}','{2}','{3}','{4}','1','{5}') ON DUPLICATE KEY Update `ScheduleDay` = Values(`ScheduleDay`), `ScheduleHour` = Values(`ScheduleHour`); ", ClientID, SqlEscape(LocationID), Day, Hour, SqlEscape(KBParts(0)), SqlEscape(Trim(KBParts(1))))
             myICC.SetSQL(UpdateSQL)
             loadConfigs()
         Catch ex As Exception
