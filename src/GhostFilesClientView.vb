@@ -31,11 +31,11 @@ Public Class GhostFilesClientView
         ' Add any initialization after the InitializeComponent() call.
         ClientID = ID
         Me.SquidLicense = New SquidLicense(objClient)
-        AddHandler Me.VisibleChanged, AddressOf Status_uc_VisibleChanged
+        AddHandler Me.VisibleChanged, AddressOf GhostFilesClientView_VisibleChanged
     End Sub
 
 #Region "Load Data"
-    Private Sub Status_uc_VisibleChanged(sender As Object, e As EventArgs)
+    Private Sub GhostFilesClientView_VisibleChanged(sender As Object, e As EventArgs)
         If Me.Visible Then LoadWorkstations()
     End Sub
     Private Sub LoadWorkstations()
