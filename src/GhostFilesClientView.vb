@@ -118,14 +118,14 @@ Public Class GhostFilesClientView
                 ' Int32.Parse throws when no script has this name. The catch then ends the loop
                 ' silently, after the client row and the current computer's row have already been
                 ' written.
-                Dim ProcessID As Integer = Int32.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat GhostFile Maintenance'"))
+                Dim scriptID As Integer = Int32.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat GhostFile Maintenance'"))
                 Dim scriptRepeat As Boolean = False
                 ' The DELETE runs first so a computer has at most one pending maintenance run per
                 ' save. Each new save replaces the earlier schedule rather than stacking runs.
                 ' scriptRepeat is always False here, so the priority is always "8".
                 Dim scriptQuery As String = String.Format("DELETE FROM scheduledscripts WHERE ComputerID = '{0}' and ScriptID = '{1}'; Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=UPDATEHOSTFILE|',{3},{4})",
                                                           myagent,
-                                                          ProcessID,
+                                                          scriptID,
                                                           If(scriptRepeat = True, "10", "8"),
                                                           "1",
                                                           "CURDATE()")
@@ -149,11 +149,11 @@ Public Class GhostFilesClientView
                 Dim myagent As String = myRow(1).ToString
                 myICC.SetSQL(String.Format("INSERT IGNORE INTO plugin_lantero_habitat_ghostfile_files (`ClientID`,`ComputerID`,`ServicesFile`,`LastUpdate`) Values ('{0}','{1}','{2}',NOW()) ON DUPLICATE KEY UPDATE ServicesFile=Values(ServicesFile), LastUpdate=NOW();", ClientID, myagent, myFile))
 
-                Dim ProcessID As Integer = Int32.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat GhostFile Maintenance'"))
+                Dim scriptID As Integer = Int32.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat GhostFile Maintenance'"))
                 Dim scriptRepeat As Boolean = False
                 Dim scriptQuery As String = String.Format("DELETE FROM scheduledscripts WHERE ComputerID = '{0}' and ScriptID = '{1}'; Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=UPDATESERVICESFILE|',{3},{4})",
                                                           myagent,
-                                                          ProcessID,
+                                                          scriptID,
                                                           If(scriptRepeat = True, "10", "8"),
                                                           "1",
                                                           "CURDATE()")
@@ -175,11 +175,11 @@ Public Class GhostFilesClientView
                 Dim myagent As String = myRow(1).ToString
                 myICC.SetSQL(String.Format("INSERT IGNORE INTO plugin_lantero_habitat_ghostfile_files (`ClientID`,`ComputerID`,`ProtocolFile`,`LastUpdate`) Values ('{0}','{1}','{2}',NOW()) ON DUPLICATE KEY UPDATE ProtocolFile=Values(ProtocolFile), LastUpdate=NOW();", ClientID, myagent, myFile))
 
-                Dim ProcessID As Integer = Int32.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat GhostFile Maintenance'"))
+                Dim scriptID As Integer = Int32.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat GhostFile Maintenance'"))
                 Dim scriptRepeat As Boolean = False
                 Dim scriptQuery As String = String.Format("DELETE FROM scheduledscripts WHERE ComputerID = '{0}' and ScriptID = '{1}'; Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=UPDATEPROTOCOLFILE|',{3},{4})",
                                                           myagent,
-                                                          ProcessID,
+                                                          scriptID,
                                                           If(scriptRepeat = True, "10", "8"),
                                                           "1",
                                                           "CURDATE()")
@@ -201,11 +201,11 @@ Public Class GhostFilesClientView
                 Dim myagent As String = myRow(1).ToString
                 myICC.SetSQL(String.Format("INSERT IGNORE INTO plugin_lantero_habitat_ghostfile_files (`ClientID`,`ComputerID`,`NetworksFile`,`LastUpdate`) Values ('{0}','{1}','{2}',NOW()) ON DUPLICATE KEY UPDATE NetworksFile = Values(NetworksFile), LastUpdate=NOW();", ClientID, myagent, myFile))
 
-                Dim ProcessID As Integer = Int32.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat GhostFile Maintenance'"))
+                Dim scriptID As Integer = Int32.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat GhostFile Maintenance'"))
                 Dim scriptRepeat As Boolean = False
                 Dim scriptQuery As String = String.Format("DELETE FROM scheduledscripts WHERE ComputerID = '{0}' and ScriptID = '{1}'; Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=UPDATENETWORKSFILE|',{3},{4})",
                                                           myagent,
-                                                          ProcessID,
+                                                          scriptID,
                                                           If(scriptRepeat = True, "10", "8"),
                                                           "1",
                                                           "CURDATE()")
@@ -232,11 +232,11 @@ Public Class GhostFilesClientView
                 Dim myagent As String = myRow(1).ToString
                 myICC.SetSQL(String.Format("INSERT IGNORE INTO plugin_lantero_habitat_ghostfile_files (`ClientID`,`ComputerID`,`LMHostFile`,`LastUpdate`) Values ('{0}','{1}','{2}',NOW()) ON DUPLICATE KEY UPDATE LMHostFile=Values(LMHostFile), LastUpdate=NOW();", ClientID, myagent, myFile))
 
-                Dim ProcessID As Integer = Int32.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat GhostFile Maintenance'"))
+                Dim scriptID As Integer = Int32.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat GhostFile Maintenance'"))
                 Dim scriptRepeat As Boolean = False
                 Dim scriptQuery As String = String.Format("DELETE FROM scheduledscripts WHERE ComputerID = '{0}' and ScriptID = '{1}'; Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=UPDATELMHOSTSFILE|',{3},{4})",
                                                           myagent,
-                                                          ProcessID,
+                                                          scriptID,
                                                           If(scriptRepeat = True, "10", "8"),
                                                           "1",
                                                           "CURDATE()")
@@ -257,13 +257,13 @@ Public Class GhostFilesClientView
             For Each myRow As DataRowView In lbox_Workstations.SelectedItems
                 Dim myagent As String = myRow(1).ToString
 
-                Dim ProcessID As Integer = Int32.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat GhostFile Maintenance'"))
+                Dim scriptID As Integer = Int32.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat GhostFile Maintenance'"))
                 Dim scriptRepeat As Boolean = False
                 ' Unlike the Save handlers, there is no DELETE first, so each click adds another
                 ' scheduled run. No file text is written here.
                 Dim scriptQuery As String = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=FETCHFILES|',{3},{4})",
                                                           myagent,
-                                                          ProcessID,
+                                                          scriptID,
                                                           If(scriptRepeat = True, "10", "8"),
                                                           "1",
                                                           "CURDATE()")
