@@ -62,11 +62,11 @@ Public Class GhostFilesClientView
             ' Unlike LoadAgentFiles, values are decoded without Trim and the boxes are not cleared
             ' first.
             For i As Integer = 0 To tmpData.Tables(0).Rows.Count - 1
-                tbox_HostFile.Text = Convert.ToString(FromBase64(tmpData.Tables(0).Rows(i).Item("HostFile")))
-                tbox_LMHostFile.Text = Convert.ToString(FromBase64(tmpData.Tables(0).Rows(i).Item("LMHostFile")))
-                tbox_ProtocolFile.Text = Convert.ToString(FromBase64(tmpData.Tables(0).Rows(i).Item("ProtocolFile")))
-                tbox_NetworksFile.Text = Convert.ToString(FromBase64(tmpData.Tables(0).Rows(i).Item("NetworksFile")))
-                tbox_ServicesFile.Text = Convert.ToString(FromBase64(tmpData.Tables(0).Rows(i).Item("ServicesFile")))
+                tbox_HostFile.Text = FromBase64(tmpData.Tables(0).Rows(i).Item("HostFile"))
+                tbox_LMHostFile.Text = FromBase64(tmpData.Tables(0).Rows(i).Item("LMHostFile"))
+                tbox_ProtocolFile.Text = FromBase64(tmpData.Tables(0).Rows(i).Item("ProtocolFile"))
+                tbox_NetworksFile.Text = FromBase64(tmpData.Tables(0).Rows(i).Item("NetworksFile"))
+                tbox_ServicesFile.Text = FromBase64(tmpData.Tables(0).Rows(i).Item("ServicesFile"))
                 tbox_HostFile.Refresh()
 
             Next
@@ -88,11 +88,11 @@ Public Class GhostFilesClientView
             For i As Integer = 0 To tmpData.Tables(0).Rows.Count - 1
                 ' Trim needs a String, so a DBNull column value throws here. The catch then stops
                 ' at that box, leaving it and the boxes after it empty.
-                tbox_HostFile.Text = Convert.ToString(FromBase64(Trim(tmpData.Tables(0).Rows(i).Item("HostFile"))))
-                tbox_LMHostFile.Text = Convert.ToString(FromBase64(Trim(tmpData.Tables(0).Rows(i).Item("LMHostFile"))))
-                tbox_ProtocolFile.Text = Convert.ToString(FromBase64(Trim(tmpData.Tables(0).Rows(i).Item("ProtocolFile"))))
-                tbox_NetworksFile.Text = Convert.ToString(FromBase64(Trim(tmpData.Tables(0).Rows(i).Item("NetworksFile"))))
-                tbox_ServicesFile.Text = Convert.ToString(FromBase64(Trim(tmpData.Tables(0).Rows(i).Item("ServicesFile"))))
+                tbox_HostFile.Text = FromBase64(Trim(tmpData.Tables(0).Rows(i).Item("HostFile")))
+                tbox_LMHostFile.Text = FromBase64(Trim(tmpData.Tables(0).Rows(i).Item("LMHostFile")))
+                tbox_ProtocolFile.Text = FromBase64(Trim(tmpData.Tables(0).Rows(i).Item("ProtocolFile")))
+                tbox_NetworksFile.Text = FromBase64(Trim(tmpData.Tables(0).Rows(i).Item("NetworksFile")))
+                tbox_ServicesFile.Text = FromBase64(Trim(tmpData.Tables(0).Rows(i).Item("ServicesFile")))
                 tbox_HostFile.Refresh()
 
             Next
