@@ -262,11 +262,11 @@ Public Class clsTabs_LAGM
     Public Function ClientInit(ID As Integer) As TabPage Implements Interfaces.ITabs.ClientInit
         Try
             Dim XPage As New TabPage("Habitat Local Administrators Group Monitor")
-            Dim xFilePane As New LAGM_ClientTab(ID, objHost)
-            XPage.Controls.Add(xFilePane)
-            xFilePane.Dock = DockStyle.Fill
-            xFilePane.BringToFront()
-            xFilePane.Text = "Habitat LAGM"
+            Dim xLagmPane As New LAGM_ClientTab(ID, objHost)
+            XPage.Controls.Add(xLagmPane)
+            xLagmPane.Dock = DockStyle.Fill
+            xLagmPane.BringToFront()
+            xLagmPane.Text = "Habitat LAGM"
             XPage.Tag = My.Resources.Habitat_house_trans
             ' Attached before return, since the page gets its parent from the host afterwards.
             AddHandler XPage.ParentChanged, AddressOf OnTabLoad
@@ -467,11 +467,11 @@ Public Class clsTabs_Brew
             ' CInt failure ends in the Catch with Nothing.
             Dim checkMac As Integer = CInt(objHost.GetSQL(String.Format("Select Count(*) FROM computers WHERE OS LIKE '%Darwin%' and ComputerID = {0}", ID)))
             Dim XPage As New TabPage("Habitat Apple Brew Manager")
-            Dim xFilePane As New BrewAgentConsole(ID, objHost)
-            XPage.Controls.Add(xFilePane)
-            xFilePane.Dock = DockStyle.Fill
-            xFilePane.BringToFront()
-            xFilePane.Text = "Habitat Apple Brew Manager"
+            Dim xBrewPane As New BrewAgentConsole(ID, objHost)
+            XPage.Controls.Add(xBrewPane)
+            xBrewPane.Dock = DockStyle.Fill
+            xBrewPane.BringToFront()
+            xBrewPane.Text = "Habitat Apple Brew Manager"
             XPage.Tag = My.Resources.Habitat_house_trans
             ' Attached before return, since the page gets its parent from the host afterwards.
             AddHandler XPage.ParentChanged, AddressOf OnTabLoad
