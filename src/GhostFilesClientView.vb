@@ -31,11 +31,11 @@ Public Class GhostFilesClientView
         ' Add any initialization after the InitializeComponent() call.
         ClientID = ID
         Me.SquidLicense = New SquidLicense(objClient)
-        AddHandler Me.VisibleChanged, AddressOf Status_uc_VisibleChanged
+        AddHandler Me.VisibleChanged, AddressOf GhostFilesClientView_VisibleChanged
     End Sub
 
 #Region "Load Data"
-    Private Sub Status_uc_VisibleChanged(sender As Object, e As EventArgs)
+    Private Sub GhostFilesClientView_VisibleChanged(sender As Object, e As EventArgs)
         If Me.Visible Then LoadWorkstations()
     End Sub
     Private Sub LoadWorkstations()
@@ -62,11 +62,11 @@ Public Class GhostFilesClientView
             ' Unlike LoadAgentFiles, values are decoded without Trim and the boxes are not cleared
             ' first.
             For i As Integer = 0 To tmpData.Tables(0).Rows.Count - 1
-                tbox_HostFile.Text = Convert.ToString(FromBase64(tmpData.Tables(0).Rows(i).Item("HostFile")))
-                tbox_LMHostFile.Text = Convert.ToString(FromBase64(tmpData.Tables(0).Rows(i).Item("LMHostFile")))
-                tbox_ProtocolFile.Text = Convert.ToString(FromBase64(tmpData.Tables(0).Rows(i).Item("ProtocolFile")))
-                tbox_NetworksFile.Text = Convert.ToString(FromBase64(tmpData.Tables(0).Rows(i).Item("NetworksFile")))
-                tbox_ServicesFile.Text = Convert.ToString(FromBase64(tmpData.Tables(0).Rows(i).Item("ServicesFile")))
+                tbox_HostFile.Text = FromBase64(tmpData.Tables(0).Rows(i).Item("HostFile"))
+                tbox_LMHostFile.Text = FromBase64(tmpData.Tables(0).Rows(i).Item("LMHostFile"))
+                tbox_ProtocolFile.Text = FromBase64(tmpData.Tables(0).Rows(i).Item("ProtocolFile"))
+                tbox_NetworksFile.Text = FromBase64(tmpData.Tables(0).Rows(i).Item("NetworksFile"))
+                tbox_ServicesFile.Text = FromBase64(tmpData.Tables(0).Rows(i).Item("ServicesFile"))
                 tbox_HostFile.Refresh()
 
             Next
@@ -88,11 +88,11 @@ Public Class GhostFilesClientView
             For i As Integer = 0 To tmpData.Tables(0).Rows.Count - 1
                 ' Trim needs a String, so a DBNull column value throws here. The catch then stops
                 ' at that box, leaving it and the boxes after it empty.
-                tbox_HostFile.Text = Convert.ToString(FromBase64(Trim(tmpData.Tables(0).Rows(i).Item("HostFile"))))
-                tbox_LMHostFile.Text = Convert.ToString(FromBase64(Trim(tmpData.Tables(0).Rows(i).Item("LMHostFile"))))
-                tbox_ProtocolFile.Text = Convert.ToString(FromBase64(Trim(tmpData.Tables(0).Rows(i).Item("ProtocolFile"))))
-                tbox_NetworksFile.Text = Convert.ToString(FromBase64(Trim(tmpData.Tables(0).Rows(i).Item("NetworksFile"))))
-                tbox_ServicesFile.Text = Convert.ToString(FromBase64(Trim(tmpData.Tables(0).Rows(i).Item("ServicesFile"))))
+                tbox_HostFile.Text = FromBase64(Trim(tmpData.Tables(0).Rows(i).Item("HostFile")))
+                tbox_LMHostFile.Text = FromBase64(Trim(tmpData.Tables(0).Rows(i).Item("LMHostFile")))
+                tbox_ProtocolFile.Text = FromBase64(Trim(tmpData.Tables(0).Rows(i).Item("ProtocolFile")))
+                tbox_NetworksFile.Text = FromBase64(Trim(tmpData.Tables(0).Rows(i).Item("NetworksFile")))
+                tbox_ServicesFile.Text = FromBase64(Trim(tmpData.Tables(0).Rows(i).Item("ServicesFile")))
                 tbox_HostFile.Refresh()
 
             Next
@@ -118,14 +118,14 @@ Public Class GhostFilesClientView
                 ' Int32.Parse throws when no script has this name. The catch then ends the loop
                 ' silently, after the client row and the current computer's row have already been
                 ' written.
-                Dim ProcessID As Integer = Int32.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat GhostFile Maintenance'"))
+                Dim scriptID As Integer = Int32.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat GhostFile Maintenance'"))
                 Dim scriptRepeat As Boolean = False
                 ' The DELETE runs first so a computer has at most one pending maintenance run per
                 ' save. Each new save replaces the earlier schedule rather than stacking runs.
                 ' scriptRepeat is always False here, so the priority is always "8".
                 Dim scriptQuery As String = String.Format("DELETE FROM scheduledscripts WHERE ComputerID = '{0}' and ScriptID = '{1}'; Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=UPDATEHOSTFILE|',{3},{4})",
                                                           myagent,
-                                                          ProcessID,
+                                                          scriptID,
                                                           If(scriptRepeat = True, "10", "8"),
                                                           "1",
                                                           "CURDATE()")
@@ -149,11 +149,11 @@ Public Class GhostFilesClientView
                 Dim myagent As String = myRow(1).ToString
                 myICC.SetSQL(String.Format("INSERT IGNORE INTO plugin_lantero_habitat_ghostfile_files (`ClientID`,`ComputerID`,`ServicesFile`,`LastUpdate`) Values ('{0}','{1}','{2}',NOW()) ON DUPLICATE KEY UPDATE ServicesFile=Values(ServicesFile), LastUpdate=NOW();", ClientID, myagent, myFile))
 
-                Dim ProcessID As Integer = Int32.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat GhostFile Maintenance'"))
+                Dim scriptID As Integer = Int32.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat GhostFile Maintenance'"))
                 Dim scriptRepeat As Boolean = False
                 Dim scriptQuery As String = String.Format("DELETE FROM scheduledscripts WHERE ComputerID = '{0}' and ScriptID = '{1}'; Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=UPDATESERVICESFILE|',{3},{4})",
                                                           myagent,
-                                                          ProcessID,
+                                                          scriptID,
                                                           If(scriptRepeat = True, "10", "8"),
                                                           "1",
                                                           "CURDATE()")
@@ -175,11 +175,11 @@ Public Class GhostFilesClientView
                 Dim myagent As String = myRow(1).ToString
                 myICC.SetSQL(String.Format("INSERT IGNORE INTO plugin_lantero_habitat_ghostfile_files (`ClientID`,`ComputerID`,`ProtocolFile`,`LastUpdate`) Values ('{0}','{1}','{2}',NOW()) ON DUPLICATE KEY UPDATE ProtocolFile=Values(ProtocolFile), LastUpdate=NOW();", ClientID, myagent, myFile))
 
-                Dim ProcessID As Integer = Int32.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat GhostFile Maintenance'"))
+                Dim scriptID As Integer = Int32.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat GhostFile Maintenance'"))
                 Dim scriptRepeat As Boolean = False
                 Dim scriptQuery As String = String.Format("DELETE FROM scheduledscripts WHERE ComputerID = '{0}' and ScriptID = '{1}'; Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=UPDATEPROTOCOLFILE|',{3},{4})",
                                                           myagent,
-                                                          ProcessID,
+                                                          scriptID,
                                                           If(scriptRepeat = True, "10", "8"),
                                                           "1",
                                                           "CURDATE()")
@@ -201,11 +201,11 @@ Public Class GhostFilesClientView
                 Dim myagent As String = myRow(1).ToString
                 myICC.SetSQL(String.Format("INSERT IGNORE INTO plugin_lantero_habitat_ghostfile_files (`ClientID`,`ComputerID`,`NetworksFile`,`LastUpdate`) Values ('{0}','{1}','{2}',NOW()) ON DUPLICATE KEY UPDATE NetworksFile = Values(NetworksFile), LastUpdate=NOW();", ClientID, myagent, myFile))
 
-                Dim ProcessID As Integer = Int32.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat GhostFile Maintenance'"))
+                Dim scriptID As Integer = Int32.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat GhostFile Maintenance'"))
                 Dim scriptRepeat As Boolean = False
                 Dim scriptQuery As String = String.Format("DELETE FROM scheduledscripts WHERE ComputerID = '{0}' and ScriptID = '{1}'; Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=UPDATENETWORKSFILE|',{3},{4})",
                                                           myagent,
-                                                          ProcessID,
+                                                          scriptID,
                                                           If(scriptRepeat = True, "10", "8"),
                                                           "1",
                                                           "CURDATE()")
@@ -232,11 +232,11 @@ Public Class GhostFilesClientView
                 Dim myagent As String = myRow(1).ToString
                 myICC.SetSQL(String.Format("INSERT IGNORE INTO plugin_lantero_habitat_ghostfile_files (`ClientID`,`ComputerID`,`LMHostFile`,`LastUpdate`) Values ('{0}','{1}','{2}',NOW()) ON DUPLICATE KEY UPDATE LMHostFile=Values(LMHostFile), LastUpdate=NOW();", ClientID, myagent, myFile))
 
-                Dim ProcessID As Integer = Int32.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat GhostFile Maintenance'"))
+                Dim scriptID As Integer = Int32.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat GhostFile Maintenance'"))
                 Dim scriptRepeat As Boolean = False
                 Dim scriptQuery As String = String.Format("DELETE FROM scheduledscripts WHERE ComputerID = '{0}' and ScriptID = '{1}'; Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=UPDATELMHOSTSFILE|',{3},{4})",
                                                           myagent,
-                                                          ProcessID,
+                                                          scriptID,
                                                           If(scriptRepeat = True, "10", "8"),
                                                           "1",
                                                           "CURDATE()")
@@ -257,13 +257,13 @@ Public Class GhostFilesClientView
             For Each myRow As DataRowView In lbox_Workstations.SelectedItems
                 Dim myagent As String = myRow(1).ToString
 
-                Dim ProcessID As Integer = Int32.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat GhostFile Maintenance'"))
+                Dim scriptID As Integer = Int32.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat GhostFile Maintenance'"))
                 Dim scriptRepeat As Boolean = False
                 ' Unlike the Save handlers, there is no DELETE first, so each click adds another
                 ' scheduled run. No file text is written here.
                 Dim scriptQuery As String = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=FETCHFILES|',{3},{4})",
                                                           myagent,
-                                                          ProcessID,
+                                                          scriptID,
                                                           If(scriptRepeat = True, "10", "8"),
                                                           "1",
                                                           "CURDATE()")
