@@ -339,7 +339,7 @@ Public Class StalledAgentManager
 
             ' CurrentRow is the right-clicked or selected row. With an empty grid, CurrentRow is
             ' Nothing and the catch swallows the error.
-            Dim row As Integer = CInt(dgv_OfflineSCAgents.CurrentRow.Index)
+            Dim row As Integer = dgv_OfflineSCAgents.CurrentRow.Index
             Dim SelID As String = dgv_OfflineSCAgents.Item(0, row).Value
             ' This grid has no image column, so Computer is at index 1 here but at index 2 in the
             ' other grids.
@@ -375,7 +375,7 @@ Public Class StalledAgentManager
     Private Sub StalledAgentsMenuSelect_Item_Click(sender As Object, e As EventArgs) Handles MenuItem_Clear.Click
         Try
 
-            Dim row As Integer = CInt(dgv_StalledAgents.CurrentRow.Index)
+            Dim row As Integer = dgv_StalledAgents.CurrentRow.Index
             Dim SelID As String = dgv_StalledAgents.Item(0, row).Value
             Dim ComputerName As String = dgv_StalledAgents.Item(2, row).Value
             Dim DoWhat As String = "RPC"
@@ -389,7 +389,7 @@ Public Class StalledAgentManager
     Private Sub StalledAgentsMenuSelect_Item_OpenConsoleClick(sender As Object, e As EventArgs) Handles MenuItem_OpenConsole.Click
         Try
 
-            Dim row As Integer = CInt(dgv_StalledAgents.CurrentRow.Index)
+            Dim row As Integer = dgv_StalledAgents.CurrentRow.Index
             Dim SelID As String = dgv_StalledAgents.Item(0, row).Value
             ' OpenComputerScreen exists only on IControlCenter4. Hosts without it do nothing on
             ' this click.
@@ -406,7 +406,7 @@ Public Class StalledAgentManager
     Private Sub StalledAgentsMenuSelect_Item_ScreenconnectClick(sender As Object, e As EventArgs) Handles MenuItem_ScreenConnect.Click
         Try
 
-            Dim row As Integer = CInt(dgv_StalledAgents.CurrentRow.Index)
+            Dim row As Integer = dgv_StalledAgents.CurrentRow.Index
             Dim SelID As String = dgv_StalledAgents.Item(0, row).Value
             Dim ComputerName As String = dgv_StalledAgents.Item(2, row).Value
             Dim DoWhat As String = "ScreenConnect"
@@ -429,7 +429,7 @@ Public Class StalledAgentManager
     Private Sub OfflineAgentsMenuSelect_Item_Click(sender As Object, e As EventArgs) Handles MenuItem1_Clear.Click
         Try
 
-            Dim row As Integer = CInt(dgv_OfflineAgents.CurrentRow.Index)
+            Dim row As Integer = dgv_OfflineAgents.CurrentRow.Index
             Dim SelID As String = dgv_OfflineAgents.Item(0, row).Value
             Dim ComputerName As String = dgv_OfflineAgents.Item(2, row).Value
             Dim DoWhat As String = "RPC"
@@ -443,7 +443,7 @@ Public Class StalledAgentManager
     Private Sub OfflineAgentsMenuSelect_Item_OpenConsoleClick(sender As Object, e As EventArgs) Handles MenuItem1_OpenConsole.Click
         Try
 
-            Dim row As Integer = CInt(dgv_OfflineAgents.CurrentRow.Index)
+            Dim row As Integer = dgv_OfflineAgents.CurrentRow.Index
             Dim SelID As String = dgv_OfflineAgents.Item(0, row).Value
             Dim cc4 As IControlCenter4 = TryCast(myICC, IControlCenter4)
 
@@ -458,7 +458,7 @@ Public Class StalledAgentManager
     Private Sub OfflineAgentsMenuSelect_Item_ScreenconnectClick(sender As Object, e As EventArgs) Handles MenuItem1_ScreenConnect.Click
         Try
 
-            Dim row As Integer = CInt(dgv_OfflineAgents.CurrentRow.Index)
+            Dim row As Integer = dgv_OfflineAgents.CurrentRow.Index
             Dim SelID As String = dgv_OfflineAgents.Item(0, row).Value
             Dim ComputerName As String = dgv_OfflineAgents.Item(2, row).Value
             Dim DoWhat As String = "ScreenConnect"
