@@ -22,11 +22,7 @@ Public Class StalledAgents_SC_Restart
     ''' Only parameter1 is read, as the agent ID. The return is "Success" or a message.
     ''' </summary>
     Function Execute(parameter1 As String, parameter2 As String, parameter3 As String, parameter4 As String, ByRef userVariables As Hashtable, ByRef internalVariables As Hashtable) As String Implements LabTech.Interfaces.IFunction.Execute
-        Dim errorMessages As String = ""
-
-        errorMessages = RunScreenConnect(parameter1)
-
-        Return errorMessages
+        Return RunScreenConnect(parameter1)
 
     End Function
 
