@@ -256,13 +256,13 @@ Public Class StalledAgentManager
                     Dim cid As String = CStr(buggyAgents.Tables(0).Rows(i).Item("ComputerID") & "")
                     Dim cpm As String = CStr(buggyAgents.Tables(0).Rows(i).Item("ComputerName") & "")
                     Dim cln As String = CStr(buggyAgents.Tables(0).Rows(i).Item("ClientName") & "")
-                    Dim lst As String = CStr(buggyAgents.Tables(0).Rows(i).Item("SeenResently") & "")
+                    Dim checkedin As String = CStr(buggyAgents.Tables(0).Rows(i).Item("SeenResently") & "")
                     ' DataTable column lookup falls back to a case-insensitive match, so "Output"
                     ' finds the query's "OutPut".
                     Dim dat As String = CStr(buggyAgents.Tables(0).Rows(i).Item("Output") & "")
 
                     Dim image As Image = My.Resources.bullet_green
-                    If lst = "No" Then
+                    If checkedin = "No" Then
                         image = My.Resources.bullet_red
                     End If
                     ' The order is hidden ID, image, Client, Computer, Error Data. This differs
