@@ -25,7 +25,7 @@ Partial Class StalledAgent_RPCUser
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(StalledAgent_RPCUser))
         Me.RichTextBox1 = New System.Windows.Forms.RichTextBox()
         Me.btn_Save = New System.Windows.Forms.Button()
-        Me.tbox_AccessCode = New System.Windows.Forms.TextBox()
+        Me.tbox_RPCUserAccount = New System.Windows.Forms.TextBox()
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.lbl_AgentName = New System.Windows.Forms.Label()
         Me.SquidLogoBox = New System.Windows.Forms.PictureBox()
@@ -59,12 +59,12 @@ Partial Class StalledAgent_RPCUser
         Me.btn_Save.Text = "Save"
         Me.btn_Save.UseVisualStyleBackColor = False
         '
-        'tbox_AccessCode
+        'tbox_RPCUserAccount
         '
-        Me.tbox_AccessCode.Location = New System.Drawing.Point(47, 137)
-        Me.tbox_AccessCode.Name = "tbox_AccessCode"
-        Me.tbox_AccessCode.Size = New System.Drawing.Size(133, 20)
-        Me.tbox_AccessCode.TabIndex = 20
+        Me.tbox_RPCUserAccount.Location = New System.Drawing.Point(47, 137)
+        Me.tbox_RPCUserAccount.Name = "tbox_RPCUserAccount"
+        Me.tbox_RPCUserAccount.Size = New System.Drawing.Size(133, 20)
+        Me.tbox_RPCUserAccount.TabIndex = 20
         '
         'Panel1
         '
@@ -120,7 +120,7 @@ Partial Class StalledAgent_RPCUser
         Me.ClientSize = New System.Drawing.Size(354, 191)
         Me.Controls.Add(Me.RichTextBox1)
         Me.Controls.Add(Me.btn_Save)
-        Me.Controls.Add(Me.tbox_AccessCode)
+        Me.Controls.Add(Me.tbox_RPCUserAccount)
         Me.Controls.Add(Me.Panel1)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.Name = "StalledAgent_RPCUser"
@@ -134,7 +134,7 @@ Partial Class StalledAgent_RPCUser
     End Sub
     Friend WithEvents RichTextBox1 As System.Windows.Forms.RichTextBox
     Friend WithEvents btn_Save As System.Windows.Forms.Button
-    Friend WithEvents tbox_AccessCode As System.Windows.Forms.TextBox
+    Friend WithEvents tbox_RPCUserAccount As System.Windows.Forms.TextBox
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents lbl_AgentName As System.Windows.Forms.Label
     Friend WithEvents SquidLogoBox As System.Windows.Forms.PictureBox

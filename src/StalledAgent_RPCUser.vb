@@ -20,15 +20,15 @@ Public Class StalledAgent_RPCUser
         ' Empty, Nothing (turned into "" by the appended "") and "-9999" all count as unset, and
         ' the default is then written back.
         If execUser <> "" AndAlso execUser <> "-9999" Then
-            tbox_AccessCode.Text = execUser
+            tbox_RPCUserAccount.Text = execUser
         Else
             myICC.SetSQL(String.Format("REPLACE INTO plugin_lantero_habitat_properties (`Name`,`Value`) Values ('P4ARPCUserAccount','Domain Admin')"))
-            tbox_AccessCode.Text = "Domain Admin"
+            tbox_RPCUserAccount.Text = "Domain Admin"
         End If
     End Sub
     Private Sub btn_Save_Click(sender As Object, e As EventArgs) Handles btn_Save.Click
         Try
-            myICC.SetSQL(String.Format("REPLACE INTO plugin_lantero_habitat_properties (`Name`,`Value`) Values ('P4ARPCUserAccount','{0}')", EscapeSql(tbox_AccessCode.Text)))
+            myICC.SetSQL(String.Format("REPLACE INTO plugin_lantero_habitat_properties (`Name`,`Value`) Values ('P4ARPCUserAccount','{0}')", EscapeSql(tbox_RPCUserAccount.Text)))
             ' Skipped if SetSQL throws, so the form then stays open.
             Me.Close()
         Catch ex As Exception

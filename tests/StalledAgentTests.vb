@@ -196,9 +196,9 @@ Public Class StalledAgentTests
         h.SetSQL("DELETE FROM plugin_lantero_habitat_properties WHERE Name = 'P4ARPCUserAccount'")
         Dim f As New StalledAgent_RPCUser(h)
         f.Show()
-        Assert.Equal("Domain Admin", f.Controls.Find("tbox_AccessCode", True)(0).Text)
+        Assert.Equal("Domain Admin", f.Controls.Find("tbox_RPCUserAccount", True)(0).Text)
         Assert.Equal("Domain Admin", h.GetSQL("SELECT Value FROM plugin_lantero_habitat_properties WHERE Name = 'P4ARPCUserAccount'"))
-        f.Controls.Find("tbox_AccessCode", True)(0).Text = "O'Neil\Admin"
+        f.Controls.Find("tbox_RPCUserAccount", True)(0).Text = "O'Neil\Admin"
         CType(f.Controls.Find("btn_Save", True)(0), Button).PerformClick()
         Assert.Equal("O'Neil\Admin", h.GetSQL("SELECT Value FROM plugin_lantero_habitat_properties WHERE Name = 'P4ARPCUserAccount'"))
         f.Close()
