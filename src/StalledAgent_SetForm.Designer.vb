@@ -26,7 +26,7 @@ Partial Class StalledAgent_SetForm
         Me.btn_Save = New System.Windows.Forms.Button()
         Me.tbox_AccessCode = New System.Windows.Forms.TextBox()
         Me.Panel1 = New System.Windows.Forms.Panel()
-        Me.lbl_AgentName = New System.Windows.Forms.Label()
+        Me.lbl_Title = New System.Windows.Forms.Label()
         Me.SquidLogoBox = New System.Windows.Forms.PictureBox()
         Me.lbl_Version = New System.Windows.Forms.Label()
         Me.Label1 = New System.Windows.Forms.Label()
@@ -62,7 +62,7 @@ Partial Class StalledAgent_SetForm
         Me.Panel1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.Panel1.BackColor = System.Drawing.Color.YellowGreen
-        Me.Panel1.Controls.Add(Me.lbl_AgentName)
+        Me.Panel1.Controls.Add(Me.lbl_Title)
         Me.Panel1.Controls.Add(Me.SquidLogoBox)
         Me.Panel1.Controls.Add(Me.lbl_Version)
         Me.Panel1.Location = New System.Drawing.Point(0, 1)
@@ -70,16 +70,16 @@ Partial Class StalledAgent_SetForm
         Me.Panel1.Size = New System.Drawing.Size(370, 41)
         Me.Panel1.TabIndex = 18
         '
-        'lbl_AgentName
+        'lbl_Title
         '
-        Me.lbl_AgentName.AutoSize = True
-        Me.lbl_AgentName.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lbl_AgentName.ForeColor = System.Drawing.SystemColors.ControlLightLight
-        Me.lbl_AgentName.Location = New System.Drawing.Point(15, 13)
-        Me.lbl_AgentName.Name = "lbl_AgentName"
-        Me.lbl_AgentName.Size = New System.Drawing.Size(235, 13)
-        Me.lbl_AgentName.TabIndex = 15
-        Me.lbl_AgentName.Text = "Set ScreenConnect RMM+ Access Code"
+        Me.lbl_Title.AutoSize = True
+        Me.lbl_Title.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lbl_Title.ForeColor = System.Drawing.SystemColors.ControlLightLight
+        Me.lbl_Title.Location = New System.Drawing.Point(15, 13)
+        Me.lbl_Title.Name = "lbl_Title"
+        Me.lbl_Title.Size = New System.Drawing.Size(235, 13)
+        Me.lbl_Title.TabIndex = 15
+        Me.lbl_Title.Text = "Set ScreenConnect RMM+ Access Code"
         '
         'SquidLogoBox
         '
@@ -166,7 +166,7 @@ Partial Class StalledAgent_SetForm
     Friend WithEvents btn_Save As System.Windows.Forms.Button
     Friend WithEvents tbox_AccessCode As System.Windows.Forms.TextBox
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
-    Friend WithEvents lbl_AgentName As System.Windows.Forms.Label
+    Friend WithEvents lbl_Title As System.Windows.Forms.Label
     Friend WithEvents SquidLogoBox As System.Windows.Forms.PictureBox
     Friend WithEvents lbl_Version As System.Windows.Forms.Label
     Friend WithEvents Label1 As System.Windows.Forms.Label
