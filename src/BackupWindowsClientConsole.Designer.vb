@@ -904,7 +904,7 @@ Partial Class BackupWindowsClientConsole
         'MenuStrip_Events
         '
         Me.MenuStrip_Events.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuStripEventItem_Console})
-        Me.MenuStrip_Events.Name = "LicenseMenu"
+        Me.MenuStrip_Events.Name = "MenuStrip_Events"
         Me.MenuStrip_Events.Size = New System.Drawing.Size(150, 26)
         '
         'MenuStripEventItem_Console
