@@ -128,7 +128,7 @@ Partial Class SchedulerCalender
         'Menu_Scheduler
         '
         Me.Menu_Scheduler.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuSchedulerItem_AssignPolicy, Me.MenuSchedulerItem_UpgradeNow, Me.MenuSchedulerItem_ScheduleUpgrade, Me.MenuSchedulerItem_LastUpdateLog})
-        Me.Menu_Scheduler.Name = "Menu_Policy"
+        Me.Menu_Scheduler.Name = "Menu_Scheduler"
         Me.Menu_Scheduler.Size = New System.Drawing.Size(171, 92)
         '
         'MenuSchedulerItem_AssignPolicy
