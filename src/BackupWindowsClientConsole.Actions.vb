@@ -81,8 +81,8 @@ Partial Public Class BackupWindowsClientConsole
         End Try
     End Sub
 
-    Private Sub dgv_Licenses_MouseDown(sender As Object, e As MouseEventArgs) Handles dgv_Licenses.MouseDown
-        AttachMenu(dgv_Licenses, LicenseMenu, e)
+    Private Sub dgv_Computers_MouseDown(sender As Object, e As MouseEventArgs) Handles dgv_Computers.MouseDown
+        AttachMenu(dgv_Computers, ComputerMenu, e)
     End Sub
 
     Private Sub dgv_Events_MouseDown(sender As Object, e As MouseEventArgs) Handles dgv_Events.MouseDown
@@ -110,9 +110,9 @@ Partial Public Class BackupWindowsClientConsole
         Return CInt(Grid.CurrentRow.Cells(0).Value)
     End Function
 
-    Private Sub License_Menu_Console_Click(sender As Object, e As EventArgs) Handles License_Menu_Console.Click
+    Private Sub Computer_Menu_Console_Click(sender As Object, e As EventArgs) Handles Computer_Menu_Console.Click
         Try
-            CType(myICC, IControlCenter4).OpenComputerScreen(SelectedComputer(dgv_Licenses))
+            CType(myICC, IControlCenter4).OpenComputerScreen(SelectedComputer(dgv_Computers))
         Catch ex As Exception
             myICC.LogMessage("Habitat Windows Backup failed to open the console with -> " & ex.Message)
         End Try
@@ -126,22 +126,22 @@ Partial Public Class BackupWindowsClientConsole
         End Try
     End Sub
 
-    Private Sub License_Menu_RefreshData_Click(sender As Object, e As EventArgs) Handles License_Menu_RefreshData.Click
+    Private Sub Computer_Menu_RefreshData_Click(sender As Object, e As EventArgs) Handles Computer_Menu_RefreshData.Click
         loadData()
     End Sub
 
-    Private Sub License_Menu_LastLog_Click(sender As Object, e As EventArgs) Handles License_Menu_LastLog.Click
+    Private Sub Computer_Menu_LastLog_Click(sender As Object, e As EventArgs) Handles Computer_Menu_LastLog.Click
         Try
-            Dim LastLog As New BackupWindowsLastLog(myICC, SelectedComputer(dgv_Licenses))
+            Dim LastLog As New BackupWindowsLastLog(myICC, SelectedComputer(dgv_Computers))
             LastLog.Show()
         Catch ex As Exception
             myICC.LogMessage("Habitat Windows Backup failed to open the last log with -> " & ex.Message)
         End Try
     End Sub
 
-    Private Sub License_Menu_GetStatus_Click(sender As Object, e As EventArgs) Handles License_Menu_GetStatus.Click
+    Private Sub Computer_Menu_GetStatus_Click(sender As Object, e As EventArgs) Handles Computer_Menu_GetStatus.Click
         Try
-            Dim Terminal As New BackupWindowsTerminal(myICC, SelectedComputer(dgv_Licenses), ClientID, "GetStatus")
+            Dim Terminal As New BackupWindowsTerminal(myICC, SelectedComputer(dgv_Computers), ClientID, "GetStatus")
             Terminal.ShowDialog()
         Catch ex As Exception
             myICC.LogMessage("Habitat Windows Backup failed to get the backup status with -> " & ex.Message)
@@ -160,17 +160,17 @@ Partial Public Class BackupWindowsClientConsole
         tbox_Terminal.AppendText(String.Format("{0} scheduled for computer {1} at {2}{3}", Command, ComputerID, NextRun, vbNewLine))
     End Sub
 
-    Private Sub License_Menu_BackupNow_Click(sender As Object, e As EventArgs) Handles License_Menu_BackupNow.Click
+    Private Sub Computer_Menu_BackupNow_Click(sender As Object, e As EventArgs) Handles Computer_Menu_BackupNow.Click
         Try
-            ScheduleBackupScript(SelectedComputer(dgv_Licenses), "Now()", "BACKUPNOW")
+            ScheduleBackupScript(SelectedComputer(dgv_Computers), "Now()", "BACKUPNOW")
         Catch ex As Exception
             myICC.LogMessage("Habitat Windows Backup failed to schedule a backup with -> " & ex.Message)
         End Try
     End Sub
 
-    Private Sub License_Menu_ScheduleBackup_Click(sender As Object, e As EventArgs) Handles License_Menu_ScheduleBackup.Click
+    Private Sub Computer_Menu_ScheduleBackup_Click(sender As Object, e As EventArgs) Handles Computer_Menu_ScheduleBackup.Click
         Try
-            Dim ComputerID As Integer = SelectedComputer(dgv_Licenses)
+            Dim ComputerID As Integer = SelectedComputer(dgv_Computers)
             Using Calendar As New SchedulerCalender(myICC)
                 If Calendar.ShowDialog() = DialogResult.OK Then
                     Dim RunAt As DateTime = Calendar.dtp_Date.Value.Date + Calendar.dtp_Time.Value.TimeOfDay
@@ -182,26 +182,26 @@ Partial Public Class BackupWindowsClientConsole
         End Try
     End Sub
 
-    Private Sub License_Menu_EnableScans_Click(sender As Object, e As EventArgs) Handles License_Menu_EnableScans.Click
+    Private Sub Computer_Menu_EnableScans_Click(sender As Object, e As EventArgs) Handles Computer_Menu_EnableScans.Click
         SetScans(1)
     End Sub
 
-    Private Sub License_Menu_DisableScans_Click(sender As Object, e As EventArgs) Handles License_Menu_DisableScans.Click
+    Private Sub Computer_Menu_DisableScans_Click(sender As Object, e As EventArgs) Handles Computer_Menu_DisableScans.Click
         SetScans(0)
     End Sub
 
     Private Sub SetScans(Enabled As Integer)
         Try
-            myICC.SetSQL(String.Format("INSERT INTO plugin_lantero_habitat_backup_windows_config (`ComputerID`,`ClientID`,`ScansEnabled`) Values ({0},{1},{2}) ON DUPLICATE KEY UPDATE `ScansEnabled` = Values(`ScansEnabled`)", SelectedComputer(dgv_Licenses), ClientID, Enabled))
+            myICC.SetSQL(String.Format("INSERT INTO plugin_lantero_habitat_backup_windows_config (`ComputerID`,`ClientID`,`ScansEnabled`) Values ({0},{1},{2}) ON DUPLICATE KEY UPDATE `ScansEnabled` = Values(`ScansEnabled`)", SelectedComputer(dgv_Computers), ClientID, Enabled))
             loadComputers()
         Catch ex As Exception
             myICC.LogMessage("Habitat Windows Backup failed to set scans with -> " & ex.Message)
         End Try
     End Sub
 
-    Private Sub License_Menu_AvailableRestorePoints_Click(sender As Object, e As EventArgs) Handles License_Menu_AvailableRestorePoints.Click
+    Private Sub Computer_Menu_AvailableRestorePoints_Click(sender As Object, e As EventArgs) Handles Computer_Menu_AvailableRestorePoints.Click
         Try
-            RunOnAgent(SelectedComputer(dgv_Licenses), "wbadmin get versions")
+            RunOnAgent(SelectedComputer(dgv_Computers), "wbadmin get versions")
         Catch ex As Exception
             myICC.LogMessage("Habitat Windows Backup failed to list restore points with -> " & ex.Message)
         End Try

@@ -8,7 +8,7 @@ Partial Class BackupWindowsClientConsole
     Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents failedCount As System.Windows.Forms.Label
     Friend WithEvents Label4 As System.Windows.Forms.Label
-    Friend WithEvents dgv_Licenses As System.Windows.Forms.DataGridView
+    Friend WithEvents dgv_Computers As System.Windows.Forms.DataGridView
     Friend WithEvents Label10 As System.Windows.Forms.Label
     Friend WithEvents Label8 As System.Windows.Forms.Label
     Friend WithEvents cbox_RetentionPeriod As System.Windows.Forms.ComboBox
@@ -58,8 +58,8 @@ Partial Class BackupWindowsClientConsole
     Friend WithEvents MenuStripEventItem_Console As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Timer1 As System.Windows.Forms.Timer
     Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
-    Friend WithEvents LicenseMenu As System.Windows.Forms.ContextMenuStrip
-    Friend WithEvents License_Menu_Console As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents License_Menu_BackupNow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ComputerMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents Computer_Menu_Console As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Computer_Menu_BackupNow As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents pbox_Gears As System.Windows.Forms.PictureBox
 End Class

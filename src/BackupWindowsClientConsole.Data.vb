@@ -118,7 +118,7 @@ Partial Public Class BackupWindowsClientConsole
 
     Private Sub loadComputers()
         Try
-            dgv_Licenses.Rows.Clear()
+            dgv_Computers.Rows.Clear()
             ' Last backup is the newest history row of the computer; a computer without one is missing
             ' its backups, and one whose last backup failed or is older than a day is not current.
             LastQuery = String.Format("SELECT c.ComputerID, c.Name, IF(c.LastContact > date_add(now(),interval -5 minute),'Yes','No') As Online, b.Schedule, b.ScansEnabled, h.Status, h.BackupDate FROM computers c LEFT JOIN plugin_lantero_habitat_backup_windows_config b ON c.ComputerID = b.ComputerID LEFT JOIN plugin_lantero_habitat_backup_windows_history h ON h.ID = (SELECT ID FROM plugin_lantero_habitat_backup_windows_history WHERE ComputerID = c.ComputerID ORDER BY BackupDate DESC LIMIT 1) WHERE c.ClientID = '{0}' AND c.OS LIKE '%Windows%' ORDER BY c.Name", ClientID)
@@ -138,7 +138,7 @@ Partial Public Class BackupWindowsClientConsole
                     imgStatus = My.Resources.error_on
                     Failed += 1
                 End If
-                dgv_Licenses.Rows.Add(New Object() {row("ComputerID"), imgOnline, row("Name") & "", row("Schedule") & "", imgStatus, row("BackupDate") & "", row("ScansEnabled") & "" = "1"})
+                dgv_Computers.Rows.Add(New Object() {row("ComputerID"), imgOnline, row("Name") & "", row("Schedule") & "", imgStatus, row("BackupDate") & "", row("ScansEnabled") & "" = "1"})
             Next
             missingCount.Text = Missing
             failedCount.Text = Failed

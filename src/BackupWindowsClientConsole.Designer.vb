@@ -17,7 +17,7 @@ Partial Class BackupWindowsClientConsole
         Me.Label6 = New System.Windows.Forms.Label()
         Me.failedCount = New System.Windows.Forms.Label()
         Me.Label4 = New System.Windows.Forms.Label()
-        Me.dgv_Licenses = New System.Windows.Forms.DataGridView()
+        Me.dgv_Computers = New System.Windows.Forms.DataGridView()
         Me.Column6 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.online = New System.Windows.Forms.DataGridViewImageColumn()
         Me.Column2 = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -81,20 +81,20 @@ Partial Class BackupWindowsClientConsole
         Me.MenuStripEventItem_Console = New System.Windows.Forms.ToolStripMenuItem()
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
-        Me.LicenseMenu = New System.Windows.Forms.ContextMenuStrip(Me.components)
-        Me.License_Menu_Console = New System.Windows.Forms.ToolStripMenuItem()
-        Me.License_Menu_BackupNow = New System.Windows.Forms.ToolStripMenuItem()
-        Me.License_Menu_ScheduleBackup = New System.Windows.Forms.ToolStripMenuItem()
-        Me.License_Menu_GetStatus = New System.Windows.Forms.ToolStripMenuItem()
-        Me.License_Menu_EnableScans = New System.Windows.Forms.ToolStripMenuItem()
-        Me.License_Menu_DisableScans = New System.Windows.Forms.ToolStripMenuItem()
-        Me.License_Menu_AvailableRestorePoints = New System.Windows.Forms.ToolStripMenuItem()
-        Me.License_Menu_LastLog = New System.Windows.Forms.ToolStripMenuItem()
-        Me.License_Menu_RefreshData = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ComputerMenu = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.Computer_Menu_Console = New System.Windows.Forms.ToolStripMenuItem()
+        Me.Computer_Menu_BackupNow = New System.Windows.Forms.ToolStripMenuItem()
+        Me.Computer_Menu_ScheduleBackup = New System.Windows.Forms.ToolStripMenuItem()
+        Me.Computer_Menu_GetStatus = New System.Windows.Forms.ToolStripMenuItem()
+        Me.Computer_Menu_EnableScans = New System.Windows.Forms.ToolStripMenuItem()
+        Me.Computer_Menu_DisableScans = New System.Windows.Forms.ToolStripMenuItem()
+        Me.Computer_Menu_AvailableRestorePoints = New System.Windows.Forms.ToolStripMenuItem()
+        Me.Computer_Menu_LastLog = New System.Windows.Forms.ToolStripMenuItem()
+        Me.Computer_Menu_RefreshData = New System.Windows.Forms.ToolStripMenuItem()
         Me.pbox_Gears = New System.Windows.Forms.PictureBox()
         Me.TabControl1.SuspendLayout()
         Me.TabPage1.SuspendLayout()
-        CType(Me.dgv_Licenses, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dgv_Computers, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.TabPage7.SuspendLayout()
         CType(Me.dgv_ShadowStorage, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.TabPage2.SuspendLayout()
@@ -107,7 +107,7 @@ Partial Class BackupWindowsClientConsole
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.ShadowMenu.SuspendLayout()
         Me.MenuStrip_Events.SuspendLayout()
-        Me.LicenseMenu.SuspendLayout()
+        Me.ComputerMenu.SuspendLayout()
         CType(Me.pbox_Gears, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
@@ -138,7 +138,7 @@ Partial Class BackupWindowsClientConsole
         Me.TabPage1.Controls.Add(Me.Label6)
         Me.TabPage1.Controls.Add(Me.failedCount)
         Me.TabPage1.Controls.Add(Me.Label4)
-        Me.TabPage1.Controls.Add(Me.dgv_Licenses)
+        Me.TabPage1.Controls.Add(Me.dgv_Computers)
         Me.TabPage1.Controls.Add(Me.cbox_BackupMonitor)
         Me.TabPage1.Location = New System.Drawing.Point(4, 22)
         Me.TabPage1.Name = "TabPage1"
@@ -240,26 +240,26 @@ Partial Class BackupWindowsClientConsole
         Me.Label4.TabIndex = 55
         Me.Label4.Text = "Backup Status"
         '
-        'dgv_Licenses
+        'dgv_Computers
         '
-        Me.dgv_Licenses.AllowUserToAddRows = False
-        Me.dgv_Licenses.AllowUserToDeleteRows = False
-        Me.dgv_Licenses.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+        Me.dgv_Computers.AllowUserToAddRows = False
+        Me.dgv_Computers.AllowUserToDeleteRows = False
+        Me.dgv_Computers.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
                     Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.dgv_Licenses.BackgroundColor = System.Drawing.SystemColors.ControlLightLight
-        Me.dgv_Licenses.CellBorderStyle = System.Windows.Forms.DataGridViewCellBorderStyle.None
-        Me.dgv_Licenses.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.dgv_Licenses.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column6, Me.online, Me.Column2, Me.Column4, Me.Column7, Me.Column5, Me.Column10})
-        Me.dgv_Licenses.Location = New System.Drawing.Point(6, 50)
-        Me.dgv_Licenses.MultiSelect = False
-        Me.dgv_Licenses.Name = "dgv_Licenses"
-        Me.dgv_Licenses.ReadOnly = True
-        Me.dgv_Licenses.RowHeadersVisible = False
-        Me.dgv_Licenses.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
-        Me.dgv_Licenses.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.dgv_Licenses.Size = New System.Drawing.Size(833, 314)
-        Me.dgv_Licenses.TabIndex = 54
+        Me.dgv_Computers.BackgroundColor = System.Drawing.SystemColors.ControlLightLight
+        Me.dgv_Computers.CellBorderStyle = System.Windows.Forms.DataGridViewCellBorderStyle.None
+        Me.dgv_Computers.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dgv_Computers.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column6, Me.online, Me.Column2, Me.Column4, Me.Column7, Me.Column5, Me.Column10})
+        Me.dgv_Computers.Location = New System.Drawing.Point(6, 50)
+        Me.dgv_Computers.MultiSelect = False
+        Me.dgv_Computers.Name = "dgv_Computers"
+        Me.dgv_Computers.ReadOnly = True
+        Me.dgv_Computers.RowHeadersVisible = False
+        Me.dgv_Computers.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.dgv_Computers.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.dgv_Computers.Size = New System.Drawing.Size(833, 314)
+        Me.dgv_Computers.TabIndex = 54
         '
         'Column6
         '
@@ -917,75 +917,75 @@ Partial Class BackupWindowsClientConsole
         '
         Me.Timer1.Interval = 1000
         '
-        'LicenseMenu
+        'ComputerMenu
         '
-        Me.LicenseMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.License_Menu_Console, Me.License_Menu_BackupNow, Me.License_Menu_ScheduleBackup, Me.License_Menu_GetStatus, Me.License_Menu_EnableScans, Me.License_Menu_DisableScans, Me.License_Menu_AvailableRestorePoints, Me.License_Menu_LastLog, Me.License_Menu_RefreshData})
-        Me.LicenseMenu.Name = "LicenseMenu"
-        Me.LicenseMenu.Size = New System.Drawing.Size(213, 202)
+        Me.ComputerMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Computer_Menu_Console, Me.Computer_Menu_BackupNow, Me.Computer_Menu_ScheduleBackup, Me.Computer_Menu_GetStatus, Me.Computer_Menu_EnableScans, Me.Computer_Menu_DisableScans, Me.Computer_Menu_AvailableRestorePoints, Me.Computer_Menu_LastLog, Me.Computer_Menu_RefreshData})
+        Me.ComputerMenu.Name = "ComputerMenu"
+        Me.ComputerMenu.Size = New System.Drawing.Size(213, 202)
         '
-        'License_Menu_Console
+        'Computer_Menu_Console
         '
-        Me.License_Menu_Console.Image = My.Resources.Resources.settings
-        Me.License_Menu_Console.ImageTransparentColor = System.Drawing.Color.Transparent
-        Me.License_Menu_Console.Name = "License_Menu_Console"
-        Me.License_Menu_Console.Size = New System.Drawing.Size(212, 22)
-        Me.License_Menu_Console.Text = "Open Console"
+        Me.Computer_Menu_Console.Image = My.Resources.Resources.settings
+        Me.Computer_Menu_Console.ImageTransparentColor = System.Drawing.Color.Transparent
+        Me.Computer_Menu_Console.Name = "Computer_Menu_Console"
+        Me.Computer_Menu_Console.Size = New System.Drawing.Size(212, 22)
+        Me.Computer_Menu_Console.Text = "Open Console"
         '
-        'License_Menu_BackupNow
+        'Computer_Menu_BackupNow
         '
-        Me.License_Menu_BackupNow.Image = My.Resources.Resources.stats
-        Me.License_Menu_BackupNow.Name = "License_Menu_BackupNow"
-        Me.License_Menu_BackupNow.Size = New System.Drawing.Size(212, 22)
-        Me.License_Menu_BackupNow.Text = "Backup Now"
+        Me.Computer_Menu_BackupNow.Image = My.Resources.Resources.stats
+        Me.Computer_Menu_BackupNow.Name = "Computer_Menu_BackupNow"
+        Me.Computer_Menu_BackupNow.Size = New System.Drawing.Size(212, 22)
+        Me.Computer_Menu_BackupNow.Text = "Backup Now"
         '
-        'License_Menu_ScheduleBackup
+        'Computer_Menu_ScheduleBackup
         '
-        Me.License_Menu_ScheduleBackup.Image = My.Resources.Resources.schedule
-        Me.License_Menu_ScheduleBackup.Name = "License_Menu_ScheduleBackup"
-        Me.License_Menu_ScheduleBackup.Size = New System.Drawing.Size(212, 22)
-        Me.License_Menu_ScheduleBackup.Text = "Schedule Backup"
+        Me.Computer_Menu_ScheduleBackup.Image = My.Resources.Resources.schedule
+        Me.Computer_Menu_ScheduleBackup.Name = "Computer_Menu_ScheduleBackup"
+        Me.Computer_Menu_ScheduleBackup.Size = New System.Drawing.Size(212, 22)
+        Me.Computer_Menu_ScheduleBackup.Text = "Schedule Backup"
         '
-        'License_Menu_GetStatus
+        'Computer_Menu_GetStatus
         '
-        Me.License_Menu_GetStatus.Image = My.Resources.Resources.edit
-        Me.License_Menu_GetStatus.Name = "License_Menu_GetStatus"
-        Me.License_Menu_GetStatus.Size = New System.Drawing.Size(212, 22)
-        Me.License_Menu_GetStatus.Text = "Get Backup Status"
+        Me.Computer_Menu_GetStatus.Image = My.Resources.Resources.edit
+        Me.Computer_Menu_GetStatus.Name = "Computer_Menu_GetStatus"
+        Me.Computer_Menu_GetStatus.Size = New System.Drawing.Size(212, 22)
+        Me.Computer_Menu_GetStatus.Text = "Get Backup Status"
         '
-        'License_Menu_EnableScans
+        'Computer_Menu_EnableScans
         '
-        Me.License_Menu_EnableScans.Image = My.Resources.Resources.add
-        Me.License_Menu_EnableScans.Name = "License_Menu_EnableScans"
-        Me.License_Menu_EnableScans.Size = New System.Drawing.Size(212, 22)
-        Me.License_Menu_EnableScans.Text = "Enable Scans"
+        Me.Computer_Menu_EnableScans.Image = My.Resources.Resources.add
+        Me.Computer_Menu_EnableScans.Name = "Computer_Menu_EnableScans"
+        Me.Computer_Menu_EnableScans.Size = New System.Drawing.Size(212, 22)
+        Me.Computer_Menu_EnableScans.Text = "Enable Scans"
         '
-        'License_Menu_DisableScans
+        'Computer_Menu_DisableScans
         '
-        Me.License_Menu_DisableScans.Image = My.Resources.Resources.remove
-        Me.License_Menu_DisableScans.Name = "License_Menu_DisableScans"
-        Me.License_Menu_DisableScans.Size = New System.Drawing.Size(212, 22)
-        Me.License_Menu_DisableScans.Text = "Disable Scans"
+        Me.Computer_Menu_DisableScans.Image = My.Resources.Resources.remove
+        Me.Computer_Menu_DisableScans.Name = "Computer_Menu_DisableScans"
+        Me.Computer_Menu_DisableScans.Size = New System.Drawing.Size(212, 22)
+        Me.Computer_Menu_DisableScans.Text = "Disable Scans"
         '
-        'License_Menu_AvailableRestorePoints
+        'Computer_Menu_AvailableRestorePoints
         '
-        Me.License_Menu_AvailableRestorePoints.Image = My.Resources.Resources.down
-        Me.License_Menu_AvailableRestorePoints.Name = "License_Menu_AvailableRestorePoints"
-        Me.License_Menu_AvailableRestorePoints.Size = New System.Drawing.Size(212, 22)
-        Me.License_Menu_AvailableRestorePoints.Text = "Available Restore Points"
+        Me.Computer_Menu_AvailableRestorePoints.Image = My.Resources.Resources.down
+        Me.Computer_Menu_AvailableRestorePoints.Name = "Computer_Menu_AvailableRestorePoints"
+        Me.Computer_Menu_AvailableRestorePoints.Size = New System.Drawing.Size(212, 22)
+        Me.Computer_Menu_AvailableRestorePoints.Text = "Available Restore Points"
         '
-        'License_Menu_LastLog
+        'Computer_Menu_LastLog
         '
-        Me.License_Menu_LastLog.Image = My.Resources.Resources.warning
-        Me.License_Menu_LastLog.Name = "License_Menu_LastLog"
-        Me.License_Menu_LastLog.Size = New System.Drawing.Size(212, 22)
-        Me.License_Menu_LastLog.Text = "Last Windows Backup Log"
+        Me.Computer_Menu_LastLog.Image = My.Resources.Resources.warning
+        Me.Computer_Menu_LastLog.Name = "Computer_Menu_LastLog"
+        Me.Computer_Menu_LastLog.Size = New System.Drawing.Size(212, 22)
+        Me.Computer_Menu_LastLog.Text = "Last Windows Backup Log"
         '
-        'License_Menu_RefreshData
+        'Computer_Menu_RefreshData
         '
-        Me.License_Menu_RefreshData.Image = My.Resources.Resources.up
-        Me.License_Menu_RefreshData.Name = "License_Menu_RefreshData"
-        Me.License_Menu_RefreshData.Size = New System.Drawing.Size(212, 22)
-        Me.License_Menu_RefreshData.Text = "Refresh Backup Data"
+        Me.Computer_Menu_RefreshData.Image = My.Resources.Resources.up
+        Me.Computer_Menu_RefreshData.Name = "Computer_Menu_RefreshData"
+        Me.Computer_Menu_RefreshData.Size = New System.Drawing.Size(212, 22)
+        Me.Computer_Menu_RefreshData.Text = "Refresh Backup Data"
         '
         'pbox_Gears
         '
@@ -1015,7 +1015,7 @@ Partial Class BackupWindowsClientConsole
         Me.TabControl1.ResumeLayout(False)
         Me.TabPage1.ResumeLayout(False)
         Me.TabPage1.PerformLayout()
-        CType(Me.dgv_Licenses, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dgv_Computers, System.ComponentModel.ISupportInitialize).EndInit()
         Me.TabPage7.ResumeLayout(False)
         Me.TabPage7.PerformLayout()
         CType(Me.dgv_ShadowStorage, System.ComponentModel.ISupportInitialize).EndInit()
@@ -1033,7 +1033,7 @@ Partial Class BackupWindowsClientConsole
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ShadowMenu.ResumeLayout(False)
         Me.MenuStrip_Events.ResumeLayout(False)
-        Me.LicenseMenu.ResumeLayout(False)
+        Me.ComputerMenu.ResumeLayout(False)
         CType(Me.pbox_Gears, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()

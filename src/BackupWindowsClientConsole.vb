@@ -27,9 +27,9 @@ Partial Public Class BackupWindowsClientConsole
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents License_Menu_ScheduleBackup As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents License_Menu_GetStatus As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents License_Menu_EnableScans As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Computer_Menu_ScheduleBackup As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Computer_Menu_GetStatus As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Computer_Menu_EnableScans As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Column6 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents online As System.Windows.Forms.DataGridViewImageColumn
     Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
@@ -37,8 +37,8 @@ Partial Public Class BackupWindowsClientConsole
     Friend WithEvents Column7 As System.Windows.Forms.DataGridViewImageColumn
     Friend WithEvents Column5 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column10 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents License_Menu_DisableScans As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents License_Menu_AvailableRestorePoints As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Computer_Menu_DisableScans As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Computer_Menu_AvailableRestorePoints As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents cbox_PushBackup As System.Windows.Forms.CheckBox
     Friend WithEvents Panel_Terminal As System.Windows.Forms.Panel
     Friend WithEvents Panel_Buttons As System.Windows.Forms.Panel
@@ -49,8 +49,8 @@ Partial Public Class BackupWindowsClientConsole
     Friend WithEvents DataGridViewImageColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column9 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column8 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents License_Menu_LastLog As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents License_Menu_RefreshData As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Computer_Menu_LastLog As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Computer_Menu_RefreshData As System.Windows.Forms.ToolStripMenuItem
 
     ' license counts variables
     ''' <summary>
