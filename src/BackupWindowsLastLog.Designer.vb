@@ -25,7 +25,7 @@ Partial Class BackupWindowsLastLog
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(BackupWindowsLastLog))
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.PictureBox1 = New System.Windows.Forms.PictureBox()
-        Me.lbl_BackupNow = New System.Windows.Forms.Label()
+        Me.lbl_Title = New System.Windows.Forms.Label()
         Me.Panel2 = New System.Windows.Forms.Panel()
         Me.tbox_Log = New System.Windows.Forms.RichTextBox()
         Me.Label1 = New System.Windows.Forms.Label()
@@ -56,17 +56,17 @@ Partial Class BackupWindowsLastLog
         Me.PictureBox1.TabIndex = 69
         Me.PictureBox1.TabStop = False
         '
-        'lbl_BackupNow
+        'lbl_Title
         '
-        Me.lbl_BackupNow.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.lbl_BackupNow.AutoSize = True
-        Me.lbl_BackupNow.Font = New System.Drawing.Font("Arial Narrow", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lbl_BackupNow.ForeColor = System.Drawing.Color.YellowGreen
-        Me.lbl_BackupNow.Location = New System.Drawing.Point(616, 9)
-        Me.lbl_BackupNow.Name = "lbl_BackupNow"
-        Me.lbl_BackupNow.Size = New System.Drawing.Size(172, 20)
-        Me.lbl_BackupNow.TabIndex = 67
-        Me.lbl_BackupNow.Text = "Last Windows Backup Log"
+        Me.lbl_Title.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.lbl_Title.AutoSize = True
+        Me.lbl_Title.Font = New System.Drawing.Font("Arial Narrow", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lbl_Title.ForeColor = System.Drawing.Color.YellowGreen
+        Me.lbl_Title.Location = New System.Drawing.Point(616, 9)
+        Me.lbl_Title.Name = "lbl_Title"
+        Me.lbl_Title.Size = New System.Drawing.Size(172, 20)
+        Me.lbl_Title.TabIndex = 67
+        Me.lbl_Title.Text = "Last Windows Backup Log"
         '
         'Panel2
         '
@@ -141,7 +141,7 @@ Partial Class BackupWindowsLastLog
         Me.Controls.Add(Me.Panel2)
         Me.Controls.Add(Me.Panel1)
         Me.Controls.Add(Me.PictureBox1)
-        Me.Controls.Add(Me.lbl_BackupNow)
+        Me.Controls.Add(Me.lbl_Title)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.Name = "BackupWindowsLastLog"
         Me.Text = "Backup Windows Last Log"
@@ -153,7 +153,7 @@ Partial Class BackupWindowsLastLog
     End Sub
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
-    Friend WithEvents lbl_BackupNow As System.Windows.Forms.Label
+    Friend WithEvents lbl_Title As System.Windows.Forms.Label
     Friend WithEvents Panel2 As System.Windows.Forms.Panel
     Friend WithEvents tbox_Log As System.Windows.Forms.RichTextBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
