@@ -41,11 +41,9 @@ Public Class BackupWindowsTerminal
         Try
             ' The agent's commands get ten minutes in all; an agent that is offline or stuck ends the run with a timeout.
             Dim deadline = DateTime.Now.AddMinutes(10)
-            Dim Ocommand As String
             Dim result As String = ""
 
-            Ocommand = String.Format("wbadmin get status")
-            otaskID = myICC.SendCommand(mComputerID, SoftTypes.Powershel, "cmd!!! /C " & Ocommand)
+            otaskID = myICC.SendCommand(mComputerID, SoftTypes.Powershel, "cmd!!! /C wbadmin get status")
 
             Invoke(Sub() tbox_Terminal.Text &= String.Format("Waiting for system to respond {0} ", vbNewLine))
             ' Polls until the command status reaches Executed_Failed or higher; a status that is not numeric
@@ -68,7 +66,7 @@ Public Class BackupWindowsTerminal
             Invoke(Sub() tbox_Terminal.ScrollToCaret())
 
 
-            Dim PSscriptPath As String = String.Format("%windir%\temp\DisplaySVersions.ps1")
+            Dim PSscriptPath As String = "%windir%\temp\DisplaySVersions.ps1"
             Dim PSscript As String = PSscriptPath & "!!!!!" & Convert.ToString(My.Resources.DisplayVersions)
             Dim PSCommand As String = "@powershell -NoProfile -ExecutionPolicy unrestricted -file " & PSscriptPath
 
