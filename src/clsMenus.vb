@@ -52,9 +52,9 @@ Public Class clsMenus
 
     Public ReadOnly Property Name() As String Implements LabTech.Interfaces.IMenu.Name
         Get
-            ' The Double 1.0 converts to "1" when joined with &, so the name reads "Habitat Menu
+            ' mVersion, a Double, converts to "1" when joined with &, so the name reads "Habitat Menu
             ' v1".
-            Return "Habitat Menu v" & 1.0
+            Return "Habitat Menu v" & mVersion
         End Get
     End Property
 
