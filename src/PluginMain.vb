@@ -11,7 +11,7 @@ Public Class PluginMain
 #Region "Methods"
     Public ReadOnly Property Name As String Implements iPlugin.Name
         Get
-            Return "Habitat"
+            Return PluginName
         End Get
     End Property
 
@@ -33,7 +33,7 @@ Public Class PluginMain
 
     Public ReadOnly Property Version As Integer Implements iPlugin.Version
         Get
-            Return 1
+            Return mVersion
         End Get
     End Property
 
