@@ -14,7 +14,7 @@ Public Class clsMenus
         Return Nothing
     End Function
 
-    Public Sub ShowApprovalForm(sender As Object, e As EventArgs)
+    Public Sub ShowHabitatForm(sender As Object, e As EventArgs)
 
         ' A window the user closed counts as disposed, so the next click builds a new one instead
         ' of touching the dead form.
@@ -31,7 +31,7 @@ Public Class clsMenus
     End Sub
     Public Function CreateViewMenu() As System.Windows.Forms.MenuItem() Implements LabTech.Interfaces.IMenu.CreateViewMenu
         Dim mi(0) As System.Windows.Forms.MenuItem
-        Dim H As New MenuItem("Habitat", AddressOf Me.ShowApprovalForm)
+        Dim H As New MenuItem("Habitat", AddressOf Me.ShowHabitatForm)
 
         mi(0) = H
         Return mi
