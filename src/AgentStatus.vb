@@ -46,17 +46,17 @@ Public Class AgentStatus
             Else
                 Me.cbox_RetentionPeriod.SelectedItem = "None"
             End If
-            Dim bolService = CInt(myICC.GetSQL("SELECT count(*) from  plugin_lantero_habitat_properties where `Name` = 'AgentStatusService' and `Value` = '1'"))
+            Dim serviceOnCount = CInt(myICC.GetSQL("SELECT count(*) from  plugin_lantero_habitat_properties where `Name` = 'AgentStatusService' and `Value` = '1'"))
             ' This only ever checks the box and never clears it. Setting Checked raises
             ' CheckedChanged, which writes '1' back to the table.
-            If bolService = 1 Then
+            If serviceOnCount = 1 Then
                 Me.cbox_AgentDataCollection.Checked = True
             End If
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub cbox_RetentionPolicy_Dropdownclosed(sender As Object, e As EventArgs) Handles cbox_RetentionPeriod.DropDownClosed
+    Private Sub cbox_RetentionPeriod_DropDownClosed(sender As Object, e As EventArgs) Handles cbox_RetentionPeriod.DropDownClosed
         Try
             ' With nothing selected, SelectedItem is Nothing and ToString throws, so the catch
             ' skips the save. Choosing "None" stores the literal text "None".
@@ -84,7 +84,7 @@ Public Class AgentStatus
     ''' This runs when the dropdown closes. Closing it without a selection throws on SelectedItem,
     ''' the catch swallows it, and the current view stays as it is.
     ''' </summary>
-    Private Sub lbox_ViewGraphs_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbox_ViewGraphs.DropDownClosed
+    Private Sub cbox_ViewGraphs_DropDownClosed(sender As Object, e As EventArgs) Handles cbox_ViewGraphs.DropDownClosed
         Try
             Dim selectedGraph As String = String.Format(Me.cbox_ViewGraphs.SelectedItem.ToString)
             ' These strings must match the designer's cbox_ViewGraphs items exactly, or no branch
