@@ -15,7 +15,7 @@ Partial Public Class HabitatControl
             ' The query returns one row of three scalar counts, so the loop below runs once.
             ' Status codes 1, 2 and 3 map to New, Open and Stalled.
             Dim ds_Chart2 As DataSet = myICC.GetDataSet("SELECT (Select Count(*) from tickets where `Status` = 1) as `New`, (Select Count(*) from tickets where `Status` = 2) as `Open`,(Select Count(*) from tickets where `Status` = 3) as `Stalled`;")
-            Dim dr_Open, dr_New, dr_Closed As Double
+            Dim dr_Open, dr_New, dr_Stalled As Double
 
             If ds_Chart2.Tables(0).Rows.Count > 0 Then
 
@@ -24,14 +24,14 @@ Partial Public Class HabitatControl
                 For i As Integer = 0 To CInt(ds_Chart2.Tables(0).Rows.Count - 1)
                     dr_New = CInt(ds_Chart2.Tables(0).Rows(i).Item("New"))
                     dr_Open = CInt(ds_Chart2.Tables(0).Rows(i).Item("Open"))
-                    dr_Closed = CInt(ds_Chart2.Tables(0).Rows(i).Item("Stalled"))
+                    dr_Stalled = CInt(ds_Chart2.Tables(0).Rows(i).Item("Stalled"))
                     dt_Chart2.Rows.Add(dr_New, "New")
                     dt_Chart2.Rows.Add(dr_Open, "Open")
-                    dt_Chart2.Rows.Add(dr_Closed, "Stalled")
+                    dt_Chart2.Rows.Add(dr_Stalled, "Stalled")
 
                     ' The title changes only when all three counts are zero. The three zero bars
                     ' are still bound.
-                    If dr_New = 0 And dr_Open = 0 And dr_Closed = 0 Then
+                    If dr_New = 0 And dr_Open = 0 And dr_Stalled = 0 Then
                         Chart2.Titles(0).Text = "No Active Tickets"
                     End If
                 Next
@@ -250,16 +250,16 @@ Partial Public Class HabitatControl
 
             ' The same 5-minute rule decides which agents are offline.
             Dim ds_Chart8 As DataSet = myICC.GetDataSet("SELECT (SELECT COUNT(*) FROM Computers WHERE Computers.OS LIKE '%Linux%') as Total, (SELECT COUNT(*) FROM Computers WHERE Computers.OS LIKE '%Linux%' AND LastContact < date_add(now(),interval -5 minute)) AS Offline;")
-            Dim dr_All, dr_OfflineServers As Double
+            Dim dr_All, dr_OfflineLinux As Double
             If ds_Chart8.Tables(0).Rows.Count > 0 Then
                 For i As Integer = 0 To CInt(ds_Chart8.Tables(0).Rows.Count - 1)
                     dr_All = CInt(ds_Chart8.Tables.Item(0).Rows(i).Item("Total"))
-                    dr_OfflineServers = CInt(ds_Chart8.Tables.Item(0).Rows(i).Item("Offline"))
+                    dr_OfflineLinux = CInt(ds_Chart8.Tables.Item(0).Rows(i).Item("Offline"))
                     If dr_All = 0 Then
                         Me.Chart8.Titles(0).Text = "No Linux Agents"
                     Else
                         dt_Chart8.Rows.Add(dr_All, "All")
-                        dt_Chart8.Rows.Add(dr_OfflineServers, "Offline")
+                        dt_Chart8.Rows.Add(dr_OfflineLinux, "Offline")
                     End If
                 Next
                 Me.Chart8.DataSource = dt_Chart8
@@ -282,16 +282,16 @@ Partial Public Class HabitatControl
 
             ' The same 5-minute rule decides which agents are offline.
             Dim ds_Chart9 As DataSet = myICC.GetDataSet("SELECT (SELECT COUNT(*) FROM Computers WHERE Computers.OS LIKE '%Mac%') as Total, (SELECT COUNT(*) FROM Computers WHERE Computers.OS LIKE '%Mac%' AND LastContact < date_add(now(),interval -5 minute)) AS Offline;")
-            Dim dr_All, dr_OfflineServers As Double
+            Dim dr_All, dr_OfflineApple As Double
             If ds_Chart9.Tables(0).Rows.Count > 0 Then
                 For i As Integer = 0 To CInt(ds_Chart9.Tables(0).Rows.Count - 1)
                     dr_All = CInt(ds_Chart9.Tables.Item(0).Rows(i).Item("Total"))
-                    dr_OfflineServers = CInt(ds_Chart9.Tables.Item(0).Rows(i).Item("Offline"))
+                    dr_OfflineApple = CInt(ds_Chart9.Tables.Item(0).Rows(i).Item("Offline"))
                     If dr_All = 0 Then
                         Me.Chart9.Titles(0).Text = "No Apple Agents"
                     Else
                         dt_Chart9.Rows.Add(dr_All, "All")
-                        dt_Chart9.Rows.Add(dr_OfflineServers, "Offline")
+                        dt_Chart9.Rows.Add(dr_OfflineApple, "Offline")
                     End If
                 Next
                 Me.Chart9.DataSource = dt_Chart9
