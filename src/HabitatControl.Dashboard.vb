@@ -21,7 +21,7 @@ Partial Public Class HabitatControl
 
                 ' Rows(i) values come back as Object. CInt converts them, and a null count would
                 ' throw into the empty catch.
-                For i As Integer = 0 To CInt(ds_Chart2.Tables(0).Rows.Count - 1)
+                For i As Integer = 0 To ds_Chart2.Tables(0).Rows.Count - 1
                     dr_New = CInt(ds_Chart2.Tables(0).Rows(i).Item("New"))
                     dr_Open = CInt(ds_Chart2.Tables(0).Rows(i).Item("Open"))
                     dr_Stalled = CInt(ds_Chart2.Tables(0).Rows(i).Item("Stalled"))
@@ -68,7 +68,7 @@ Partial Public Class HabitatControl
             ' retitled.
             If ds_Chart3.Tables(0).Rows.Count > 0 Then
 
-                For i As Integer = 0 To CInt(ds_Chart3.Tables(0).Rows.Count - 1)
+                For i As Integer = 0 To ds_Chart3.Tables(0).Rows.Count - 1
                     dr_Tickets = CInt(ds_Chart3.Tables.Item(0).Rows(i).Item("Tickets"))
                     dr_Priority = String.Format("{0}", (ds_Chart3.Tables.Item(0).Rows(i).Item("Priority")))
 
@@ -108,7 +108,7 @@ Partial Public Class HabitatControl
 
             If ds_Chart4.Tables(0).Rows.Count > 0 Then
 
-                For i As Integer = 0 To CInt(ds_Chart4.Tables(0).Rows.Count - 1)
+                For i As Integer = 0 To ds_Chart4.Tables(0).Rows.Count - 1
                     dr_Informational = CInt(ds_Chart4.Tables.Item(0).Rows(i).Item("Informational"))
                     dr_Warning = CInt(ds_Chart4.Tables.Item(0).Rows(i).Item("Warning"))
                     dr_Critical = CInt(ds_Chart4.Tables.Item(0).Rows(i).Item("Critical"))
@@ -146,7 +146,7 @@ Partial Public Class HabitatControl
             Dim dr_OpenTickets As Double
             Dim dr_User As String
             If ds_Chart5.Tables(0).Rows.Count > 0 Then
-                For i As Integer = 0 To CInt(ds_Chart5.Tables(0).Rows.Count - 1)
+                For i As Integer = 0 To ds_Chart5.Tables(0).Rows.Count - 1
                     dr_OpenTickets = CInt(ds_Chart5.Tables.Item(0).Rows(i).Item("OpenTickets"))
                     dr_User = String.Format("{0}", ds_Chart5.Tables.Item(0).Rows(i).Item("User"))
                     ' Tickets whose user has no name are shown under "System".
@@ -184,7 +184,7 @@ Partial Public Class HabitatControl
             Dim ds_Chart6 As DataSet = myICC.GetDataSet("SELECT (SELECT COUNT(*) FROM Computers WHERE Computers.OS LIKE '%server%') as TotalServers, (SELECT COUNT(*) FROM Computers WHERE Computers.OS LIKE '%server%' AND LastContact < date_add(now(),interval -5 minute)) AS OfflineServers;")
             Dim dr_All, dr_OfflineServers As Double
             If ds_Chart6.Tables(0).Rows.Count > 0 Then
-                For i As Integer = 0 To CInt(ds_Chart6.Tables(0).Rows.Count - 1)
+                For i As Integer = 0 To ds_Chart6.Tables(0).Rows.Count - 1
                     dr_All = CInt(ds_Chart6.Tables.Item(0).Rows(i).Item("TotalServers"))
                     dr_OfflineServers = CInt(ds_Chart6.Tables.Item(0).Rows(i).Item("OfflineServers"))
                     ' With no server agents an empty table is still bound, so the chart shows only
@@ -219,7 +219,7 @@ Partial Public Class HabitatControl
             Dim ds_Chart7 As DataSet = myICC.GetDataSet("SELECT (SELECT COUNT(*) FROM Computers WHERE Computers.OS NOT LIKE '%server%' AND Computers.OS LIKE '%Windows%') as Total, (SELECT COUNT(*) FROM Computers WHERE Computers.OS NOT LIKE '%server%' AND Computers.OS LIKE '%Windows%' AND LastContact < date_add(now(),interval -5 minute)) AS Offline;")
             Dim dr_All, dr_OfflineDesktops As Double
             If ds_Chart7.Tables(0).Rows.Count > 0 Then
-                For i As Integer = 0 To CInt(ds_Chart7.Tables(0).Rows.Count - 1)
+                For i As Integer = 0 To ds_Chart7.Tables(0).Rows.Count - 1
                     dr_All = CInt(ds_Chart7.Tables.Item(0).Rows(i).Item("Total"))
                     dr_OfflineDesktops = CInt(ds_Chart7.Tables.Item(0).Rows(i).Item("Offline"))
                     ' An empty table is still bound, so only the title shows.
@@ -252,7 +252,7 @@ Partial Public Class HabitatControl
             Dim ds_Chart8 As DataSet = myICC.GetDataSet("SELECT (SELECT COUNT(*) FROM Computers WHERE Computers.OS LIKE '%Linux%') as Total, (SELECT COUNT(*) FROM Computers WHERE Computers.OS LIKE '%Linux%' AND LastContact < date_add(now(),interval -5 minute)) AS Offline;")
             Dim dr_All, dr_OfflineLinux As Double
             If ds_Chart8.Tables(0).Rows.Count > 0 Then
-                For i As Integer = 0 To CInt(ds_Chart8.Tables(0).Rows.Count - 1)
+                For i As Integer = 0 To ds_Chart8.Tables(0).Rows.Count - 1
                     dr_All = CInt(ds_Chart8.Tables.Item(0).Rows(i).Item("Total"))
                     dr_OfflineLinux = CInt(ds_Chart8.Tables.Item(0).Rows(i).Item("Offline"))
                     If dr_All = 0 Then
@@ -284,7 +284,7 @@ Partial Public Class HabitatControl
             Dim ds_Chart9 As DataSet = myICC.GetDataSet("SELECT (SELECT COUNT(*) FROM Computers WHERE Computers.OS LIKE '%Mac%') as Total, (SELECT COUNT(*) FROM Computers WHERE Computers.OS LIKE '%Mac%' AND LastContact < date_add(now(),interval -5 minute)) AS Offline;")
             Dim dr_All, dr_OfflineApple As Double
             If ds_Chart9.Tables(0).Rows.Count > 0 Then
-                For i As Integer = 0 To CInt(ds_Chart9.Tables(0).Rows.Count - 1)
+                For i As Integer = 0 To ds_Chart9.Tables(0).Rows.Count - 1
                     dr_All = CInt(ds_Chart9.Tables.Item(0).Rows(i).Item("Total"))
                     dr_OfflineApple = CInt(ds_Chart9.Tables.Item(0).Rows(i).Item("Offline"))
                     If dr_All = 0 Then
@@ -321,7 +321,7 @@ Partial Public Class HabitatControl
             Dim dr_Hours As Double
             If ds_Chart10.Tables(0).Rows.Count > 0 Then
 
-                For i As Integer = 0 To CInt(ds_Chart10.Tables(0).Rows.Count - 1)
+                For i As Integer = 0 To ds_Chart10.Tables(0).Rows.Count - 1
                     ' CInt rounds half to even, so 4.5 becomes 4. A user with under half an hour
                     ' today becomes 0 and is left off the chart.
                     dr_Hours = CInt(ds_Chart10.Tables.Item(0).Rows(i).Item("Hours"))
@@ -371,7 +371,7 @@ Partial Public Class HabitatControl
             Dim dr_Hours As Double
             If ds_Chart11.Tables(0).Rows.Count > 0 Then
 
-                For i As Integer = 0 To CInt(ds_Chart11.Tables(0).Rows.Count - 1)
+                For i As Integer = 0 To ds_Chart11.Tables(0).Rows.Count - 1
                     ' Same rounding as the daily chart: 2.5 hours becomes 2, and anything under
                     ' 0.5 becomes 0 and is dropped.
                     dr_Hours = CInt(ds_Chart11.Tables.Item(0).Rows(i).Item("Hours"))
@@ -483,7 +483,7 @@ Partial Public Class HabitatControl
 
             If ds_Win10Version.Tables(0).Rows.Count > 0 Then
 
-                For i As Integer = 0 To CInt(ds_Win10Version.Tables(0).Rows.Count - 1)
+                For i As Integer = 0 To ds_Win10Version.Tables(0).Rows.Count - 1
                     dr_Agents = CInt(ds_Win10Version.Tables.Item(0).Rows(i).Item("Agents"))
                     dr_OS = String.Format("{0}", ds_Win10Version.Tables.Item(0).Rows(i).Item("OS"))
                     ' The GROUP BY count is at least 1 for every returned version. Rows with 0
@@ -537,7 +537,7 @@ Partial Public Class HabitatControl
 
             If ds_WinServerVersion.Tables(0).Rows.Count > 0 Then
 
-                For i As Integer = 0 To CInt(ds_WinServerVersion.Tables(0).Rows.Count - 1)
+                For i As Integer = 0 To ds_WinServerVersion.Tables(0).Rows.Count - 1
                     dr_Agents = CInt(ds_WinServerVersion.Tables.Item(0).Rows(i).Item("Agents"))
                     dr_OS = String.Format("{0}", ds_WinServerVersion.Tables.Item(0).Rows(i).Item("OS"))
                     If dr_Agents > 0 Then
