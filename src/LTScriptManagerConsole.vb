@@ -42,12 +42,12 @@ Public Class LTScriptManagerConsole
                 Dim FolderID As String = dsx.Tables(0).Rows(i).Item("FolderID") & ""
                 ' Unlike the text columns, this value is not joined with "", so a null flag throws
                 ' and the empty Catch stops loading at this row.
-                Dim locked As Integer = dsx.Tables(0).Rows(i).Item("ScriptFlags")
+                Dim scriptFlags As Integer = dsx.Tables(0).Rows(i).Item("ScriptFlags")
                 Dim scriptNotes As String = dsx.Tables(0).Rows(i).Item("ScriptNotes") & ""
                 Dim img As Image = My.Resources.unlocked
                 ' Bit 16 of ScriptFlags marks a script as locked; for example, flags 18 show the
                 ' locked icon and flags 2 show unlocked.
-                If (locked And 16) = 16 Then
+                If (scriptFlags And 16) = 16 Then
                     img = My.Resources.locked
                 End If
                 ' The value order must match the grid's column order: ScriptID, FolderID, Locked,
@@ -82,12 +82,12 @@ Public Class LTScriptManagerConsole
     Private Sub LockScript_Click(sender As Object, e As EventArgs) Handles StripMenu_LockScript.Click
         Try
             Dim intI = Me.dgv_LTScripts.CurrentRow.Index
-            Dim rowCommand As String
-            rowCommand = String.Format(dgv_LTScripts(0, intI).Value)
+            Dim scriptIDText As String
+            scriptIDText = String.Format(dgv_LTScripts(0, intI).Value)
             Dim scriptNumber As Integer
             ' Only a numeric ID reaches the SQL text, and a row whose hidden column 0 does not
             ' parse is skipped.
-            If Not Integer.TryParse(rowCommand, scriptNumber) Then Exit Sub
+            If Not Integer.TryParse(scriptIDText, scriptNumber) Then Exit Sub
             ' OR sets only the lock bit and keeps the other flags.
             myICC.SetSQL(String.Format("UPDATE lt_scripts SET scriptflags=scriptflags | 16 WHERE scriptid={0};", scriptNumber))
             loadScripts()
@@ -98,10 +98,10 @@ Public Class LTScriptManagerConsole
     Private Sub UnLockScript_Click(sender As Object, e As EventArgs) Handles StripMenu_UnlockScript.Click
         Try
             Dim intI = Me.dgv_LTScripts.CurrentRow.Index
-            Dim rowCommand As String
-            rowCommand = String.Format(dgv_LTScripts(0, intI).Value)
+            Dim scriptIDText As String
+            scriptIDText = String.Format(dgv_LTScripts(0, intI).Value)
             Dim scriptNumber As Integer
-            If Not Integer.TryParse(rowCommand, scriptNumber) Then Exit Sub
+            If Not Integer.TryParse(scriptIDText, scriptNumber) Then Exit Sub
             ' AND NOT clears only the lock bit.
             myICC.SetSQL(String.Format("UPDATE lt_scripts SET scriptflags=scriptflags & ~16 WHERE scriptid={0};", scriptNumber))
             loadScripts()
@@ -112,10 +112,10 @@ Public Class LTScriptManagerConsole
     Private Sub DeleteScript_Click(sender As Object, e As EventArgs) Handles StripMenu_DeleteScript.Click
         Try
             Dim intI = Me.dgv_LTScripts.CurrentRow.Index
-            Dim rowCommand As String
-            rowCommand = String.Format(dgv_LTScripts(0, intI).Value)
+            Dim scriptIDText As String
+            scriptIDText = String.Format(dgv_LTScripts(0, intI).Value)
             Dim scriptNumber As Integer
-            If Not Integer.TryParse(rowCommand, scriptNumber) Then Exit Sub
+            If Not Integer.TryParse(scriptIDText, scriptNumber) Then Exit Sub
             myICC.SetSQL(String.Format("DELETE FROM lt_scripts WHERE scriptid={0};", scriptNumber))
             loadScripts()
         Catch ex As Exception
