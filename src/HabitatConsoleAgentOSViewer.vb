@@ -90,9 +90,9 @@ Public Class HabitatConsoleAgentOSViewer
             ' Acts on the right-clicked or selected row. Any error, such as there being no
             ' current row, is shown.
             Dim selectedrowindex As Integer = dgv_Agents.CurrentRow.Index
-            Dim selectedrow As String = dgv_Agents.Item(0, selectedrowindex).Value
+            Dim computerID As String = dgv_Agents.Item(0, selectedrowindex).Value
             If TypeOf myICC4 Is Interfaces.IControlCenter4 Then
-                myICC4.OpenComputerScreen(selectedrow)
+                myICC4.OpenComputerScreen(computerID)
             Else
             End If
 
@@ -103,9 +103,9 @@ Public Class HabitatConsoleAgentOSViewer
     Private Sub menuItem_ClientConsole_Click(sender As Object, e As EventArgs) Handles MenuItem_ClientConsole.Click
         Try
             Dim selectedrowindex As Integer = dgv_Agents.CurrentRow.Index
-            Dim selectedrow As String = dgv_Agents.Item(1, selectedrowindex).Value
+            Dim clientID As String = dgv_Agents.Item(1, selectedrowindex).Value
             If TypeOf myICC4 Is Interfaces.IControlCenter4 Then
-                myICC4.OpenClientScreen(selectedrow)
+                myICC4.OpenClientScreen(clientID)
             Else
             End If
 
@@ -116,9 +116,9 @@ Public Class HabitatConsoleAgentOSViewer
     Private Sub menuItem_LocationConsole_Click(sender As Object, e As EventArgs) Handles MenuItem_LocationConsole.Click
         Try
             Dim selectedrowindex As Integer = dgv_Agents.CurrentRow.Index
-            Dim selectedrow As String = dgv_Agents.Item(2, selectedrowindex).Value
+            Dim locationID As String = dgv_Agents.Item(2, selectedrowindex).Value
             If TypeOf myICC4 Is Interfaces.IControlCenter4 Then
-                myICC4.OpenLocationScreen(selectedrow)
+                myICC4.OpenLocationScreen(locationID)
             Else
             End If
 
