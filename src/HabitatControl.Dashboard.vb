@@ -62,7 +62,7 @@ Partial Public Class HabitatControl
             Dim ds_Chart3 As DataSet = myICC.GetDataSet("SELECT COUNT(a.Priority) as Tickets, b.Name as Priority FROM tickets a LEFT JOIN ticketpriority b on a.Priority = b.Priority WHERE a.Priority > 9 GROUP BY a.Priority;")
             Dim dr_Tickets As Double
             Dim dr_Priority As String
-            Dim PriorityHasValue As Integer = 0
+            Dim PriorityWithoutTickets As Integer = 0
 
             ' With no matching tickets there are no rows, so the chart is neither rebound nor
             ' retitled.
@@ -77,11 +77,11 @@ Partial Public Class HabitatControl
                         dt_Chart3.Rows.Add(dr_Tickets, dr_Priority)
                     Else
                         'There are no tickets open, make the Priority cahrt display something
-                        PriorityHasValue = 1
+                        PriorityWithoutTickets = 1
                     End If
 
                 Next
-                If PriorityHasValue > 0 Then
+                If PriorityWithoutTickets > 0 Then
                     Me.Chart3.Titles(0).Text = "No Priority Tickets"
                 End If
                 Me.Chart3.DataSource = dt_Chart3
