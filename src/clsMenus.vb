@@ -14,7 +14,7 @@ Public Class clsMenus
         Return Nothing
     End Function
 
-    Public Sub ShowApprovalForm(sender As Object, e As EventArgs)
+    Public Sub ShowHabitatForm(sender As Object, e As EventArgs)
 
         ' A window the user closed counts as disposed, so the next click builds a new one instead
         ' of touching the dead form.
@@ -31,7 +31,7 @@ Public Class clsMenus
     End Sub
     Public Function CreateViewMenu() As System.Windows.Forms.MenuItem() Implements LabTech.Interfaces.IMenu.CreateViewMenu
         Dim mi(0) As System.Windows.Forms.MenuItem
-        Dim H As New MenuItem("Habitat", AddressOf Me.ShowApprovalForm)
+        Dim H As New MenuItem("Habitat", AddressOf Me.ShowHabitatForm)
 
         mi(0) = H
         Return mi
@@ -52,9 +52,9 @@ Public Class clsMenus
 
     Public ReadOnly Property Name() As String Implements LabTech.Interfaces.IMenu.Name
         Get
-            ' The Double 1.0 converts to "1" when joined with &, so the name reads "Habitat Menu
+            ' mVersion, a Double, converts to "1" when joined with &, so the name reads "Habitat Menu
             ' v1".
-            Return "Habitat Menu v" & 1.0
+            Return "Habitat Menu v" & mVersion
         End Get
     End Property
 
