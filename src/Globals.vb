@@ -1,6 +1,5 @@
 Module Globals
     Public Const mVersion As Double = 1
-    Public Const Version = mVersion
     Public Const mAuthor = "Alex Morgan"
     Public Const PluginName = "Habitat"
     Public Const PGUID = "7AAAB14E-51F9-4C79-9735-DE03AFBAEE2C"

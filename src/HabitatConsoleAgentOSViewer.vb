@@ -15,7 +15,7 @@ Public Class HabitatConsoleAgentOSViewer
         myICC4 = objHost
         myOS = OS
     End Sub
-    Private Sub View_Meun_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub HabitatConsoleAgentOSViewer_Load(sender As Object, e As EventArgs) Handles Me.Load
         loadAgents()
     End Sub
 

@@ -19,7 +19,7 @@ Public Class LTScriptManagerConsole
 #End Region 'New & Shutdown Events
 
 #Region " Load "
-    Private Sub View_Meun_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub LTScriptManagerConsole_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             loadScripts()
         Catch ex As Exception
