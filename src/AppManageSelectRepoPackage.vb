@@ -45,7 +45,7 @@ Public Class AppManageSelectRepoPackage
             lbl_Message.Refresh()
             Dim QS_param As Integer = CInt(lbox_Applications.SelectedValue)
             Dim QS_Pack As Integer = CInt(CType(lbox_Applications.SelectedItem, DataRowView)("ID"))
-            Dim QS_Check As Boolean
+            Dim ScriptPriority As Boolean
             Const QS_Start As String = "CURDATE()"
             Const QS_ScriptName As String = "Habitat Application Manager Service"
             Const QS_ScheduleType As String = "1"
@@ -56,10 +56,10 @@ Public Class AppManageSelectRepoPackage
             ' scheduled.
             ServiceID = Integer.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = '" & QS_ScriptName & "'"))
 
-            QS_Check = False
-            ' Priority is 8 unless QS_Check is set, which gives 10. CURDATE() is inserted
+            ScriptPriority = False
+            ' Priority is 8 unless ScriptPriority is set, which gives 10. CURDATE() is inserted
             ' unquoted, so the database evaluates it as the start date.
-            ASQL = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=INSTALLFROMCACHE|PACKAGE={5}|APPID={6}|',{3},{4})", ComputerID, ServiceID, If(QS_Check = True, "10", "8"), QS_ScheduleType, QS_Start, QS_Pack, QS_param)
+            ASQL = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=INSTALLFROMCACHE|PACKAGE={5}|APPID={6}|',{3},{4})", ComputerID, ServiceID, If(ScriptPriority = True, "10", "8"), QS_ScheduleType, QS_Start, QS_Pack, QS_param)
             myICC.SetSQL(ASQL)
             ' Blocks the UI thread for 2 s; the Refresh calls repaint the message because no paint
             ' messages run meanwhile.

@@ -119,14 +119,14 @@ Public Class GhostFilesClientView
                 ' silently, after the client row and the current computer's row have already been
                 ' written.
                 Dim scriptID As Integer = Int32.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat GhostFile Maintenance'"))
-                Dim scriptRepeat As Boolean = False
+                Dim ScriptPriority As Boolean = False
                 ' The DELETE runs first so a computer has at most one pending maintenance run per
                 ' save. Each new save replaces the earlier schedule rather than stacking runs.
-                ' scriptRepeat is always False here, so the priority is always "8".
+                ' ScriptPriority is always False here, so the priority is always "8".
                 Dim scriptQuery As String = String.Format("DELETE FROM scheduledscripts WHERE ComputerID = '{0}' and ScriptID = '{1}'; Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=UPDATEHOSTFILE|',{3},{4})",
                                                           myagent,
                                                           scriptID,
-                                                          If(scriptRepeat = True, "10", "8"),
+                                                          If(ScriptPriority = True, "10", "8"),
                                                           "1",
                                                           "CURDATE()")
                 myICC.SetSQL(scriptQuery)
@@ -150,11 +150,11 @@ Public Class GhostFilesClientView
                 myICC.SetSQL(String.Format("INSERT IGNORE INTO plugin_lantero_habitat_ghostfile_files (`ClientID`,`ComputerID`,`ServicesFile`,`LastUpdate`) Values ('{0}','{1}','{2}',NOW()) ON DUPLICATE KEY UPDATE ServicesFile=Values(ServicesFile), LastUpdate=NOW();", ClientID, myagent, myFile))
 
                 Dim scriptID As Integer = Int32.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat GhostFile Maintenance'"))
-                Dim scriptRepeat As Boolean = False
+                Dim ScriptPriority As Boolean = False
                 Dim scriptQuery As String = String.Format("DELETE FROM scheduledscripts WHERE ComputerID = '{0}' and ScriptID = '{1}'; Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=UPDATESERVICESFILE|',{3},{4})",
                                                           myagent,
                                                           scriptID,
-                                                          If(scriptRepeat = True, "10", "8"),
+                                                          If(ScriptPriority = True, "10", "8"),
                                                           "1",
                                                           "CURDATE()")
                 myICC.SetSQL(scriptQuery)
@@ -176,11 +176,11 @@ Public Class GhostFilesClientView
                 myICC.SetSQL(String.Format("INSERT IGNORE INTO plugin_lantero_habitat_ghostfile_files (`ClientID`,`ComputerID`,`ProtocolFile`,`LastUpdate`) Values ('{0}','{1}','{2}',NOW()) ON DUPLICATE KEY UPDATE ProtocolFile=Values(ProtocolFile), LastUpdate=NOW();", ClientID, myagent, myFile))
 
                 Dim scriptID As Integer = Int32.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat GhostFile Maintenance'"))
-                Dim scriptRepeat As Boolean = False
+                Dim ScriptPriority As Boolean = False
                 Dim scriptQuery As String = String.Format("DELETE FROM scheduledscripts WHERE ComputerID = '{0}' and ScriptID = '{1}'; Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=UPDATEPROTOCOLFILE|',{3},{4})",
                                                           myagent,
                                                           scriptID,
-                                                          If(scriptRepeat = True, "10", "8"),
+                                                          If(ScriptPriority = True, "10", "8"),
                                                           "1",
                                                           "CURDATE()")
                 myICC.SetSQL(scriptQuery)
@@ -202,11 +202,11 @@ Public Class GhostFilesClientView
                 myICC.SetSQL(String.Format("INSERT IGNORE INTO plugin_lantero_habitat_ghostfile_files (`ClientID`,`ComputerID`,`NetworksFile`,`LastUpdate`) Values ('{0}','{1}','{2}',NOW()) ON DUPLICATE KEY UPDATE NetworksFile = Values(NetworksFile), LastUpdate=NOW();", ClientID, myagent, myFile))
 
                 Dim scriptID As Integer = Int32.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat GhostFile Maintenance'"))
-                Dim scriptRepeat As Boolean = False
+                Dim ScriptPriority As Boolean = False
                 Dim scriptQuery As String = String.Format("DELETE FROM scheduledscripts WHERE ComputerID = '{0}' and ScriptID = '{1}'; Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=UPDATENETWORKSFILE|',{3},{4})",
                                                           myagent,
                                                           scriptID,
-                                                          If(scriptRepeat = True, "10", "8"),
+                                                          If(ScriptPriority = True, "10", "8"),
                                                           "1",
                                                           "CURDATE()")
                 myICC.SetSQL(scriptQuery)
@@ -233,11 +233,11 @@ Public Class GhostFilesClientView
                 myICC.SetSQL(String.Format("INSERT IGNORE INTO plugin_lantero_habitat_ghostfile_files (`ClientID`,`ComputerID`,`LMHostFile`,`LastUpdate`) Values ('{0}','{1}','{2}',NOW()) ON DUPLICATE KEY UPDATE LMHostFile=Values(LMHostFile), LastUpdate=NOW();", ClientID, myagent, myFile))
 
                 Dim scriptID As Integer = Int32.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat GhostFile Maintenance'"))
-                Dim scriptRepeat As Boolean = False
+                Dim ScriptPriority As Boolean = False
                 Dim scriptQuery As String = String.Format("DELETE FROM scheduledscripts WHERE ComputerID = '{0}' and ScriptID = '{1}'; Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=UPDATELMHOSTSFILE|',{3},{4})",
                                                           myagent,
                                                           scriptID,
-                                                          If(scriptRepeat = True, "10", "8"),
+                                                          If(ScriptPriority = True, "10", "8"),
                                                           "1",
                                                           "CURDATE()")
                 myICC.SetSQL(scriptQuery)
@@ -258,13 +258,13 @@ Public Class GhostFilesClientView
                 Dim myagent As String = myRow(1).ToString
 
                 Dim scriptID As Integer = Int32.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat GhostFile Maintenance'"))
-                Dim scriptRepeat As Boolean = False
+                Dim ScriptPriority As Boolean = False
                 ' Unlike the Save handlers, there is no DELETE first, so each click adds another
                 ' scheduled run. No file text is written here.
                 Dim scriptQuery As String = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=FETCHFILES|',{3},{4})",
                                                           myagent,
                                                           scriptID,
-                                                          If(scriptRepeat = True, "10", "8"),
+                                                          If(ScriptPriority = True, "10", "8"),
                                                           "1",
                                                           "CURDATE()")
                 myICC.SetSQL(scriptQuery)

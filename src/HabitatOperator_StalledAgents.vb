@@ -94,10 +94,10 @@ Partial Public Class HabitatOperator_StalledAgents
                 Dim ComputerId As Integer = Integer.Parse(dsStalledAgents.Tables(0).Rows(RowNum)("ComputerID"))
                 Dim ScriptRunSQL As String
 
-                Dim OSFilter As Boolean = False
-                ' This is a one-off run with priority 8 while OSFilter is False. For example,
+                Dim ScriptPriority As Boolean = False
+                ' This is a one-off run with priority 8 while ScriptPriority is False. For example,
                 ' ComputerId 42 and ScriptNum 7 give Values(42,7,Now(),0,false,8,'|',1,CURDATE()).
-                ScriptRunSQL = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'|',{3},{4})", ComputerId, ScriptNum, If(OSFilter, "10", "8"), "1", "CURDATE()")
+                ScriptRunSQL = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'|',{3},{4})", ComputerId, ScriptNum, If(ScriptPriority, "10", "8"), "1", "CURDATE()")
 
                 myICC.SetSQL(ScriptRunSQL)
             Next

@@ -70,11 +70,11 @@ Public Class MapDriveForm
                 End If
 
                 Dim currentScriptID As Integer = Integer.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat Map Drives Mapper'"))
-                Dim tryUser As Boolean = False
+                Dim ScriptPriority As Boolean = False
                 If targetClient = "No" Then
                     'some sort of mapping drive
 
-                    Dim sql As String = String.Format("Insert Into scheduledscripts (ComputerID,ScriptID,NextRun,`Interval`,`Repeat`,`Priority`,Parameters) Values({0},{1},Now(),0,false,{2},'MYCMD=MAP|DRIVE={3}|NETPATH={4}|PERSIST={5}|USER={6}|PASSWORD={7}|SAVECREDS={8}|CONSOLE={9}')", ComputerID, currentScriptID, If(tryUser = True, "10", "8"), targetDriveLetter, targetNetworkPath, targetPersistent, targetUser, targetPassword, targetSaveCreds, targetConsole)
+                    Dim sql As String = String.Format("Insert Into scheduledscripts (ComputerID,ScriptID,NextRun,`Interval`,`Repeat`,`Priority`,Parameters) Values({0},{1},Now(),0,false,{2},'MYCMD=MAP|DRIVE={3}|NETPATH={4}|PERSIST={5}|USER={6}|PASSWORD={7}|SAVECREDS={8}|CONSOLE={9}')", ComputerID, currentScriptID, If(ScriptPriority = True, "10", "8"), targetDriveLetter, targetNetworkPath, targetPersistent, targetUser, targetPassword, targetSaveCreds, targetConsole)
                     myICC.SetSQL(sql)
                     tbox_terminal.Text = vbCrLf & "Pushing Map Drive Script Down"
                     tbox_terminal.Refresh()
@@ -89,7 +89,7 @@ Public Class MapDriveForm
 
                     For i As Integer = 0 To DS.Tables(0).Rows.Count - 1
                         Dim thisComputerId As String = DS.Tables(0).Rows(i).Item("ComputerID") & ""
-                        Dim sql As String = String.Format("Insert Into scheduledscripts (ComputerID,ScriptID,NextRun,`Interval`,`Repeat`,`Priority`,Parameters) Values({0},{1},Now(),0,false,{2},'MYCMD=MAP|DRIVE={3}|NETPATH={4}|PERSIST={5}|USER={6}|PASSWORD={7}|SAVECREDS={8}|CONSOLE={9}')", thisComputerId, currentScriptID, If(tryUser = True, "10", "8"), targetDriveLetter, targetNetworkPath, targetPersistent, targetUser, targetPassword, targetSaveCreds, targetConsole)
+                        Dim sql As String = String.Format("Insert Into scheduledscripts (ComputerID,ScriptID,NextRun,`Interval`,`Repeat`,`Priority`,Parameters) Values({0},{1},Now(),0,false,{2},'MYCMD=MAP|DRIVE={3}|NETPATH={4}|PERSIST={5}|USER={6}|PASSWORD={7}|SAVECREDS={8}|CONSOLE={9}')", thisComputerId, currentScriptID, If(ScriptPriority = True, "10", "8"), targetDriveLetter, targetNetworkPath, targetPersistent, targetUser, targetPassword, targetSaveCreds, targetConsole)
                         myICC.SetSQL(sql)
                     Next
                     tbox_terminal.Text = vbCrLf & String.Format("Pushing Map Drive Script Down to [{0}] agents.", DS.Tables(0).Rows.Count)
