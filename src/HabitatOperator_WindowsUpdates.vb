@@ -91,14 +91,14 @@ Partial Public Class HabitatOperator_WindowsUpdates
                     ' database's own date form, so the script runs at that time.
                     Dim opdate As DateTime = DateTime.Parse(CStr(DS.Tables(0).Rows(x)("Schedule")))
                     Dim wupol As Integer = Integer.Parse(CStr(DS.Tables(0).Rows(x)("PolicyID")))
-                    Dim repeat As Boolean = False
+                    Dim ScriptPriority As Boolean = False
                     ' A zero or negative PolicyID is logged and skipped. A NULL ComputerID,
                     ' Schedule or PolicyID makes CStr throw and ends the loop for all remaining
                     ' rows.
                     If wupol > 0 Then
                         ' {5} is the scheduled time and {6} the policy, so the script runs at the
                         ' stored Schedule time rather than now.
-                        Dim puh As String = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},'{5}',0,false,{2},'CMD=INSTALLNOW|POLICY={6}|',{3},{4})", uid, scriptid, If(repeat, "10", "8"), "1", "CURDATE()", opdate.ToString("yyyy-MM-dd HH:mm:ss"), wupol)
+                        Dim puh As String = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},'{5}',0,false,{2},'CMD=INSTALLNOW|POLICY={6}|',{3},{4})", uid, scriptid, If(ScriptPriority, "10", "8"), "1", "CURDATE()", opdate.ToString("yyyy-MM-dd HH:mm:ss"), wupol)
                         ' Each cycle replaces the agent's earlier schedule instead of adding one more.
                         myICC.SetSQL(String.Format("DELETE FROM scheduledscripts WHERE ComputerID = {0} AND ScriptID = {1}", uid, scriptid))
                         myICC.SetSQL(puh)

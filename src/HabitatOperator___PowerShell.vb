@@ -141,10 +141,10 @@ Partial Public Class HabitatOperator___PowerShell
 
             For x = 0 To r_ds.Tables(0).Rows.Count - 1
                 Dim uid As Integer = Integer.Parse(CStr(r_ds.Tables(0).Rows(x)("ComputerID")))
-                Dim repeat As Boolean = False
-                ' Because repeat is fixed at False, Priority is always 8. The agent script reads
+                Dim ScriptPriority As Boolean = False
+                ' Because ScriptPriority is fixed at False, Priority is always 8. The agent script reads
                 ' MYCMD=SCANNOW| from Parameters.
-                Dim puh As String = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=SCANNOW|',{3},{4})", uid, scriptid, If(repeat, "10", "8"), "1", "CURDATE()")
+                Dim puh As String = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=SCANNOW|',{3},{4})", uid, scriptid, If(ScriptPriority, "10", "8"), "1", "CURDATE()")
                 myICC.LogMessage(String.Format("Sending POSH Version Scan request to Computer ID [{0}] ", uid))
                 myICC.SetSQL(puh)
             Next x
@@ -172,8 +172,8 @@ Partial Public Class HabitatOperator___PowerShell
 
                 For x = 0 To r_ds.Tables(0).Rows.Count - 1
                     Dim uid As Integer = Integer.Parse(CStr(r_ds.Tables(0).Rows(x)("ComputerID")))
-                    Dim repeat As Boolean = False
-                    Dim puh As String = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=UPGRADEDN462|',{3},{4})", uid, scriptid, If(repeat, "10", "8"), "1", "CURDATE()")
+                    Dim ScriptPriority As Boolean = False
+                    Dim puh As String = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=UPGRADEDN462|',{3},{4})", uid, scriptid, If(ScriptPriority, "10", "8"), "1", "CURDATE()")
                     myICC.LogMessage(String.Format("Sending DotNet install request to Computer ID [{0}] ", uid))
                     myICC.SetSQL(puh)
                 Next x
@@ -191,8 +191,8 @@ Partial Public Class HabitatOperator___PowerShell
 
                 For x = 0 To r_ds.Tables(0).Rows.Count - 1
                     Dim uid As Integer = Integer.Parse(CStr(r_ds.Tables(0).Rows(x)("ComputerID")))
-                    Dim repeat As Boolean = False
-                    Dim puh As String = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=UPGRADEDN462|',{3},{4})", uid, scriptid, If(repeat, "10", "8"), "1", "CURDATE()")
+                    Dim ScriptPriority As Boolean = False
+                    Dim puh As String = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=UPGRADEDN462|',{3},{4})", uid, scriptid, If(ScriptPriority, "10", "8"), "1", "CURDATE()")
                     myICC.LogMessage(String.Format("Sending DotNet install request to Computer ID [{0}] ", uid))
                     myICC.SetSQL(puh)
                 Next x
@@ -222,8 +222,8 @@ Partial Public Class HabitatOperator___PowerShell
 
                 For x = 0 To r_ds.Tables(0).Rows.Count - 1
                     Dim uid As Integer = Integer.Parse(CStr(r_ds.Tables(0).Rows(x)("ComputerID")))
-                    Dim repeat As Boolean = False
-                    Dim puh As String = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=UPGRADEPOSH|',{3},{4})", uid, scriptid, If(repeat, "10", "8"), "1", "CURDATE()")
+                    Dim ScriptPriority As Boolean = False
+                    Dim puh As String = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=UPGRADEPOSH|',{3},{4})", uid, scriptid, If(ScriptPriority, "10", "8"), "1", "CURDATE()")
                     myICC.LogMessage(String.Format("Sending PoSh update request to Computer ID [{0}] ", uid))
                     myICC.SetSQL(puh)
                 Next x
@@ -240,8 +240,8 @@ Partial Public Class HabitatOperator___PowerShell
 
                 For x = 0 To r_ds.Tables(0).Rows.Count - 1
                     Dim uid As Integer = Integer.Parse(CStr(r_ds.Tables(0).Rows(x)("ComputerID")))
-                    Dim repeat As Boolean = False
-                    Dim puh As String = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=UPGRADEPOSH|',{3},{4})", uid, scriptid, If(repeat, "10", "8"), "1", "CURDATE()")
+                    Dim ScriptPriority As Boolean = False
+                    Dim puh As String = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=UPGRADEPOSH|',{3},{4})", uid, scriptid, If(ScriptPriority, "10", "8"), "1", "CURDATE()")
                     myICC.LogMessage(String.Format("Sending PoSh update request to Computer ID [{0}] ", uid))
                     myICC.SetSQL(puh)
                 Next x
