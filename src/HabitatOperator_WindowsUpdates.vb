@@ -98,10 +98,10 @@ Partial Public Class HabitatOperator_WindowsUpdates
                     If wupol > 0 Then
                         ' {5} is the scheduled time and {6} the policy, so the script runs at the
                         ' stored Schedule time rather than now.
-                        Dim puh As String = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},'{5}',0,false,{2},'CMD=INSTALLNOW|POLICY={6}|',{3},{4})", uid, scriptid, If(ScriptPriority, "10", "8"), "1", "CURDATE()", opdate.ToString("yyyy-MM-dd HH:mm:ss"), wupol)
+                        Dim scheduleQuery As String = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},'{5}',0,false,{2},'CMD=INSTALLNOW|POLICY={6}|',{3},{4})", uid, scriptid, If(ScriptPriority, "10", "8"), "1", "CURDATE()", opdate.ToString("yyyy-MM-dd HH:mm:ss"), wupol)
                         ' Each cycle replaces the agent's earlier schedule instead of adding one more.
                         myICC.SetSQL(String.Format("DELETE FROM scheduledscripts WHERE ComputerID = {0} AND ScriptID = {1}", uid, scriptid))
-                        myICC.SetSQL(puh)
+                        myICC.SetSQL(scheduleQuery)
                     Else
                         myICC.LogMessage(String.Format("Habitat Operations (Windows Upgrade Scheduler) failed for agentID [{0}] with missing policy", uid))
                     End If

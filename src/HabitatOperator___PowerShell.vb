@@ -144,9 +144,9 @@ Partial Public Class HabitatOperator___PowerShell
                 Dim ScriptPriority As Boolean = False
                 ' Because ScriptPriority is fixed at False, Priority is always 8. The agent script reads
                 ' MYCMD=SCANNOW| from Parameters.
-                Dim puh As String = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=SCANNOW|',{3},{4})", uid, scriptid, If(ScriptPriority, "10", "8"), "1", "CURDATE()")
+                Dim scheduleQuery As String = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=SCANNOW|',{3},{4})", uid, scriptid, If(ScriptPriority, "10", "8"), "1", "CURDATE()")
                 myICC.LogMessage(String.Format("Sending POSH Version Scan request to Computer ID [{0}] ", uid))
-                myICC.SetSQL(puh)
+                myICC.SetSQL(scheduleQuery)
             Next x
 
             myICC.LogMessage("Posh Scans Executed on (" & CStr(r_ds.Tables(0).Rows.Count) & ") Systems")
@@ -173,9 +173,9 @@ Partial Public Class HabitatOperator___PowerShell
                 For x = 0 To r_ds.Tables(0).Rows.Count - 1
                     Dim uid As Integer = Integer.Parse(CStr(r_ds.Tables(0).Rows(x)("ComputerID")))
                     Dim ScriptPriority As Boolean = False
-                    Dim puh As String = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=UPGRADEDN462|',{3},{4})", uid, scriptid, If(ScriptPriority, "10", "8"), "1", "CURDATE()")
+                    Dim scheduleQuery As String = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=UPGRADEDN462|',{3},{4})", uid, scriptid, If(ScriptPriority, "10", "8"), "1", "CURDATE()")
                     myICC.LogMessage(String.Format("Sending DotNet install request to Computer ID [{0}] ", uid))
-                    myICC.SetSQL(puh)
+                    myICC.SetSQL(scheduleQuery)
                 Next x
                 myICC.LogMessage("Posh DotNet Updates Executed on (" & CStr(r_ds.Tables(0).Rows.Count) & ") Workstations")
             Else
@@ -192,9 +192,9 @@ Partial Public Class HabitatOperator___PowerShell
                 For x = 0 To r_ds.Tables(0).Rows.Count - 1
                     Dim uid As Integer = Integer.Parse(CStr(r_ds.Tables(0).Rows(x)("ComputerID")))
                     Dim ScriptPriority As Boolean = False
-                    Dim puh As String = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=UPGRADEDN462|',{3},{4})", uid, scriptid, If(ScriptPriority, "10", "8"), "1", "CURDATE()")
+                    Dim scheduleQuery As String = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=UPGRADEDN462|',{3},{4})", uid, scriptid, If(ScriptPriority, "10", "8"), "1", "CURDATE()")
                     myICC.LogMessage(String.Format("Sending DotNet install request to Computer ID [{0}] ", uid))
-                    myICC.SetSQL(puh)
+                    myICC.SetSQL(scheduleQuery)
                 Next x
                 myICC.LogMessage("Posh DotNet Updates Executed on (" & CStr(r_ds.Tables(0).Rows.Count) & ") Servers")
             Else
@@ -223,9 +223,9 @@ Partial Public Class HabitatOperator___PowerShell
                 For x = 0 To r_ds.Tables(0).Rows.Count - 1
                     Dim uid As Integer = Integer.Parse(CStr(r_ds.Tables(0).Rows(x)("ComputerID")))
                     Dim ScriptPriority As Boolean = False
-                    Dim puh As String = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=UPGRADEPOSH|',{3},{4})", uid, scriptid, If(ScriptPriority, "10", "8"), "1", "CURDATE()")
+                    Dim scheduleQuery As String = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=UPGRADEPOSH|',{3},{4})", uid, scriptid, If(ScriptPriority, "10", "8"), "1", "CURDATE()")
                     myICC.LogMessage(String.Format("Sending PoSh update request to Computer ID [{0}] ", uid))
-                    myICC.SetSQL(puh)
+                    myICC.SetSQL(scheduleQuery)
                 Next x
                 myICC.LogMessage("Powershell Updates Executed on (" & CStr(r_ds.Tables(0).Rows.Count) & ") Workstations")
 
@@ -241,9 +241,9 @@ Partial Public Class HabitatOperator___PowerShell
                 For x = 0 To r_ds.Tables(0).Rows.Count - 1
                     Dim uid As Integer = Integer.Parse(CStr(r_ds.Tables(0).Rows(x)("ComputerID")))
                     Dim ScriptPriority As Boolean = False
-                    Dim puh As String = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=UPGRADEPOSH|',{3},{4})", uid, scriptid, If(ScriptPriority, "10", "8"), "1", "CURDATE()")
+                    Dim scheduleQuery As String = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=UPGRADEPOSH|',{3},{4})", uid, scriptid, If(ScriptPriority, "10", "8"), "1", "CURDATE()")
                     myICC.LogMessage(String.Format("Sending PoSh update request to Computer ID [{0}] ", uid))
-                    myICC.SetSQL(puh)
+                    myICC.SetSQL(scheduleQuery)
                 Next x
                 myICC.LogMessage("Powershell Updates Executed on (" & CStr(r_ds.Tables(0).Rows.Count) & ") Servers")
 
