@@ -444,12 +444,12 @@ Public Class CommandService
             Dim ds As DataSet = myICC.GetDataSet(String.Format("SELECT a.ComputerID, b.day, b.starttime, b.CustomAction  FROM v_dv_patchgroupassignment a LEFT JOIN installsoftwarepolicies b on a.PatchingGroupInstallPolicy = b.Name WHERE PatchingGroupName = 'Patch Install - Workstations'  and b.day = '{0}' and ComputerID IN (Select a.ComputerID FROM computers a WHERE a.LastContact > date_add(now(),interval -5 minute) and a.OS LIKE '%Windows%' and a.OS NOT LIKE '%Server%' and a.ClientID IN (SELECT ID FROM extrafielddata WHERE ExtraFieldID = (SELECT ID FROM extrafield WHERE `Name` = 'Enable Habitat Announce Maintenance') and `Value` = '1'))", dayOfWeek))
             ' If the script is missing, Parse throws and nothing is scheduled.
             Dim scriptID As Integer = Integer.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat Announce Maintenance' LIMIT 1"))
-            Dim Flag_second As Boolean = False
+            Dim ScriptPriority As Boolean = False
 
             For i = 0 To ds.Tables(0).Rows.Count - 1
                 Dim computerID As Integer = Integer.Parse(ds.Tables(0).Rows(i)("ComputerID"))
                 ' Interval 0 with Repeat false makes this a single run starting now.
-                Dim query As String = String.Format("Insert Into scheduledscripts (ComputerID,ScriptID,NextRun,`Interval`,`Repeat`,`Priority`,Parameters) Values({0},{1},Now(),0,false,{2},'MYCMD=ANNOUNCE|')", computerID, scriptID, If(Flag_second, "10", "8"))
+                Dim query As String = String.Format("Insert Into scheduledscripts (ComputerID,ScriptID,NextRun,`Interval`,`Repeat`,`Priority`,Parameters) Values({0},{1},Now(),0,false,{2},'MYCMD=ANNOUNCE|')", computerID, scriptID, If(ScriptPriority, "10", "8"))
                 myICC.SetSQL(query)
             Next
             myICC.LogMessage("Habitat Announce Maintenance Service Executed on (" & ds.Tables(0).Rows.Count & ") Systems")
@@ -467,9 +467,9 @@ Public Class CommandService
             Dim ds As DataSet = myICC.GetDataSet("Select DISTINCT ComputerID FROM computers WHERE LastContact > date_add(now(),interval -5 minute) and ClientID IN (Select ClientID FROM `plugin_lantero_habitat_lagm_config` Where MasterSwitch = 1)")
             For i = 0 To ds.Tables(0).Rows.Count - 1
                 Dim computerID As Integer = Integer.Parse(ds.Tables(0).Rows(i)("ComputerID"))
-                Dim Flag_second As Boolean = False
+                Dim ScriptPriority As Boolean = False
                 ' CURDATE() is passed unquoted, so MySQL evaluates it as an expression.
-                Dim query As String = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=SCAN|',{3},{4})", computerID, scriptID, If(Flag_second, "10", "8"), "1", "CURDATE()")
+                Dim query As String = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=SCAN|',{3},{4})", computerID, scriptID, If(ScriptPriority, "10", "8"), "1", "CURDATE()")
                 myICC.SetSQL(query)
                 myICC.LogMessage("Habitat LAGM Maintenance Scans Executed on agent ID (" & computerID & ")")
             Next
