@@ -177,8 +177,7 @@ Public Class CommandService
     Public Function EncodeUTF8(ByVal stringToEncode As String) As String
         Try
             Dim utf8bytes As Byte() = Encoding.UTF8.GetBytes(stringToEncode)
-            Dim encodedString As String = Convert.ToBase64String(utf8bytes)
-            Return encodedString
+            Return Convert.ToBase64String(utf8bytes)
         Catch ex As Exception
             Return Nothing
         End Try
@@ -189,8 +188,7 @@ Public Class CommandService
     Public Function DecodeUTF8(ByVal stringToDecode As String) As String
         Try
             Dim backToUtf8Bytes As Byte() = Convert.FromBase64String(stringToDecode)
-            Dim teststring As String = Encoding.UTF8.GetString(backToUtf8Bytes)
-            Return teststring
+            Return Encoding.UTF8.GetString(backToUtf8Bytes)
         Catch ex As Exception
             Return Nothing
         End Try
