@@ -11,8 +11,7 @@ Public Class ScriptFunction_LinuxPOSH_Exec
 
     Function Execute(parameter1 As String, parameter2 As String, parameter3 As String, parameter4 As String, ByRef userVariables As Hashtable, ByRef internalVariables As Hashtable) As String Implements IFunction.Execute
 
-        Dim result = runPSExec(parameter1, parameter2)
-        Return result
+        Return runPSExec(parameter1, parameter2)
 
     End Function
 

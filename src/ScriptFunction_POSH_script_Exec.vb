@@ -7,8 +7,7 @@ Public Class ScriptFunction_POSH_script_Exec : Implements IFunction
     End Sub
 
     Public Function Execute(ByVal parameter1 As String, ByVal parameter2 As String, ByVal parameter3 As String, ByVal parameter4 As String, ByRef userVariables As Hashtable, ByRef internalVariables As Hashtable) As String Implements IFunction.Execute
-        Dim result As String = runPSExec(parameter1, parameter2, parameter3)
-        Return result
+        Return runPSExec(parameter1, parameter2, parameter3)
     End Function
 
     Public ReadOnly Property FunctionGUID As String Implements IFunction.FunctionGUID
