@@ -196,11 +196,10 @@ Public Class CommandService
     Private Sub runSQLCommands(ByVal ID As Integer, ByVal Name As String, ByVal Command As String)
         Try
             Dim result As String = ""
-            Dim newString As String = Command
             ' Command holds Base64 text. An empty command, and a decode failure returning Nothing,
             ' both compare equal to "" in VB and land in the decode-failed branch.
-            If Not newString = "" Then
-                result = DecodeUTF8(newString.Trim())
+            If Not Command = "" Then
+                result = DecodeUTF8(Command.Trim())
             End If
             If Not (result = "") Then
                 result = result.Trim()
