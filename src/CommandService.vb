@@ -148,7 +148,7 @@ Public Class CommandService
             ' every cycle.
             Dim ds As DataSet = myICC.GetDataSet(String.Format("SELECT * FROM `plugin_lantero_habitat_commands` WHERE ExecuteDate IS NULL;"))
             If ds.Tables(0).Rows.Count > 0 Then
-                myICC.LogMessage("Command Manager [version 1.0.1.3] has [" & ds.Tables(0).Rows.Count & "] pending commands")
+                myICC.LogMessage("Command Manager [version " & curVersion & "] has [" & ds.Tables(0).Rows.Count & "] pending commands")
                 For i = 0 To ds.Tables(0).Rows.Count - 1
                     ' Appending "" turns a NULL column into an empty string.
                     Dim Command As String = ds.Tables(0).Rows(i)("Command") & ""
