@@ -51,9 +51,7 @@ Public Class ScriptFunction_LinuxPOSH_Exec
             ' The agent's commands get ten minutes in all; an agent that is offline or stuck ends the function with a timeout.
             Dim deadline = DateTime.Now.AddMinutes(10)
 
-            Dim PSCommand As String = Nothing
             Dim cmdID As Integer
-            Dim PSOutput As String = ""
             'Lets first ensure this is a linux system
             If myICC.GetComputer(CType(mComputerID, Integer)).OS.Contains("Linux") Then
                 cmdID = myICC.SendCommand(CType(mComputerID, Integer), SoftTypes.Powershel, "cd /tmp/ && test -f /usr/bin/pwsh && echo ""File Exists""")
@@ -67,8 +65,7 @@ Public Class ScriptFunction_LinuxPOSH_Exec
                         Threading.Thread.Sleep(1500)
                         If DateTime.Now > deadline Then Throw New TimeoutException()
                     End While
-                    PSOutput = myICC.GetCommandOutput(cmdID)
-                    Return PSOutput
+                    Return myICC.GetCommandOutput(cmdID)
                 Else
                     Return "Linux Powershell install maybe missing, /usr/bin/pwsh was not found."
                 End If
