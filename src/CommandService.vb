@@ -317,7 +317,6 @@ Public Class CommandService
             Exit Sub
         End If
         Try
-            Dim minutes As Integer = DateTime.Now.Minute
             ' HH is the 24-hour hour, converted to Integer. The Window values 7AM to 7PM map to
             ' hours 7 to 19, and any other text schedules nothing.
             Dim hour As Integer = DateTime.Now.ToString("HH")
