@@ -275,19 +275,19 @@ Public Class CommandService
                                 ' second dash-separated part. A line with fewer separators throws,
                                 ' which ends this file, but the rows gathered before it are still
                                 ' inserted below.
-                                Dim threeSplit As Array = Split(text, "-", 3)
-                                Dim fourSplit As Array = Split(threeSplit(2), ":", 2)
+                                Dim lineParts As Array = Split(text, "-", 3)
+                                Dim messageParts As Array = Split(lineParts(2), ":", 2)
                                 ' The message is escaped once here, so the value strings below use
                                 ' it without escaping it again.
-                                Dim message As Object = SqlEscape(fourSplit(1))
-                                Dim secondSplit As Array = Split(threeSplit(1).Trim(), " ", 2)
-                                Dim firstSplit As Array = Split(secondSplit(0), "/", 3)
+                                Dim message As Object = SqlEscape(messageParts(1))
+                                Dim dateTimeParts As Array = Split(lineParts(1).Trim(), " ", 2)
+                                Dim dateParts As Array = Split(dateTimeParts(0), "/", 3)
                                 ' The date part a/b/c with time t becomes "c-a-b t".
-                                Dim logdate As String = $"{firstSplit(2)}-{firstSplit(0)}-{firstSplit(1)} {secondSplit(1)}"
+                                Dim logdate As String = $"{dateParts(2)}-{dateParts(0)}-{dateParts(1)} {dateTimeParts(1)}"
                                 If line = 0 Then
-                                    valueString = $"('{SqlEscape(pathParts(4).Trim())}','{SqlEscape(logdate)}','{SqlEscape(threeSplit(0).Trim())}','{message.Trim()}')"
+                                    valueString = $"('{SqlEscape(pathParts(4).Trim())}','{SqlEscape(logdate)}','{SqlEscape(lineParts(0).Trim())}','{message.Trim()}')"
                                 Else
-                                    valueString = valueString & $",('{SqlEscape(pathParts(4).Trim())}','{SqlEscape(logdate)}','{SqlEscape(threeSplit(0).Trim())}','{message.Trim()}')"
+                                    valueString = valueString & $",('{SqlEscape(pathParts(4).Trim())}','{SqlEscape(logdate)}','{SqlEscape(lineParts(0).Trim())}','{message.Trim()}')"
                                 End If
                                 line = line + 1
                             Loop
