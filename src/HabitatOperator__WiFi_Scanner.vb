@@ -43,11 +43,11 @@ Partial Public Class HabitatOperator__WiFi_Scanner
     Public Sub Syncronize() Implements LabTech.Interfaces.ISync2.Syncronize
         Try
             ' CHECK THE Minute 
-            Dim i As Int32 = DateTime.Now.Minute
+            Dim currentMinute As Int32 = DateTime.Now.Minute
 
             ' Runs only when the minute is 7 through 11; both bounds are exclusive, so minutes 6
             ' and 12 do nothing.
-            If (i > 6 And i < 12) Then
+            If (currentMinute > 6 And currentMinute < 12) Then
                 runCycle()
             End If
 
