@@ -66,9 +66,9 @@ Public Class ScriptFunction_POSH_script_Exec : Implements IFunction
                     Dim userFilePath As String = String.Format("/tmp/myPSScript.ps1")
                     Dim sBase64 As String = ToBase64(POSHContents)
                     Dim TempFilePath As String = "/tmp/myPSScript.txt"
-                    Dim Temp As String = String.Format("{1}!!!!!{0}", sBase64, TempFilePath)
+                    Dim writeFileCommand As String = String.Format("{1}!!!!!{0}", sBase64, TempFilePath)
                     Dim PSCmd As String = ""
-                    Dim PSPoshCmd As Integer = myICC.SendCommand(CInt(mComputerID), SoftTypes.PatchManagerScript, Temp)
+                    Dim PSPoshCmd As Integer = myICC.SendCommand(CInt(mComputerID), SoftTypes.PatchManagerScript, writeFileCommand)
                     While CInt(myICC.GetSQL("Select Status from commands where cmdid=" & PSPoshCmd)) < CommandStatus.Executed_Failed
                         Threading.Thread.Sleep(1500)
                         If DateTime.Now > deadline Then Throw New TimeoutException()
@@ -90,9 +90,9 @@ Public Class ScriptFunction_POSH_script_Exec : Implements IFunction
                     Dim userFilePath As String = String.Format("/tmp/myPSScript.ps1")
                     Dim sBase64 As String = ToBase64(POSHContents)
                     Dim TempFilePath As String = "/tmp/myPSScript.txt"
-                    Dim Temp As String = String.Format("{1}!!!!!{0}", sBase64, TempFilePath)
+                    Dim writeFileCommand As String = String.Format("{1}!!!!!{0}", sBase64, TempFilePath)
                     Dim PSCmd As String = ""
-                    Dim PSPoshCmd As Integer = myICC.SendCommand(CInt(mComputerID), SoftTypes.PatchManagerScript, Temp)
+                    Dim PSPoshCmd As Integer = myICC.SendCommand(CInt(mComputerID), SoftTypes.PatchManagerScript, writeFileCommand)
                     While CInt(myICC.GetSQL("Select Status from commands where cmdid=" & PSPoshCmd)) < CommandStatus.Executed_Failed
                         Threading.Thread.Sleep(1500)
                         If DateTime.Now > deadline Then Throw New TimeoutException()
@@ -114,9 +114,9 @@ Public Class ScriptFunction_POSH_script_Exec : Implements IFunction
                     Dim userFilePath As String = String.Format("%windir%\temp\myPSScript.ps1")
                     Dim sBase64 As String = ToBase64(POSHContents)
                     Dim TempFilePath As String = "%windir%\temp\myPSScript.txt"
-                    Dim Temp As String = String.Format("{1}!!!!!{0}", sBase64, TempFilePath)
+                    Dim writeFileCommand As String = String.Format("{1}!!!!!{0}", sBase64, TempFilePath)
                     Dim PSCmd As String = ""
-                    Dim PSPoshCmd As Integer = myICC.SendCommand(CInt(mComputerID), SoftTypes.PatchManagerScript, Temp)
+                    Dim PSPoshCmd As Integer = myICC.SendCommand(CInt(mComputerID), SoftTypes.PatchManagerScript, writeFileCommand)
                     While CInt(myICC.GetSQL("Select Status from commands where cmdid=" & PSPoshCmd)) < CommandStatus.Executed_Failed
                         Threading.Thread.Sleep(1500)
                         If DateTime.Now > deadline Then Throw New TimeoutException()
