@@ -321,12 +321,12 @@ Public Class CommandService
             ' hours 7 to 19, and any other text schedules nothing.
             Dim hour As Integer = DateTime.Now.ToString("HH")
             Dim MaintTime As String = ""
-            Dim SystemCheck As DataSet = myICC.GetDataSet("SELECT *  FROM `plugin_lantero_habitat_announce_maintenance` Where ID = 0")
+            Dim announceSettings As DataSet = myICC.GetDataSet("SELECT *  FROM `plugin_lantero_habitat_announce_maintenance` Where ID = 0")
             ' Settings live in the row with ID 0. If that row is absent, Rows(0) throws and the
             ' error is logged.
-            If SystemCheck.Tables(0).Rows(0)("Master") = "0" Then Exit Sub
-            If SystemCheck.Tables(0).Rows(0)("Window") <> "" Then
-                MaintTime = String.Format(SystemCheck.Tables(0).Rows(0)("Window"))
+            If announceSettings.Tables(0).Rows(0)("Master") = "0" Then Exit Sub
+            If announceSettings.Tables(0).Rows(0)("Window") <> "" Then
+                MaintTime = String.Format(announceSettings.Tables(0).Rows(0)("Window"))
             Else
                 Exit Sub
             End If
