@@ -148,7 +148,7 @@ Public Class CommandService
             ' every cycle.
             Dim ds As DataSet = myICC.GetDataSet(String.Format("SELECT * FROM `plugin_lantero_habitat_commands` WHERE ExecuteDate IS NULL;"))
             If ds.Tables(0).Rows.Count > 0 Then
-                myICC.LogMessage("Command Manager [version 1.0.1.3] has [" & ds.Tables(0).Rows.Count & "] pending commands")
+                myICC.LogMessage("Command Manager [version " & curVersion & "] has [" & ds.Tables(0).Rows.Count & "] pending commands")
                 For i = 0 To ds.Tables(0).Rows.Count - 1
                     ' Appending "" turns a NULL column into an empty string.
                     Dim Command As String = ds.Tables(0).Rows(i)("Command") & ""
@@ -177,8 +177,7 @@ Public Class CommandService
     Public Function EncodeUTF8(ByVal stringToEncode As String) As String
         Try
             Dim utf8bytes As Byte() = Encoding.UTF8.GetBytes(stringToEncode)
-            Dim encodedString As String = Convert.ToBase64String(utf8bytes)
-            Return encodedString
+            Return Convert.ToBase64String(utf8bytes)
         Catch ex As Exception
             Return Nothing
         End Try
@@ -189,8 +188,7 @@ Public Class CommandService
     Public Function DecodeUTF8(ByVal stringToDecode As String) As String
         Try
             Dim backToUtf8Bytes As Byte() = Convert.FromBase64String(stringToDecode)
-            Dim teststring As String = Encoding.UTF8.GetString(backToUtf8Bytes)
-            Return teststring
+            Return Encoding.UTF8.GetString(backToUtf8Bytes)
         Catch ex As Exception
             Return Nothing
         End Try
@@ -198,11 +196,10 @@ Public Class CommandService
     Private Sub runSQLCommands(ByVal ID As Integer, ByVal Name As String, ByVal Command As String)
         Try
             Dim result As String = ""
-            Dim newString As String = Command
             ' Command holds Base64 text. An empty command, and a decode failure returning Nothing,
             ' both compare equal to "" in VB and land in the decode-failed branch.
-            If Not newString = "" Then
-                result = DecodeUTF8(newString.Trim())
+            If Not Command = "" Then
+                result = DecodeUTF8(Command.Trim())
             End If
             If Not (result = "") Then
                 result = result.Trim()
@@ -278,19 +275,19 @@ Public Class CommandService
                                 ' second dash-separated part. A line with fewer separators throws,
                                 ' which ends this file, but the rows gathered before it are still
                                 ' inserted below.
-                                Dim threeSplit As Array = Split(text, "-", 3)
-                                Dim fourSplit As Array = Split(threeSplit(2), ":", 2)
+                                Dim lineParts As Array = Split(text, "-", 3)
+                                Dim messageParts As Array = Split(lineParts(2), ":", 2)
                                 ' The message is escaped once here, so the value strings below use
                                 ' it without escaping it again.
-                                Dim message As Object = SqlEscape(fourSplit(1))
-                                Dim secondSplit As Array = Split(threeSplit(1).Trim(), " ", 2)
-                                Dim firstSplit As Array = Split(secondSplit(0), "/", 3)
+                                Dim message As Object = SqlEscape(messageParts(1))
+                                Dim dateTimeParts As Array = Split(lineParts(1).Trim(), " ", 2)
+                                Dim dateParts As Array = Split(dateTimeParts(0), "/", 3)
                                 ' The date part a/b/c with time t becomes "c-a-b t".
-                                Dim logdate As String = $"{firstSplit(2)}-{firstSplit(0)}-{firstSplit(1)} {secondSplit(1)}"
+                                Dim logdate As String = $"{dateParts(2)}-{dateParts(0)}-{dateParts(1)} {dateTimeParts(1)}"
                                 If line = 0 Then
-                                    valueString = $"('{SqlEscape(pathParts(4).Trim())}','{SqlEscape(logdate)}','{SqlEscape(threeSplit(0).Trim())}','{message.Trim()}')"
+                                    valueString = $"('{SqlEscape(pathParts(4).Trim())}','{SqlEscape(logdate)}','{SqlEscape(lineParts(0).Trim())}','{message.Trim()}')"
                                 Else
-                                    valueString = valueString & $",('{SqlEscape(pathParts(4).Trim())}','{SqlEscape(logdate)}','{SqlEscape(threeSplit(0).Trim())}','{message.Trim()}')"
+                                    valueString = valueString & $",('{SqlEscape(pathParts(4).Trim())}','{SqlEscape(logdate)}','{SqlEscape(lineParts(0).Trim())}','{message.Trim()}')"
                                 End If
                                 line = line + 1
                             Loop
@@ -320,17 +317,16 @@ Public Class CommandService
             Exit Sub
         End If
         Try
-            Dim minutes As Integer = DateTime.Now.Minute
             ' HH is the 24-hour hour, converted to Integer. The Window values 7AM to 7PM map to
             ' hours 7 to 19, and any other text schedules nothing.
             Dim hour As Integer = DateTime.Now.ToString("HH")
             Dim MaintTime As String = ""
-            Dim SystemCheck As DataSet = myICC.GetDataSet("SELECT *  FROM `plugin_lantero_habitat_announce_maintenance` Where ID = 0")
+            Dim announceSettings As DataSet = myICC.GetDataSet("SELECT *  FROM `plugin_lantero_habitat_announce_maintenance` Where ID = 0")
             ' Settings live in the row with ID 0. If that row is absent, Rows(0) throws and the
             ' error is logged.
-            If SystemCheck.Tables(0).Rows(0)("Master") = "0" Then Exit Sub
-            If SystemCheck.Tables(0).Rows(0)("Window") <> "" Then
-                MaintTime = String.Format(SystemCheck.Tables(0).Rows(0)("Window"))
+            If announceSettings.Tables(0).Rows(0)("Master") = "0" Then Exit Sub
+            If announceSettings.Tables(0).Rows(0)("Window") <> "" Then
+                MaintTime = String.Format(announceSettings.Tables(0).Rows(0)("Window"))
             Else
                 Exit Sub
             End If
@@ -444,12 +440,12 @@ Public Class CommandService
             Dim ds As DataSet = myICC.GetDataSet(String.Format("SELECT a.ComputerID, b.day, b.starttime, b.CustomAction  FROM v_dv_patchgroupassignment a LEFT JOIN installsoftwarepolicies b on a.PatchingGroupInstallPolicy = b.Name WHERE PatchingGroupName = 'Patch Install - Workstations'  and b.day = '{0}' and ComputerID IN (Select a.ComputerID FROM computers a WHERE a.LastContact > date_add(now(),interval -5 minute) and a.OS LIKE '%Windows%' and a.OS NOT LIKE '%Server%' and a.ClientID IN (SELECT ID FROM extrafielddata WHERE ExtraFieldID = (SELECT ID FROM extrafield WHERE `Name` = 'Enable Habitat Announce Maintenance') and `Value` = '1'))", dayOfWeek))
             ' If the script is missing, Parse throws and nothing is scheduled.
             Dim scriptID As Integer = Integer.Parse(myICC.GetSQL("SELECT ScriptId FROM lt_scripts WHERE ScriptName = 'Habitat Announce Maintenance' LIMIT 1"))
-            Dim Flag_second As Boolean = False
+            Dim ScriptPriority As Boolean = False
 
             For i = 0 To ds.Tables(0).Rows.Count - 1
                 Dim computerID As Integer = Integer.Parse(ds.Tables(0).Rows(i)("ComputerID"))
                 ' Interval 0 with Repeat false makes this a single run starting now.
-                Dim query As String = String.Format("Insert Into scheduledscripts (ComputerID,ScriptID,NextRun,`Interval`,`Repeat`,`Priority`,Parameters) Values({0},{1},Now(),0,false,{2},'MYCMD=ANNOUNCE|')", computerID, scriptID, If(Flag_second, "10", "8"))
+                Dim query As String = String.Format("Insert Into scheduledscripts (ComputerID,ScriptID,NextRun,`Interval`,`Repeat`,`Priority`,Parameters) Values({0},{1},Now(),0,false,{2},'MYCMD=ANNOUNCE|')", computerID, scriptID, If(ScriptPriority, "10", "8"))
                 myICC.SetSQL(query)
             Next
             myICC.LogMessage("Habitat Announce Maintenance Service Executed on (" & ds.Tables(0).Rows.Count & ") Systems")
@@ -467,9 +463,9 @@ Public Class CommandService
             Dim ds As DataSet = myICC.GetDataSet("Select DISTINCT ComputerID FROM computers WHERE LastContact > date_add(now(),interval -5 minute) and ClientID IN (Select ClientID FROM `plugin_lantero_habitat_lagm_config` Where MasterSwitch = 1)")
             For i = 0 To ds.Tables(0).Rows.Count - 1
                 Dim computerID As Integer = Integer.Parse(ds.Tables(0).Rows(i)("ComputerID"))
-                Dim Flag_second As Boolean = False
+                Dim ScriptPriority As Boolean = False
                 ' CURDATE() is passed unquoted, so MySQL evaluates it as an expression.
-                Dim query As String = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=SCAN|',{3},{4})", computerID, scriptID, If(Flag_second, "10", "8"), "1", "CURDATE()")
+                Dim query As String = String.Format("Insert Into scheduledscripts (`ComputerID`,`ScriptID`,`NextRun`,`Interval`,`Repeat`,`Priority`,`Parameters`,`ScheduleType`,`EffectiveStartDate`) Values({0},{1},Now(),0,false,{2},'MYCMD=SCAN|',{3},{4})", computerID, scriptID, If(ScriptPriority, "10", "8"), "1", "CURDATE()")
                 myICC.SetSQL(query)
                 myICC.LogMessage("Habitat LAGM Maintenance Scans Executed on agent ID (" & computerID & ")")
             Next

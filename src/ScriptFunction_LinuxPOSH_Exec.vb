@@ -11,8 +11,7 @@ Public Class ScriptFunction_LinuxPOSH_Exec
 
     Function Execute(parameter1 As String, parameter2 As String, parameter3 As String, parameter4 As String, ByRef userVariables As Hashtable, ByRef internalVariables As Hashtable) As String Implements IFunction.Execute
 
-        Dim result = runPSExec(parameter1, parameter2)
-        Return result
+        Return runPSExec(parameter1, parameter2)
 
     End Function
 
@@ -52,9 +51,7 @@ Public Class ScriptFunction_LinuxPOSH_Exec
             ' The agent's commands get ten minutes in all; an agent that is offline or stuck ends the function with a timeout.
             Dim deadline = DateTime.Now.AddMinutes(10)
 
-            Dim PSCommand As String = Nothing
             Dim cmdID As Integer
-            Dim PSOutput As String = ""
             'Lets first ensure this is a linux system
             If myICC.GetComputer(CType(mComputerID, Integer)).OS.Contains("Linux") Then
                 cmdID = myICC.SendCommand(CType(mComputerID, Integer), SoftTypes.Powershel, "cd /tmp/ && test -f /usr/bin/pwsh && echo ""File Exists""")
@@ -68,8 +65,7 @@ Public Class ScriptFunction_LinuxPOSH_Exec
                         Threading.Thread.Sleep(1500)
                         If DateTime.Now > deadline Then Throw New TimeoutException()
                     End While
-                    PSOutput = myICC.GetCommandOutput(cmdID)
-                    Return PSOutput
+                    Return myICC.GetCommandOutput(cmdID)
                 Else
                     Return "Linux Powershell install maybe missing, /usr/bin/pwsh was not found."
                 End If
