@@ -408,7 +408,7 @@ Partial Public Class HabitatControl
 
             ' This counts agents added in the current calendar month, not the last 30 days. Month
             ' and year are both compared so the same month from earlier years is excluded.
-            lbl_NewAgents30days.Text = myICC.GetSQL(String.Format("SELECT  COUNT(computers.name) AS 'New Computers' FROM Computers LEFT JOIN inv_operatingsystem ON (Computers.ComputerId=inv_operatingsystem.ComputerId) LEFT JOIN Clients ON (Computers.ClientId=Clients.ClientId) LEFT JOIN Locations ON (Computers.LocationId=Locations.LocationID) WHERE MONTH(Computers.DateAdded) = MONTH(CURRENT_DATE()) AND YEAR(Computers.DateAdded) = YEAR(CURRENT_DATE());"))
+            lbl_NewAgentsThisMonth.Text = myICC.GetSQL(String.Format("SELECT  COUNT(computers.name) AS 'New Computers' FROM Computers LEFT JOIN inv_operatingsystem ON (Computers.ComputerId=inv_operatingsystem.ComputerId) LEFT JOIN Clients ON (Computers.ClientId=Clients.ClientId) LEFT JOIN Locations ON (Computers.LocationId=Locations.LocationID) WHERE MONTH(Computers.DateAdded) = MONTH(CURRENT_DATE()) AND YEAR(Computers.DateAdded) = YEAR(CURRENT_DATE());"))
         Catch ex As Exception
 
         End Try

@@ -45,7 +45,7 @@ Partial Class HabitatControl
         Me.Chart9 = New System.Windows.Forms.DataVisualization.Charting.Chart()
         Me.Panel3 = New System.Windows.Forms.Panel()
         Me.Label3 = New System.Windows.Forms.Label()
-        Me.lbl_NewAgents30days = New System.Windows.Forms.Label()
+        Me.lbl_NewAgentsThisMonth = New System.Windows.Forms.Label()
         Me.Panel4 = New System.Windows.Forms.Panel()
         Me.Label5 = New System.Windows.Forms.Label()
         Me.lbl_TicketsUpdatedToday = New System.Windows.Forms.Label()
@@ -266,7 +266,7 @@ Partial Class HabitatControl
         'Panel3
         Me.Panel3.BackColor = System.Drawing.Color.White
         Me.Panel3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel3.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label3, Me.lbl_NewAgents30days})
+        Me.Panel3.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label3, Me.lbl_NewAgentsThisMonth})
         Me.Panel3.Location = New System.Drawing.Point(8, 8)
         Me.Panel3.Name = "Panel3"
         Me.Panel3.Size = New System.Drawing.Size(212, 64)
@@ -276,12 +276,12 @@ Partial Class HabitatControl
         Me.Label3.Location = New System.Drawing.Point(8, 6)
         Me.Label3.Name = "Label3"
         Me.Label3.Text = "New agents this month"
-        'lbl_NewAgents30days
-        Me.lbl_NewAgents30days.AutoSize = True
-        Me.lbl_NewAgents30days.Font = New System.Drawing.Font("Microsoft Sans Serif", 15.75!, System.Drawing.FontStyle.Bold)
-        Me.lbl_NewAgents30days.Location = New System.Drawing.Point(8, 26)
-        Me.lbl_NewAgents30days.Name = "lbl_NewAgents30days"
-        Me.lbl_NewAgents30days.Text = "0"
+        'lbl_NewAgentsThisMonth
+        Me.lbl_NewAgentsThisMonth.AutoSize = True
+        Me.lbl_NewAgentsThisMonth.Font = New System.Drawing.Font("Microsoft Sans Serif", 15.75!, System.Drawing.FontStyle.Bold)
+        Me.lbl_NewAgentsThisMonth.Location = New System.Drawing.Point(8, 26)
+        Me.lbl_NewAgentsThisMonth.Name = "lbl_NewAgentsThisMonth"
+        Me.lbl_NewAgentsThisMonth.Text = "0"
         'Panel4
         Me.Panel4.BackColor = System.Drawing.Color.White
         Me.Panel4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle

@@ -67,7 +67,7 @@ Partial Public Class HabitatControl
     Friend WithEvents Chart9 As System.Windows.Forms.DataVisualization.Charting.Chart
     Friend WithEvents Panel3 As System.Windows.Forms.Panel
     Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents lbl_NewAgents30days As System.Windows.Forms.Label
+    Friend WithEvents lbl_NewAgentsThisMonth As System.Windows.Forms.Label
     Friend WithEvents Panel4 As System.Windows.Forms.Panel
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents lbl_TicketsUpdatedToday As System.Windows.Forms.Label

@@ -53,7 +53,7 @@ Public Class HabitatControlTests
         Try
             Dim tickets = Find(Of Chart)(f, "Chart2"), servers = Find(Of Chart)(f, "Chart6")
             Dim before = {Value(tickets, "New"), Value(tickets, "Open"), Value(tickets, "Stalled"), Value(servers, "All"), Value(servers, "Offline")}
-            Dim newAgents = CInt(Find(Of Label)(f, "lbl_NewAgents30days").Text)
+            Dim newAgents = CInt(Find(Of Label)(f, "lbl_NewAgentsThisMonth").Text)
             h.SetSQL("INSERT INTO tickets (TicketID, Status) VALUES (500, 1), (501, 1), (502, 2), (503, 3), (504, 3), (505, 3);" &
                      "INSERT INTO computers (ComputerID, ClientID, LocationID, Name, OS, LastContact, DateAdded) VALUES " &
                      "(500, 500, 500, 'srv-500', 'Windows Server 2022', NOW(), NOW()), (501, 500, 500, 'srv-501', 'Windows Server 2019', NOW() - INTERVAL 1 HOUR, NOW()), " &
@@ -64,7 +64,7 @@ Public Class HabitatControlTests
                          {Value(tickets, "New"), Value(tickets, "Open"), Value(tickets, "Stalled"), Value(servers, "All"), Value(servers, "Offline")})
             Assert.Equal("Tickets by Status", tickets.Titles(0).Text)
             ' Only agents added this calendar month count as new.
-            Assert.Equal(newAgents + 2, CInt(Find(Of Label)(f, "lbl_NewAgents30days").Text))
+            Assert.Equal(newAgents + 2, CInt(Find(Of Label)(f, "lbl_NewAgentsThisMonth").Text))
             ' A timeslip dated today without a time counts as today's.
             Assert.Equal(2, Value(Find(Of Chart)(f, "Chart10"), "Biller 500"))
         Finally
