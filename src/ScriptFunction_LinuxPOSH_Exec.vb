@@ -60,7 +60,7 @@ Public Class ScriptFunction_LinuxPOSH_Exec
                     If DateTime.Now > deadline Then Throw New TimeoutException()
                 End While
                 If myICC.GetCommandOutput(cmdID).Contains("File Exists") Then
-                    cmdID = myICC.SendCommand(CType(mComputerID, Integer), SoftTypes.Powershel, "cd /tmp/ && /usr/bin/pwsh -NoProfile -ExecutionPolicy unrestricted -EncodedCommand " & Convert.ToBase64String(Text.Encoding.Unicode.GetBytes(POSHCommand)))
+                    cmdID = myICC.SendCommand(CType(mComputerID, Integer), SoftTypes.Powershel, "cd /tmp/ && /usr/bin/pwsh -NoProfile -ExecutionPolicy unrestricted -OutputFormat Text -EncodedCommand " & Convert.ToBase64String(Text.Encoding.Unicode.GetBytes(POSHCommand)))
                     While CInt(myICC.GetSQL($"Select Status from commands where cmdid={cmdID}")) < CommandStatus.Executed_Failed
                         Threading.Thread.Sleep(1500)
                         If DateTime.Now > deadline Then Throw New TimeoutException()

@@ -63,7 +63,7 @@ Public Class ScriptFunction_POSH_command_Exec
                         If DateTime.Now > deadline Then Throw New TimeoutException()
                     End While
                     If myICC.GetCommandOutput(cmdID).Contains("File Exists") Then
-                        cmdID = myICC.SendCommand(CType(mComputerID, Integer), SoftTypes.Powershel, "cd /tmp/ && /usr/bin/pwsh -NoProfile -ExecutionPolicy unrestricted -EncodedCommand " & Convert.ToBase64String(Text.Encoding.Unicode.GetBytes(theCMD)))
+                        cmdID = myICC.SendCommand(CType(mComputerID, Integer), SoftTypes.Powershel, "cd /tmp/ && /usr/bin/pwsh -NoProfile -ExecutionPolicy unrestricted -OutputFormat Text -EncodedCommand " & Convert.ToBase64String(Text.Encoding.Unicode.GetBytes(theCMD)))
                         While CInt(myICC.GetSQL($"Select Status from commands where cmdid={cmdID}")) < CommandStatus.Executed_Failed
                             Threading.Thread.Sleep(1500)
                             If DateTime.Now > deadline Then Throw New TimeoutException()
@@ -79,7 +79,7 @@ Public Class ScriptFunction_POSH_command_Exec
                         If DateTime.Now > deadline Then Throw New TimeoutException()
                     End While
                     If myICC.GetCommandOutput(cmdID).Contains("File Exists") Then
-                        cmdID = myICC.SendCommand(CType(mComputerID, Integer), SoftTypes.Powershel, "cd /tmp/ && /usr/local/bin/pwsh -NoProfile -ExecutionPolicy unrestricted -EncodedCommand " & Convert.ToBase64String(Text.Encoding.Unicode.GetBytes(theCMD)))
+                        cmdID = myICC.SendCommand(CType(mComputerID, Integer), SoftTypes.Powershel, "cd /tmp/ && /usr/local/bin/pwsh -NoProfile -ExecutionPolicy unrestricted -OutputFormat Text -EncodedCommand " & Convert.ToBase64String(Text.Encoding.Unicode.GetBytes(theCMD)))
                         While CInt(myICC.GetSQL($"Select Status from commands where cmdid={cmdID}")) < CommandStatus.Executed_Failed
                             Threading.Thread.Sleep(1500)
                             If DateTime.Now > deadline Then Throw New TimeoutException()
@@ -90,7 +90,7 @@ Public Class ScriptFunction_POSH_command_Exec
                     End If
                 Else
                     'Lets create OneLine Script as string for now.
-                    Dim OneLineScriptString As String = $"@powershell -NoProfile -ExecutionPolicy unrestricted -EncodedCommand {Convert.ToBase64String(Text.Encoding.Unicode.GetBytes(theCMD))}"
+                    Dim OneLineScriptString As String = $"@powershell -NoProfile -ExecutionPolicy unrestricted -OutputFormat Text -EncodedCommand {Convert.ToBase64String(Text.Encoding.Unicode.GetBytes(theCMD))}"
                     'Now lets execute our file.
                     Dim cmdID = myICC.SendCommand(CType(mComputerID, Integer), SoftTypes.Powershel, "cmd.exe!!! /c " & OneLineScriptString)
                     While CInt(myICC.GetSQL($"Select Status from commands where cmdid={cmdID}")) < CommandStatus.Executed_Failed

@@ -21,6 +21,10 @@ Public Class FunctionTests
     Public Sub LinuxPoshReturnsTheCommandsOutput()
         Assert.Equal("42", Execute(New ScriptFunction_LinuxPOSH_Exec(), "7850", "Write-Output 42"))
         Assert.Equal("n=42", Execute(New ScriptFunction_LinuxPOSH_Exec(), "7850", "$n = 42; Write-Output ""n=$n"""))
+        ' An error comes back as its plain line, not as serialized CLIXML.
+        Dim withError = Execute(New ScriptFunction_LinuxPOSH_Exec(), "7850", "Get-Item /nonexistent; ""after""")
+        Assert.Contains("Cannot find path '/nonexistent'", withError)
+        Assert.DoesNotContain("CLIXML", withError)
     End Sub
 
     <Fact>
