@@ -236,10 +236,14 @@ Partial Public Class BackupWindowsClientConsole
                                     Catch ex As Exception
                                         result = ex.Message
                                     End Try
-                                    Me.BeginInvoke(Sub()
-                                                       tbox_Terminal.AppendText(result & vbNewLine)
-                                                       pbox_Gears.Visible = False
-                                                   End Sub)
+                                    ' Once the screen is closed the answer is dropped.
+                                    Try
+                                        Me.BeginInvoke(Sub()
+                                                           tbox_Terminal.AppendText(result & vbNewLine)
+                                                           pbox_Gears.Visible = False
+                                                       End Sub)
+                                    Catch ex As Exception
+                                    End Try
                                 End Sub)
         ScanThread.IsBackground = True
         ScanThread.Start()

@@ -30,11 +30,11 @@ Public Class BackupWindowsTerminal
         End If
     End Sub
 
-    ' This runs on its own thread: the terminal is written through Invoke, on the window's thread.
+    ' This runs on its own thread: the terminal is written through Say, on the window's thread.
     Private Sub getBackupStatus()
 
-        Invoke(Sub() tbox_Terminal.Text = String.Format("Checking to see if the backup is currently running {0}", vbNewLine))
-        Invoke(Sub() tbox_Terminal.Refresh())
+        Say(Sub() tbox_Terminal.Text = String.Format("Checking to see if the backup is currently running {0}", vbNewLine))
+        Say(Sub() tbox_Terminal.Refresh())
 
         Dim otaskID As Integer
 
@@ -45,13 +45,13 @@ Public Class BackupWindowsTerminal
 
             otaskID = myICC.SendCommand(mComputerID, SoftTypes.Powershel, "cmd!!! /C wbadmin get status")
 
-            Invoke(Sub() tbox_Terminal.Text &= String.Format("Waiting for system to respond {0} ", vbNewLine))
+            Say(Sub() tbox_Terminal.Text &= String.Format("Waiting for system to respond {0} ", vbNewLine))
             ' Polls until the command status reaches Executed_Failed or higher; a status that is not numeric
             ' makes CInt throw and ends the whole run in the Catch.
             While CInt(myICC.GetSQL("Select Status from commands where cmdid=" & otaskID)) < CommandStatus.Executed_Failed
                 Thread.Sleep(2000)
                 If DateTime.Now > deadline Then Throw New TimeoutException()
-                Invoke(Sub() tbox_Terminal.Text &= ".")
+                Say(Sub() tbox_Terminal.Text &= ".")
             End While
 
             result = myICC.GetCommandOutput(otaskID)
@@ -59,11 +59,11 @@ Public Class BackupWindowsTerminal
                 ' Replace removes every "ERROR - ", not just a leading one.
                 result = result.Replace("ERROR - ", "")
             End If
-            Invoke(Sub() tbox_Terminal.Text &= String.Format("{1}{0}{1} ", result, vbNewLine))
+            Say(Sub() tbox_Terminal.Text &= String.Format("{1}{0}{1} ", result, vbNewLine))
             ' Moving the caret to the end before ScrollToCaret keeps the newest output in view.
-            Invoke(Sub() tbox_Terminal.SelectionStart = tbox_Terminal.Text.Length)
-            Invoke(Sub() tbox_Terminal.Refresh())
-            Invoke(Sub() tbox_Terminal.ScrollToCaret())
+            Say(Sub() tbox_Terminal.SelectionStart = tbox_Terminal.Text.Length)
+            Say(Sub() tbox_Terminal.Refresh())
+            Say(Sub() tbox_Terminal.ScrollToCaret())
 
 
             Dim PSscriptPath As String = "%windir%\temp\DisplaySVersions.ps1"
@@ -79,8 +79,8 @@ Public Class BackupWindowsTerminal
                 If DateTime.Now > deadline Then Throw New TimeoutException()
             End While
 
-            Invoke(Sub() tbox_Terminal.Text &= String.Format("Grabbing all available volume information {0}", vbNewLine))
-            Invoke(Sub() tbox_Terminal.Refresh())
+            Say(Sub() tbox_Terminal.Text &= String.Format("Grabbing all available volume information {0}", vbNewLine))
+            Say(Sub() tbox_Terminal.Refresh())
 
             'send the command to the server
             otaskID = myICC.SendCommand(mComputerID, SoftTypes.Powershel, "cmd!!! /C " & PSCommand)
@@ -88,20 +88,28 @@ Public Class BackupWindowsTerminal
             While CInt(myICC.GetSQL("Select Status from commands where cmdid=" & otaskID)) < CommandStatus.Executed_Failed
                 Thread.Sleep(1000)
                 If DateTime.Now > deadline Then Throw New TimeoutException()
-                Invoke(Sub() tbox_Terminal.Text &= ".")
+                Say(Sub() tbox_Terminal.Text &= ".")
             End While
 
-            Invoke(Sub() tbox_Terminal.Text &= String.Format("{0}", vbNewLine))
+            Say(Sub() tbox_Terminal.Text &= String.Format("{0}", vbNewLine))
 
             result = myICC.GetCommandOutput(otaskID)
-            Invoke(Sub() tbox_Terminal.Text &= String.Format("{1} {0}", vbNewLine, result))
-            Invoke(Sub() tbox_Terminal.Refresh())
+            Say(Sub() tbox_Terminal.Text &= String.Format("{1} {0}", vbNewLine, result))
+            Say(Sub() tbox_Terminal.Refresh())
         Catch ex As Exception
             ' Any failure skips the remaining steps and shows only the exception message.
-            If Not IsDisposed Then Invoke(Sub() tbox_Terminal.Text &= String.Format("{1} {0}", vbNewLine, ex.Message))
-            If Not IsDisposed Then Invoke(Sub() tbox_Terminal.Refresh())
+            Say(Sub() tbox_Terminal.Text &= String.Format("{1} {0}", vbNewLine, ex.Message))
+            Say(Sub() tbox_Terminal.Refresh())
         End Try
 
+    End Sub
+
+    ' Runs a write to the terminal on the window's thread; once the window is closed the write is dropped.
+    Private Sub Say(ByVal write As Action)
+        Try
+            Invoke(write)
+        Catch ex As Exception
+        End Try
     End Sub
 
 End Class

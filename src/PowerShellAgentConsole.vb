@@ -79,10 +79,14 @@ Public Class PowerShellAgentConsole
                     result = ex.Message
                     myICC.LogMessage("Habitat PowerShell failed to run a command with -> " & ex.Message)
                 End Try
-                Me.BeginInvoke(Sub()
-                                   tbox_Output.Text = If(result = "", "(no output)", result)
-                                   btn_Run.Enabled = True
-                               End Sub)
+                ' Once the screen is closed the answer is dropped.
+                Try
+                    Me.BeginInvoke(Sub()
+                                       tbox_Output.Text = If(result = "", "(no output)", result)
+                                       btn_Run.Enabled = True
+                                   End Sub)
+                Catch ex As Exception
+                End Try
             End Sub)
         worker.IsBackground = True
         worker.Start()

@@ -47,14 +47,22 @@ Public Class WindowsRegistryScanner_uc
                         Catch ex As Exception
                             Answer = "ERROR - " & ex.Message
                         End Try
-                        Me.BeginInvoke(Sub() dgv_Results(2, row).Value = Answer)
+                        Say(Sub() dgv_Results(2, row).Value = Answer)
                     Next
-                    Me.BeginInvoke(Sub() btn_Search.Enabled = True)
+                    Say(Sub() btn_Search.Enabled = True)
                 End Sub)
             worker.IsBackground = True
             worker.Start()
         Catch ex As Exception
             myICC.LogMessage("Habitat Registry Search failed with -> " & ex.Message)
+        End Try
+    End Sub
+
+    ' Runs a write on the screen's thread; once the screen is closed the write is dropped.
+    Private Sub Say(ByVal write As Action)
+        Try
+            Me.BeginInvoke(write)
+        Catch ex As Exception
         End Try
     End Sub
 

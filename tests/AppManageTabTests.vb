@@ -90,4 +90,17 @@ Public Class AppManageTabTests
             Assert.Contains("reg", CStr(grid(2, 0).Value))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub ClosingRegistrySearchBeforeTheAnswersLeavesTheProgramRunning()
+        Dim tabs As New clsTabs_WindowsRegistrySearch()
+        tabs.Initialize(h)
+        Dim view = tabs.ClientInit(1110).Controls(0)
+        AnswerAfterClose(1111, Sub()
+                                   Using Shown(view)
+                                       Find(Of TextBox)(view, "tbox_Key").Text = "HKLM\SOFTWARE\posh10"
+                                       Find(Of Button)(view, "btn_Search").PerformClick()
+                                   End Using
+                               End Sub)
+    End Sub
 End Class

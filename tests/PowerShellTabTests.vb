@@ -61,6 +61,20 @@ Public Class PowerShellTabTests
     End Sub
 
     <Fact>
+    Public Sub ClosingTheComputerScreenWhileTheCommandRunsLeavesTheProgramRunning()
+        h.SetSQL("REPLACE INTO plugin_lantero_habitat_powershell_cmds (ID, `Name`, CMD) VALUES (1010, 'posh10 date', 'R2V0LURhdGU=')")
+        Dim agent = tabs.ComputerInit(1011).Controls(0)
+        AnswerAfterClose(1011, Sub()
+                                   Using Shown(agent)
+                                       Dim commands = Find(Of ComboBox)(agent, "cbox_Command")
+                                       commands.SelectedIndex = commands.FindStringExact("posh10 date")
+                                       Find(Of Button)(agent, "btn_Run").PerformClick()
+                                       WaitFor(Function() h.GetSQL("SELECT COUNT(*) FROM commands WHERE Status < 3 AND ComputerID = 1011") <> "0", 10)
+                                   End Using
+                               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ComputerTabListsItsVersionsAndScanNowSchedulesTheMaintenanceScript()
         h.SetSQL("DELETE FROM scheduledscripts WHERE ComputerID = 1011")
         Dim view = tabs.ComputerInit(1011).Controls(0)

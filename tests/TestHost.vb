@@ -46,6 +46,21 @@ Public Module TestHost
                                   End Sub) With {.IsBackground = True}.Start()
     End Sub
 
+    ' Starts and closes a run while the agent is paused, then lets the agent answer the computer's commands:
+    ' the answer that comes after the close is dropped, and the run goes on.
+    Public Sub AnswerAfterClose(computerID As Integer, startAndClose As Action)
+        StartAgent()
+        AgentPaused = True
+        Try
+            startAndClose()
+        Finally
+            AgentPaused = False
+        End Try
+        Assert.True(WaitFor(Function() Host().GetSQL("SELECT COUNT(*) FROM commands WHERE Status < 3 AND ComputerID = " & computerID) = "0", 30))
+        ' The waiting workers poll every two seconds.
+        WaitFor(Function() False, 4)
+    End Sub
+
     ' Shows a view on a form, as the host's screens do, so that its VisibleChanged handlers load it.
     Public Function Shown(view As Control) As Form
         Dim f As New Form With {.Width = 1000, .Height = 700}

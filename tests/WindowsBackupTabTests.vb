@@ -171,4 +171,23 @@ Public Class WindowsBackupTabTests
         Assert.Equal("cmd!!! /C wbadmin get versions", h.GetSQL("SELECT Parameters FROM commands WHERE ComputerID = 901 ORDER BY CmdID DESC LIMIT 1"))
         Assert.Contains(h.GetSQL("SELECT Output FROM commands WHERE ComputerID = 901 ORDER BY CmdID DESC LIMIT 1").Trim(), terminal.Text)
     End Sub
+
+    <Fact>
+    Public Sub ClosingWhileTheAgentIsAwaitedLeavesTheProgramRunning()
+        Seed()
+        Dim view = Open()
+        Dim grid = Find(Of DataGridView)(view, "dgv_Computers")
+        AnswerAfterClose(901, Sub()
+                                  ' Get Backup Status waits in a dialog: a timer closes it from within ShowDialog.
+                                  Dim closer As New Timer With {.Interval = 3000}
+                                  AddHandler closer.Tick, Sub()
+                                                              closer.Stop()
+                                                              Application.OpenForms.OfType(Of BackupWindowsTerminal)().Single().Close()
+                                                          End Sub
+                                  closer.Start()
+                                  MenuClick(grid, Row(grid, "BK-ONE"), "Computer_Menu_GetStatus")
+                                  MenuClick(grid, Row(grid, "BK-ONE"), "Computer_Menu_AvailableRestorePoints")
+                                  view.FindForm().Close()
+                              End Sub)
+    End Sub
 End Class
