@@ -36,16 +36,9 @@ Public Class WindowsBackupTabTests
         Find(Of Button)(view, button).PerformClick()
     End Sub
 
-    Private Function Find(Of TC As Control)(view As Control, name As String) As TC
-        Return CType(view.Controls.Find(name, True)(0), TC)
-    End Function
-
     ' Right-clicks the grid's row (MouseDown attaches the menu) and clicks the menu item.
     Private Sub MenuClick(grid As DataGridView, row As Integer, item As String)
-        grid.CurrentCell = grid.Rows(row).Cells(2)
-        Dim r = grid.GetCellDisplayRectangle(2, row, False)
-        GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New MouseEventArgs(MouseButtons.Right, 1, r.X + 2, r.Y + 2, 0)})
-        CType(grid.ContextMenuStrip.Items(item), ToolStripMenuItem).PerformClick()
+        RightClick(grid, row, 2).Items(item).PerformClick()
     End Sub
 
     Private Function Row(grid As DataGridView, name As String) As Integer
